@@ -84,7 +84,7 @@ Module MainModule
     Public WebItemSetting As frmWebSetting
     Public sCounter As Long
     Public AutoReplySetting As frmAutoReplySetting
-    Public AutoReplySettings As frmAutoReplySettings
+    Public AutoReplySettings As frmAutoReplySetting
     Public ClientMasterAutoReply As frmClientAutoReply
     Public AssignCredit As frmAssignCredit
     Public GNo As String

@@ -331,7 +331,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub AutoReplySettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoReplySettingsToolStripMenuItem.Click
-        AutoReplySettings = New frmAutoReplySettings
+        AutoReplySettings = New frmAutoReplySetting
         AutoReplySettings.Show()
     End Sub
 
