@@ -81,20 +81,21 @@ Partial Public Class frmMain
     ''' This runs every time the form regains focus, so both lists are cleared and reloaded each
     ''' time rather than appended to.
     ''' </summary>
-    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         FillClient()
         FillGroup()
     End Sub
 
     ''' <summary>
     ''' flag is cleared inside CloseApplication before it asks, so the Me.Close it triggers does not
-    ''' prompt a second time.
+    ''' prompt a second time; answering No sets it again and keeps the window open.
     ''' </summary>
-    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If flag Then CloseApplication()
+        e.Cancel = flag
     End Sub
 
-    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dim sAppName As String
 
@@ -141,7 +142,7 @@ Partial Public Class frmMain
             End If
 
             Connect()
-            If tcon1.State = ConnectionState.Open Then tcon1.Close()
+            If tcon1 IsNot Nothing AndAlso tcon1.State = ConnectionState.Open Then tcon1.Close()
             globaltext = " "
             tcon1 = New OleDbConnection(constr)
             tcon1.Open()
@@ -549,7 +550,7 @@ Partial Public Class frmMain
 
                 ans = MessageBox.Show("Are You Sure Want To Quit From This Application ?", "Odin SMS Manager", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If ans = vbNo Then
-
+                    flag = True
                     Exit Sub
                 Else
 

@@ -209,7 +209,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub txtmessage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtmessage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtmessage.TextChanged
         Me.lblcount.Text = Me.txtmessage.Text.Length
     End Sub
 

@@ -62,7 +62,7 @@ Partial Public Class frmMain
     Dim i As Integer
     Dim error_mes As String
     Dim flag As Boolean
-    Dim data_table As DataTable
+    Dim data_table As New DataTable
     Dim tda As OleDbDataAdapter
 
 End Class
