@@ -7,25 +7,10 @@ End Class
 Public Class frmAboutUs1
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmTemplate
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmClientScript
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmSettings
     Inherits System.Windows.Forms.Form
 End Class
 Public Class frmSelectOdin
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmItem
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmFormulaItem
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmClientAutoReply
     Inherits System.Windows.Forms.Form
 End Class
 Public Class frmHttpSettings

@@ -1,0 +1,236 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmFormulaItem
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmFormulaItem))
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.txtscript = New System.Windows.Forms.TextBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.txtformula = New System.Windows.Forms.TextBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.txtformat = New System.Windows.Forms.TextBox
+        Me.chkactive = New System.Windows.Forms.CheckBox
+        Me.cmdadd = New System.Windows.Forms.Button
+        Me.cmdedit = New System.Windows.Forms.Button
+        Me.cmdsave = New System.Windows.Forms.Button
+        Me.cmddelete = New System.Windows.Forms.Button
+        Me.cmdcancel = New System.Windows.Forms.Button
+        Me.lblcount = New System.Windows.Forms.Label
+        Me.dgformula = New System.Windows.Forms.DataGrid
+        Me.cmdclose = New System.Windows.Forms.Button
+        CType(Me.dgformula, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = System.Drawing.Color.Purple
+        Me.Label3.Location = New System.Drawing.Point(7, 15)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(80, 15)
+        Me.Label3.Text = "Script Name:"
+        '
+        'txtscript
+        '
+        Me.txtscript.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtscript.Location = New System.Drawing.Point(90, 12)
+        Me.txtscript.Name = "txtscript"
+        Me.txtscript.Size = New System.Drawing.Size(136, 21)
+        Me.txtscript.TabIndex = 0
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.Purple
+        Me.Label1.Location = New System.Drawing.Point(26, 40)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(61, 15)
+        Me.Label1.Text = "Formula:"
+        '
+        'txtformula
+        '
+        Me.txtformula.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtformula.Location = New System.Drawing.Point(90, 37)
+        Me.txtformula.Name = "txtformula"
+        Me.txtformula.Size = New System.Drawing.Size(300, 21)
+        Me.txtformula.TabIndex = 1
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.Purple
+        Me.Label2.Location = New System.Drawing.Point(35, 65)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(52, 15)
+        Me.Label2.Text = "Format:"
+        '
+        'txtformat
+        '
+        Me.txtformat.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtformat.Location = New System.Drawing.Point(90, 62)
+        Me.txtformat.Name = "txtformat"
+        Me.txtformat.Size = New System.Drawing.Size(79, 21)
+        Me.txtformat.TabIndex = 2
+        '
+        'chkactive
+        '
+        Me.chkactive.AutoSize = True
+        Me.chkactive.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkactive.ForeColor = System.Drawing.Color.Purple
+        Me.chkactive.Location = New System.Drawing.Point(90, 89)
+        Me.chkactive.Name = "chkactive"
+        Me.chkactive.Size = New System.Drawing.Size(61, 19)
+        Me.chkactive.TabIndex = 3
+        Me.chkactive.Text = "Active"
+        Me.chkactive.UseVisualStyleBackColor = True
+        '
+        'cmdadd
+        '
+        Me.cmdadd.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdadd.ForeColor = System.Drawing.Color.Purple
+        Me.cmdadd.Location = New System.Drawing.Point(410, 10)
+        Me.cmdadd.Name = "cmdadd"
+        Me.cmdadd.Size = New System.Drawing.Size(69, 24)
+        Me.cmdadd.TabIndex = 4
+        Me.cmdadd.Text = "Add"
+        '
+        'cmdedit
+        '
+        Me.cmdedit.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdedit.ForeColor = System.Drawing.Color.Purple
+        Me.cmdedit.Location = New System.Drawing.Point(410, 38)
+        Me.cmdedit.Name = "cmdedit"
+        Me.cmdedit.Size = New System.Drawing.Size(69, 24)
+        Me.cmdedit.TabIndex = 5
+        Me.cmdedit.Text = "Edit"
+        '
+        'cmdsave
+        '
+        Me.cmdsave.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdsave.ForeColor = System.Drawing.Color.Purple
+        Me.cmdsave.Location = New System.Drawing.Point(485, 10)
+        Me.cmdsave.Name = "cmdsave"
+        Me.cmdsave.Size = New System.Drawing.Size(69, 24)
+        Me.cmdsave.TabIndex = 6
+        Me.cmdsave.Text = "Save"
+        '
+        'cmddelete
+        '
+        Me.cmddelete.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmddelete.ForeColor = System.Drawing.Color.Purple
+        Me.cmddelete.Location = New System.Drawing.Point(410, 66)
+        Me.cmddelete.Name = "cmddelete"
+        Me.cmddelete.Size = New System.Drawing.Size(69, 24)
+        Me.cmddelete.TabIndex = 7
+        Me.cmddelete.Text = "Delete"
+        '
+        'cmdcancel
+        '
+        Me.cmdcancel.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdcancel.ForeColor = System.Drawing.Color.Purple
+        Me.cmdcancel.Location = New System.Drawing.Point(485, 38)
+        Me.cmdcancel.Name = "cmdcancel"
+        Me.cmdcancel.Size = New System.Drawing.Size(69, 24)
+        Me.cmdcancel.TabIndex = 8
+        Me.cmdcancel.Text = "Cancel"
+        '
+        'lblcount
+        '
+        Me.lblcount.AutoSize = True
+        Me.lblcount.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblcount.ForeColor = System.Drawing.Color.Purple
+        Me.lblcount.Location = New System.Drawing.Point(410, 96)
+        Me.lblcount.Name = "lblcount"
+        Me.lblcount.Size = New System.Drawing.Size(24, 16)
+        Me.lblcount.Text = "<>"
+        '
+        'dgformula
+        '
+        Me.dgformula.CaptionFont = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dgformula.DataMember = ""
+        Me.dgformula.HeaderFont = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dgformula.HeaderForeColor = System.Drawing.SystemColors.ControlText
+        Me.dgformula.PreferredColumnWidth = 120
+        Me.dgformula.ReadOnly = True
+        Me.dgformula.RowHeaderWidth = 20
+        Me.dgformula.Location = New System.Drawing.Point(11, 115)
+        Me.dgformula.Name = "dgformula"
+        Me.dgformula.Size = New System.Drawing.Size(543, 325)
+        Me.dgformula.TabIndex = 9
+        '
+        'cmdclose
+        '
+        Me.cmdclose.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdclose.ForeColor = System.Drawing.Color.Purple
+        Me.cmdclose.Location = New System.Drawing.Point(245, 445)
+        Me.cmdclose.Name = "cmdclose"
+        Me.cmdclose.Size = New System.Drawing.Size(70, 25)
+        Me.cmdclose.TabIndex = 10
+        Me.cmdclose.Text = "Close"
+        '
+        'frmFormulaItem
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.SeaShell
+        Me.ClientSize = New System.Drawing.Size(565, 474)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.txtscript)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.txtformula)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtformat)
+        Me.Controls.Add(Me.chkactive)
+        Me.Controls.Add(Me.cmdadd)
+        Me.Controls.Add(Me.cmdedit)
+        Me.Controls.Add(Me.cmdsave)
+        Me.Controls.Add(Me.cmddelete)
+        Me.Controls.Add(Me.cmdcancel)
+        Me.Controls.Add(Me.lblcount)
+        Me.Controls.Add(Me.dgformula)
+        Me.Controls.Add(Me.cmdclose)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "frmFormulaItem"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Script Management(Formula)"
+        CType(Me.dgformula, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Private WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtscript As System.Windows.Forms.TextBox
+    Private WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtformula As System.Windows.Forms.TextBox
+    Private WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtformat As System.Windows.Forms.TextBox
+    Friend WithEvents chkactive As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdadd As System.Windows.Forms.Button
+    Friend WithEvents cmdedit As System.Windows.Forms.Button
+    Friend WithEvents cmdsave As System.Windows.Forms.Button
+    Friend WithEvents cmddelete As System.Windows.Forms.Button
+    Friend WithEvents cmdcancel As System.Windows.Forms.Button
+    Friend WithEvents lblcount As System.Windows.Forms.Label
+    Friend WithEvents dgformula As System.Windows.Forms.DataGrid
+    Friend WithEvents cmdclose As System.Windows.Forms.Button
+End Class
