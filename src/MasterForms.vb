@@ -35,27 +35,8 @@ Module MasterForms
     End Sub
 
     ''' <summary>
-    ''' Add inserts the row unless its key, the first column, is taken; Edit updates the other
-    ''' columns of the row with that key.
-    ''' </summary>
-    Sub SaveRecord(ByVal adding As Boolean, ByVal table As String, ByVal columns() As String, ByVal values() As Object)
-        If adding Then
-            If RowExists("select * from " & table & " where " & columns(0) & "=? ", values(0)) Then
-                MsgBox("Record Already Exist.", MsgBoxStyle.OkOnly, "Exist")
-                Exit Sub
-            End If
-            RunSql("insert into " & table & " (" & Join(columns, ",") & ") values (" & Join(Enumerable.Repeat("?", columns.Length).ToArray, ",") & ")", values)
-            MsgBox("Record Saved", MsgBoxStyle.OkOnly, "Insert Record")
-        Else
-            ' The key's value goes last, to the ? of the where clause.
-            RunSql("update " & table & " set " & Join(columns.Skip(1).ToArray, "=?,") & "=? where " & columns(0) & "=? ", values.Skip(1).Concat({values(0)}).ToArray)
-            MsgBox("Record Updated", MsgBoxStyle.OkOnly, "Update Record")
-        End If
-    End Sub
-
-    ''' <summary>
-    ''' A new table on each call, so refilling does not add the rows twice; the grid-click handlers
-    ''' read the cells by the column order of sql.
+    ''' A new table on each call, so refilling does not add the rows twice; a grid click reads the
+    ''' cells by the column order of sql.
     ''' </summary>
     Sub ShowRows(ByVal sql As String, ByVal grid As DataGrid, ByVal count As Label)
         Try
@@ -91,15 +72,137 @@ Module MasterForms
             RunSql("insert into scriptinfo (scriptname,shortname,lasttrade,change,lasttradetime,openprice,dayhigh,daylow,prevclose,volume) values (?,'',0,0,'',0,0,0,0,0)", script)
         End If
     End Sub
+End Module
+
+''' <summary>
+''' Joins a master table's columns to a form's fields, in the same order, the first being the key:
+''' the grid shows the columns, a click on a row fills the fields, and Save inserts (Add) or updates
+''' (Edit) the row from them. A check box's value is Checked, any other field's its text.
+''' </summary>
+Class MasterRecord
+    ReadOnly table As String
+    ReadOnly columns() As String
+    ReadOnly fields() As Control
+    ReadOnly grid As DataGrid
+    ReadOnly count As Label
+    ReadOnly entry() As Control
+    ReadOnly browse() As Control
+    ReadOnly saveButton As Button
+    Public Adding As Boolean
+
+    Sub New(ByVal table As String, ByVal columns() As String, ByVal fields() As Control, ByVal grid As DataGrid, ByVal count As Label, ByVal save As Button, ByVal cancel As Button, ByVal ParamArray browse() As Control)
+        Me.table = table
+        Me.columns = columns
+        Me.fields = fields
+        Me.grid = grid
+        Me.count = count
+        Me.entry = fields.Concat({save, cancel}).ToArray
+        Me.browse = browse
+        saveButton = save
+    End Sub
+
+    Function Values() As Object()
+        Return fields.Select(Function(c) If(TypeOf c Is CheckBox, CObj(CType(c, CheckBox).Checked), CObj(c.Text))).ToArray
+    End Function
+
+    Sub ShowGrid()
+        ShowRows("select " & Join(columns, ",") & " from " & table & " order by " & columns(0), grid, count)
+    End Sub
+
+    Sub Entering(ByVal enable As Boolean)
+        EnableEntry(enable, entry, browse)
+    End Sub
+
+    Sub Clear()
+        For Each c As Control In fields
+            If TypeOf c Is CheckBox Then
+                CType(c, CheckBox).Checked = False
+            Else
+                c.Text = ""
+            End If
+        Next
+    End Sub
+
+    Sub StartAdd()
+        Adding = True
+        Entering(True)
+        Clear()
+        fields(0).Focus()
+    End Sub
+
+    ''' <summary>Only with a record chosen; the key, which finds the row on Save, stays as it is.</summary>
+    Sub StartEdit()
+        If fields(0).Text <> "" Then
+            Adding = False
+            Entering(True)
+            fields(0).Enabled = False
+            fields(1).Focus()
+        End If
+    End Sub
+
+    ''' <summary>Only while browsing, so a click does not overwrite what is being typed.</summary>
+    Sub LoadClicked()
+        If Not saveButton.Enabled Then
+            Dim pos As Integer = grid.CurrentRowIndex
+            For i As Integer = 0 To fields.Length - 1
+                If TypeOf fields(i) Is CheckBox Then
+                    CType(fields(i), CheckBox).Checked = grid(pos, i)
+                Else
+                    ' An empty cell (DBNull) gives empty text.
+                    fields(i).Text = grid(pos, i).ToString
+                End If
+            Next
+        End If
+    End Sub
 
     ''' <summary>
-    ''' Deletes the script from the client and group lists and scriptinfo before its own table, so
-    ''' that no row still points at it.
+    ''' Add inserts the row unless its key is taken; Edit updates the row with that key. An empty
+    ''' key saves nothing but still ends the entry.
     ''' </summary>
-    Sub DeleteScript(ByVal table As String, ByVal script As String)
-        For Each t As String In New String() {"clientscript", "groupscript", "scriptinfo", table}
-            RunSql("delete from " & t & " where scriptname=? ", script)
+    Sub Save()
+        If fields(0).Text <> "" Then
+            If Not Adding Then
+                Update(columns(0) & "=? ", Values()(0))
+            ElseIf RowExists("select * from " & table & " where " & columns(0) & "=? ", Values()(0)) Then
+                MsgBox("Record Already Exist.", MsgBoxStyle.OkOnly, "Exist")
+            Else
+                Insert()
+            End If
+        End If
+        Done()
+    End Sub
+
+    Sub Insert()
+        RunSql("insert into " & table & " (" & Join(columns, ",") & ") values (" & Join(Enumerable.Repeat("?", columns.Length).ToArray, ",") & ")", Values())
+        MsgBox("Record Saved", MsgBoxStyle.OkOnly, "Insert Record")
+    End Sub
+
+    ''' <summary>
+    ''' Sets every column but the key in the rows that where finds; the ? marks of where take keys,
+    ''' after the set values.
+    ''' </summary>
+    Sub Update(ByVal where As String, ByVal ParamArray keys() As Object)
+        RunSql("update " & table & " set " & Join(columns.Skip(1).ToArray, "=?,") & "=? where " & where, Values().Skip(1).Concat(keys).ToArray)
+        MsgBox("Record Updated", MsgBoxStyle.OkOnly, "Update Record")
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the record's key from the tables in alsoFrom first, so that no row there still
+    ''' points at it, then from the table.
+    ''' </summary>
+    Sub Delete(ByVal ParamArray alsoFrom() As String)
+        For Each t As String In alsoFrom.Concat({table})
+            RunSql("delete from " & t & " where " & columns(0) & "=? ", fields(0).Text)
         Next
         MsgBox("Record Deleted", MsgBoxStyle.OkOnly, "Delete Record")
+        Clear()
+        ShowGrid()
     End Sub
-End Module
+
+    ''' <summary>Ends Add or Edit (Save and Cancel): the fields are cleared and the grid refilled.</summary>
+    Sub Done()
+        Clear()
+        Entering(False)
+        ShowGrid()
+    End Sub
+End Class

@@ -4,50 +4,25 @@
 ''' modLineno, modStart and modLength.
 ''' </summary>
 Public Class frmItem
-    Dim context As String
-
-    Sub Entering(ByVal enable As Boolean)
-        EnableEntry(enable, New Control() {txtscript, txturl, txtline, txtstart, txtlength, chkactive, cmdsave, cmdcancel}, New Control() {cmdadd, cmdedit, cmddelete})
-    End Sub
-
-    Sub ClearText()
-        txtscript.Clear()
-        txturl.Clear()
-        txtline.Clear()
-        txtstart.Clear()
-        txtlength.Clear()
-        chkactive.Checked = False
-    End Sub
-
-    Private Sub ShowGrid()
-        ShowRows("select scriptname,weburl,lineno,startpos,wordlength,active from itemmaster order by scriptname", dgitem, lblcount)
-    End Sub
+    Dim record As MasterRecord
 
     Private Sub frmItem_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ShowGrid()
-        Entering(False)
+        record = New MasterRecord("itemmaster", New String() {"scriptname", "weburl", "lineno", "startpos", "wordlength", "active"}, New Control() {txtscript, txturl, txtline, txtstart, txtlength, chkactive}, dgitem, lblcount, cmdsave, cmdcancel, cmdadd, cmdedit, cmddelete)
+        record.ShowGrid()
+        record.Entering(False)
     End Sub
 
     Private Sub cmdadd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdadd.Click
-        context = "Add"
-        Entering(True)
-        ClearText()
+        record.StartAdd()
         chkactive.Checked = True
         txturl.Text = modUrl
         txtline.Text = modLineno
         txtstart.Text = modStart
         txtlength.Text = modLength
-        txtscript.Focus()
     End Sub
 
     Private Sub cmdedit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdedit.Click
-        If txtscript.Text <> "" Then
-            context = "Edit"
-            Entering(True)
-            ' The script name is the key of the update and stays as it is.
-            txtscript.Enabled = False
-            txturl.Focus()
-        End If
+        record.StartEdit()
     End Sub
 
     Private Sub txtscript_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtscript.Validated
@@ -55,23 +30,12 @@ Public Class frmItem
     End Sub
 
     Private Sub dgitem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgitem.Click
-        ' Only while browsing, so a click does not overwrite what is being typed.
-        If Not cmdsave.Enabled Then
-            Dim pos As Integer = dgitem.CurrentRowIndex
-            txtscript.Text = dgitem(pos, 0)
-            txturl.Text = dgitem(pos, 1)
-            txtline.Text = dgitem(pos, 2)
-            txtstart.Text = dgitem(pos, 3)
-            txtlength.Text = dgitem(pos, 4)
-            chkactive.Checked = dgitem(pos, 5)
-        End If
+        record.LoadClicked()
     End Sub
 
     Private Sub cmddelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddelete.Click
         Try
-            DeleteScript("itemmaster", txtscript.Text)
-            ClearText()
-            ShowGrid()
+            record.Delete("clientscript", "groupscript", "scriptinfo")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Error")
         End Try
@@ -81,11 +45,8 @@ Public Class frmItem
         Try
             If txtscript.Text <> "" Then
                 AddScriptInfo(txtscript.Text)
-                SaveRecord(context = "Add", "itemmaster", New String() {"scriptname", "weburl", "lineno", "startpos", "wordlength", "active"}, New Object() {txtscript.Text, txturl.Text, Val(txtline.Text), Val(txtstart.Text), Val(txtlength.Text), chkactive.Checked})
             End If
-            ClearText()
-            Entering(False)
-            ShowGrid()
+            record.Save()
         Catch ex As Exception
             MsgBox(ex.Message & ex.StackTrace, MsgBoxStyle.OkOnly, "Error")
         End Try
@@ -96,8 +57,6 @@ Public Class frmItem
     End Sub
 
     Private Sub cmdcancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdcancel.Click
-        ClearText()
-        Entering(False)
-        ShowGrid()
+        record.Done()
     End Sub
 End Class
