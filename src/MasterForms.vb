@@ -77,7 +77,8 @@ End Module
 ''' <summary>
 ''' Joins a master table's columns to a form's fields, in the same order, the first being the key:
 ''' the grid shows the columns, a click on a row fills the fields, and Save inserts (Add) or updates
-''' (Edit) the row from them. A check box's value is Checked, any other field's its text.
+''' (Edit) the row from them. A check box's value is Checked, a field tagged "number" the number
+''' its text starts with (Val, so empty is 0), any other field's its text.
 ''' </summary>
 Class MasterRecord
     ReadOnly table As String
@@ -102,7 +103,7 @@ Class MasterRecord
     End Sub
 
     Function Values() As Object()
-        Return fields.Select(Function(c) If(TypeOf c Is CheckBox, CObj(CType(c, CheckBox).Checked), CObj(c.Text))).ToArray
+        Return fields.Select(Function(c) If(TypeOf c Is CheckBox, CObj(CType(c, CheckBox).Checked), If(CStr(c.Tag) = "number", CObj(Val(c.Text)), CObj(c.Text)))).ToArray
     End Function
 
     Sub ShowGrid()

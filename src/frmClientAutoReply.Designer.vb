@@ -238,6 +238,7 @@ Partial Class frmClientAutoReply
         Me.txtsmscredit.Location = New System.Drawing.Point(86, 15)
         Me.txtsmscredit.Name = "txtsmscredit"
         Me.txtsmscredit.Size = New System.Drawing.Size(129, 21)
+        Me.txtsmscredit.Tag = "number"
         Me.txtsmscredit.TabIndex = 11
         '
         'chkactive

@@ -94,6 +94,7 @@ Partial Class frmItem
         Me.txtline.Location = New System.Drawing.Point(90, 62)
         Me.txtline.Name = "txtline"
         Me.txtline.Size = New System.Drawing.Size(50, 21)
+        Me.txtline.Tag = "number"
         Me.txtline.TabIndex = 2
         '
         'Label4
@@ -112,6 +113,7 @@ Partial Class frmItem
         Me.txtstart.Location = New System.Drawing.Point(190, 62)
         Me.txtstart.Name = "txtstart"
         Me.txtstart.Size = New System.Drawing.Size(50, 21)
+        Me.txtstart.Tag = "number"
         Me.txtstart.TabIndex = 3
         '
         'Label5
@@ -130,6 +132,7 @@ Partial Class frmItem
         Me.txtlength.Location = New System.Drawing.Point(302, 62)
         Me.txtlength.Name = "txtlength"
         Me.txtlength.Size = New System.Drawing.Size(50, 21)
+        Me.txtlength.Tag = "number"
         Me.txtlength.TabIndex = 4
         '
         'chkactive
