@@ -98,6 +98,52 @@ Public Class GroupClass
     End Sub
 
     ''' <summary>
+    ''' The thread body, as in SameScriptThread: strictly between the start and stop times the
+    ''' group's message goes to each active member's queue file, then it waits timediff minutes;
+    ''' outside the window it polls each minute. gflag2 ends it within a minute.
+    ''' </summary>
+    Public Sub Generatesms()
+        Dim tcon As New OleDbConnection(constr)
+        tcon.Open()
+        While True
+            If DateDiff(DateInterval.Second, Convert.ToDateTime(starttime), Now) > 0 And DateDiff(DateInterval.Second, Now, Convert.ToDateTime(stoptime)) > 0 Then
+                Try
+                    SendToMembers(tcon)
+                Catch ex As Exception
+                    globaltext = globaltext.Insert(0, "Error while Generating SMS for Group " & group & " at " & Now & vbNewLine)
+                End Try
+                For i = 1 To timediff
+                    Threading.Thread.Sleep(60000)
+                    If gflag2 = True Then Exit Sub
+                Next
+            Else
+                Threading.Thread.Sleep(60000)
+                If gflag2 = True Then Exit Sub
+            End If
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' MakeSMS and GenerateSMS share MainModule's connection, commands and readers, so the groups'
+    ''' threads take turns.
+    ''' </summary>
+    Private Sub SendToMembers(ByVal tcon As OleDbConnection)
+        Dim members As New DataTable
+        Dim mda As New OleDbDataAdapter("Select * from groupclient where groupname=? and Active=True order by clientname ", tcon)
+        mda.SelectCommand.Parameters.AddWithValue("?", group)
+        mda.Fill(members)
+        SyncLock MainModule.con
+            MakeSMS()
+            For Each m As DataRow In members.Rows
+                MainModule.GenerateSMS(m("mobileno"), message)
+            Next
+        End SyncLock
+        If members.Rows.Count > 0 Then
+            globaltext = globaltext.Insert(0, "Generated SMS for Group " & group & " at " & Now & vbNewLine)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' An empty newsmstype selects the field-by-field layout. Any other value selects the
     ''' placeholder template.
     ''' </summary>

@@ -625,10 +625,11 @@ Module MainModule
     End Sub
 
     ''' <summary>
-    ''' FileInfo.Exists also returns False when the path names a directory.
+    ''' FileInfo.Exists also returns False when the path names a directory. A relative path is
+    ''' made full first, from the working folder, as opening the file would take it.
     ''' </summary>
     Function fileexist(ByVal f As String) As Boolean
-        Dim FileName As String = f
+        Dim FileName As String = System.IO.Path.GetFullPath(f)
         Dim FI As New System.IO.FileInfo(FileName)
         If FI.Exists Then
             fileexist = True

@@ -126,7 +126,7 @@ Public Class SameScriptThread
                         ' MyMobileRequest must be above zero. Dividing by zero gives infinity
                         ' here, and assigning that to an Integer throws.
                         allowmobilecount = Math.Truncate(count / MyMobileRequest)
-                        If allowmobilecount Mod ThreadCount = mynum Then
+                        If allowmobilecount Mod mytotthread = mynum Then
                             val = True
 
                             mobileno = dr("mobileno")

@@ -125,7 +125,7 @@ Public Class VarSameScriptThread
                             Dim mythread As Boolean = False
                             Do While mydr.Read
                                 mobcount = Math.Truncate(count / MyMobileRequest)
-                                If mobcount Mod ThreadCount = mynum Then
+                                If mobcount Mod mytotthread = mynum Then
                                     mythread = True
                                     mobileno = mydr("mobileno")
                                     If MyMobileFormat = "International" Then mobileno = "91" & mobileno

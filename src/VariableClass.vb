@@ -99,6 +99,60 @@ Public Class VariableClass
         End If
     End Sub
     ''' <summary>
+    ''' The thread body, as in VarSameScriptThread: each minute, the first time of day in t that
+    ''' has passed since the group's LastTime sends the group's message to each active member's
+    ''' queue file and moves LastTime to now. gflag2 ends it within a minute.
+    ''' </summary>
+    Public Sub Generatesms()
+        Dim tcon As New OleDbConnection(constr)
+        tcon.Open()
+        Do While True
+            Try
+                For a As Integer = 0 To UBound(t)
+                    Dim cmd As New OleDbCommand("Select LastTime from Variablegroup where groupname=?", tcon)
+                    cmd.Parameters.AddWithValue("?", group)
+                    Dim dr As OleDbDataReader = cmd.ExecuteReader
+                    dr.Read()
+                    Dim last As DateTime = dr.GetDateTime(0)
+                    dr.Close()
+                    If DateDiff(DateInterval.Second, Convert.ToDateTime(t(a)), last) < 0 And DateDiff(DateInterval.Second, Convert.ToDateTime(t(a)), Now) > 0 Then
+                        SendToMembers(tcon)
+                        cmd = New OleDbCommand("update Variablegroup set LastTime=? where Groupname=? ", tcon)
+                        cmd.Parameters.AddWithValue("?", Now.ToString("yyyy-MM-dd HH:mm:ss"))
+                        cmd.Parameters.AddWithValue("?", group)
+                        cmd.ExecuteNonQuery()
+                        Exit For
+                    End If
+                Next
+            Catch ex As Exception
+                globaltext = globaltext.Insert(0, "Error while Generating SMS for Group " & group & " at " & Now & vbNewLine)
+            End Try
+            Threading.Thread.Sleep(60000)
+            If gflag2 = True Then Exit Sub
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' MakeSMS and GenerateSMS share MainModule's connection, commands and readers, so the groups'
+    ''' threads take turns.
+    ''' </summary>
+    Private Sub SendToMembers(ByVal tcon As OleDbConnection)
+        Dim members As New DataTable
+        Dim mda As New OleDbDataAdapter("Select * from groupclient where groupname=? and Active=True order by clientname ", tcon)
+        mda.SelectCommand.Parameters.AddWithValue("?", group)
+        mda.Fill(members)
+        SyncLock MainModule.con
+            MakeSMS()
+            For Each m As DataRow In members.Rows
+                MainModule.GenerateSMS(m("mobileno"), message)
+            Next
+        End SyncLock
+        If members.Rows.Count > 0 Then
+            globaltext = globaltext.Insert(0, "Generated SMS for Group " & group & " at " & Now & vbNewLine)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Rebuilds message from scratch each call, using either the field layout or the template.
     ''' </summary>
     Private Sub MakeSMS()

@@ -613,6 +613,87 @@ Partial Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' Every active fixed and variable group gets its workers. Through the gateway a group runs n
+    ''' script threads (worker k of n takes its share of the members); through the queue folder it
+    ''' runs one GroupClass or VariableClass, counted in cnt1 and cnt2 for cmdstopsend.
+    ''' </summary>
+    Private Sub cmdstartsend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstartsend.Click
+        gflag2 = False
+        cnt1 = 0
+        cnt2 = 0
+        Dim ns, nd, nvs, nvd, n, k As Integer
+        Dim groups As New DataTable
+        da = New OleDbDataAdapter("select * from fixedgroup where active=True order by groupname", con)
+        da.Fill(groups)
+        For Each g As DataRow In groups.Rows
+            If ThruInternet Then
+                n = GroupThreadCount(g("groupname"))
+                For k = 0 To n - 1
+                    If g("samescripts") = True Then
+                        C_same_scr(ns) = New SameScriptThread(g("groupname"), n, k, g("TimeInterval"), g("starttime"), g("endtime"))
+                        thr_same_scr(ns) = New Thread(AddressOf C_same_scr(ns).Generatesms)
+                        thr_same_scr(ns).Start()
+                        ns += 1
+                    Else
+                        C_diff_scr(nd) = New DifferentScriptThread(g("groupname"), n, k, g("TimeInterval"), g("starttime"), g("endtime"))
+                        thr_diff_scr(nd) = New Thread(AddressOf C_diff_scr(nd).Generatesms)
+                        thr_diff_scr(nd).Start()
+                        nd += 1
+                    End If
+                Next
+            Else
+                C_Send(cnt1) = New GroupClass(g("groupname"))
+                thr_g(cnt1) = New Thread(AddressOf C_Send(cnt1).Generatesms)
+                thr_g(cnt1).Start()
+                cnt1 += 1
+            End If
+        Next
+
+        groups = New DataTable
+        da = New OleDbDataAdapter("select * from variablegroup where active=True order by groupname", con)
+        da.Fill(groups)
+        For Each g As DataRow In groups.Rows
+            If ThruInternet Then
+                n = GroupThreadCount(g("groupname"))
+                For k = 0 To n - 1
+                    If g("samescripts") = True Then
+                        C_var_same_scr(nvs) = New VarSameScriptThread(g("groupname"), n, k, g("TimeDifference"))
+                        thr_var_same_scr(nvs) = New Thread(AddressOf C_var_same_scr(nvs).Generatesms)
+                        thr_var_same_scr(nvs).Start()
+                        nvs += 1
+                    Else
+                        C_var_diff_scr(nvd) = New VarDiffScriptThread(g("groupname"), n, k, g("TimeDifference"))
+                        thr_var_diff_scr(nvd) = New Thread(AddressOf C_var_diff_scr(nvd).Generatesms)
+                        thr_var_diff_scr(nvd).Start()
+                        nvd += 1
+                    End If
+                Next
+            Else
+                C_SendVar(cnt2) = New VariableClass(g("groupname"))
+                thr_v(cnt2) = New Thread(AddressOf C_SendVar(cnt2).Generatesms)
+                thr_v(cnt2).Start()
+                cnt2 += 1
+            End If
+        Next
+
+        cmdstartsend.Enabled = False
+        cmdstopsend.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' The group's own gateway row (frmGroupSettings) sets its thread count; without one the
+    ''' settings row's ThreadCount applies.
+    ''' </summary>
+    Private Function GroupThreadCount(ByVal group As String) As Integer
+        GroupThreadCount = ThreadCount
+        Dim gcom As New OleDbCommand("select * from gsettings where groupname=? ", con)
+        gcom.Parameters.AddWithValue("?", group)
+        Dim gdr As OleDbDataReader = gcom.ExecuteReader
+        If gdr.Read Then GroupThreadCount = gdr("threadcount")
+        gdr.Close()
+    End Function
+
     Private Sub cmbclient_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbclient.TextChanged
         ' Runs on every keystroke, so the SMS view refreshes while the name is still being typed.
         AutoCompleteCombo(sender)

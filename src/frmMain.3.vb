@@ -403,6 +403,15 @@ Partial Public Class frmMain
         MainModule.C_Alert = Nothing
     End Sub
 
+    Private Sub cmdstartalert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstartalert.Click
+        MainModule.gflag3 = False
+        MainModule.C_Alert = New AlertThread
+        MainModule.thr_alert = New System.Threading.Thread(AddressOf MainModule.C_Alert.CheckAlerts)
+        MainModule.thr_alert.Start()
+        Me.cmdstartalert.Enabled = False
+        Me.cmdstopalert.Enabled = True
+    End Sub
+
     Private Sub mnufile2sms_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnufile2sms.Click
         MainModule.FileToSMS = New frmExcelToSMS
         MainModule.FileToSMS.Show()

@@ -110,6 +110,15 @@ Partial Public Class frmMain
         C_AutoReply = Nothing
     End Sub
 
+    Private Sub cmdstartautoreply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstartautoreply.Click
+        gauto = False
+        C_AutoReply = New AutoReplyClass
+        thr_auto = New System.Threading.Thread(AddressOf C_AutoReply.CheckFolder)
+        thr_auto.Start()
+        cmdstartautoreply.Enabled = False
+        cmdstopautoreply.Enabled = True
+    End Sub
+
     Private Sub mnuodinstop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuodinstop.Click
         OdinStop = New frmOdinStopSetting
         OdinStop.Show()
@@ -241,6 +250,15 @@ Partial Public Class frmMain
         cmdstartpost.Enabled = True
         cmdstoppost.Enabled = False
         C_PostOnServer = Nothing
+    End Sub
+
+    Private Sub cmdstartpost_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstartpost.Click
+        gpost = False
+        C_PostOnServer = New PostSMSOnServer
+        thr_post = New System.Threading.Thread(AddressOf C_PostOnServer.ReadGroupSMS)
+        thr_post.Start()
+        cmdstartpost.Enabled = False
+        cmdstoppost.Enabled = True
     End Sub
 
     Private Sub mnugroupscrsetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnugroupscrsetting.Click
