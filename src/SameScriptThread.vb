@@ -122,10 +122,13 @@ Public Class SameScriptThread
                     mobilestr = ""
                     Dim pre As Boolean = False
                     Dim val As Boolean = False
+                    Dim row As Integer = 0
                     While (dr.Read = True)
                         ' MyMobileRequest must be above zero. Dividing by zero gives infinity
-                        ' here, and assigning that to an Integer throws.
-                        allowmobilecount = Math.Truncate(count / MyMobileRequest)
+                        ' here, and assigning that to an Integer throws. Batches of
+                        ' MyMobileRequest rows go to the threads in turn; row numbers them, as
+                        ' count restarts with each request below.
+                        allowmobilecount = Math.Truncate(row / MyMobileRequest)
                         If allowmobilecount Mod mytotthread = mynum Then
                             val = True
 
@@ -167,6 +170,7 @@ Public Class SameScriptThread
                             mobilestr = ""
                         End If
                         count = count + 1
+                        row = row + 1
 
                         ' This flushes after every MyMobileRequest rows read, counting rows this
                         ' thread skipped, so one gateway request never carries more numbers than

@@ -123,8 +123,11 @@ Public Class VarSameScriptThread
                             mobilestr = ""
                             Dim prevcheck As Boolean = False
                             Dim mythread As Boolean = False
+                            Dim row As Integer = 0
                             Do While mydr.Read
-                                mobcount = Math.Truncate(count / MyMobileRequest)
+                                ' Batches of MyMobileRequest rows go to the threads in turn; row
+                                ' numbers them, as count restarts with each request below.
+                                mobcount = Math.Truncate(row / MyMobileRequest)
                                 If mobcount Mod mytotthread = mynum Then
                                     mythread = True
                                     mobileno = mydr("mobileno")
@@ -163,6 +166,7 @@ Public Class VarSameScriptThread
                                     End If
                                 End If
                                 count = count + 1
+                                row = row + 1
                                 ' count includes every active row, this worker's or not.
                                 If count >= MyMobileRequest Then
                                     MakeWebRequest1(mobilestr, message)
