@@ -32,6 +32,48 @@ Public Module TestSupport
         Return seen
     End Function
 
+    ''' <summary>
+    ''' Starts a test on a fresh database: closes MainModule's two connections, deletes
+    ''' data/ODINData.mdb (and its WAL files) in the test's output folder, and connects as
+    ''' MainModule.Connect does, which creates the file again from data/ODINData.sql (the build
+    ''' copies it there). Connect itself is not called: under dotnet test Application.StartupPath
+    ''' is the SDK's TestHostNetFramework folder, which every test run on the machine shares, so
+    ''' AppPath is set to the test's own folder instead. A test that calls Connect (as frmMain_Load
+    ''' does) therefore leaves this database.
+    ''' </summary>
+    Public Sub FreshDatabase()
+        ElveLin.MainModule.con.Close()
+        ElveLin.MainModule.con1.Close()
+        Dim folder = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
+        For Each f In {"ODINData.mdb", "ODINData.mdb-wal", "ODINData.mdb-shm"}
+            IO.File.Delete(IO.Path.Combine(folder, "data", f))
+        Next
+        ElveLin.MainModule.AppPath = folder
+        ElveLin.MainModule.Path = folder & "\data\ODINData.mdb"
+        ElveLin.MainModule.constr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ElveLin.MainModule.Path
+        ElveLin.MainModule.con.ConnectionString = ElveLin.MainModule.constr
+        ElveLin.MainModule.con.Open()
+        ElveLin.MainModule.con1.ConnectionString = ElveLin.MainModule.constr
+        ElveLin.MainModule.con1.Open()
+    End Sub
+
+    ''' <summary>
+    ''' Runs sql on MainModule.con through the program's database stand-in, the ? marks taking
+    ''' values in order, and returns the rows (none for a write). The stand-in's OleDb types share
+    ''' their names with System.Data's, which makes them ambiguous here, so they are reached by
+    ''' late binding.
+    ''' </summary>
+    Public Function DbTable(ByVal sql As String, ParamArray values() As Object) As DataTable
+        Dim adapterType = GetType(ElveLin.MainModule).Assembly.GetType("System.Data.OleDb.OleDbDataAdapter")
+        Dim da As Object = Activator.CreateInstance(adapterType, sql, ElveLin.MainModule.con)
+        For Each v In values
+            da.SelectCommand.Parameters.AddWithValue("?", v)
+        Next
+        Dim dt As New DataTable
+        da.Fill(dt)
+        Return dt
+    End Function
+
     ''' <summary>Lets queued window messages and timers run, for about ms milliseconds.</summary>
     Public Sub Pump(Optional ByVal ms As Integer = 200)
         Dim sw = Stopwatch.StartNew()
