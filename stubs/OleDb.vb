@@ -180,6 +180,7 @@ Namespace Global.System.Data.OleDb
     '''   back as Boolean.
     ''' - LONG reads as Integer, DOUBLE as Double, as Jet's Long and Double do.
     ''' - ? parameters bind by position, whatever their names; TOP n becomes LIMIT n;
+    '''   Like on a date column matches the date's CStr text too (Startdate like '%1/2/2024%');
     '''   "Delete * from" loses its *; an ORDER BY inside a UNION branch is dropped (the last one
     '''   orders the whole result); DateDiff(interval, a, b), CDate(x), Date() and Now() are
     '''   SQL functions.
@@ -228,7 +229,7 @@ Namespace Global.System.Data.OleDb
         Function OpenFile(ByVal path As String) As Global.Mono.Data.Sqlite.SqliteConnection
             SyncLock createLock
                 If Not functionsRegistered Then
-                    For Each t In {GetType(JetDateDiff), GetType(JetCDate), GetType(JetDate), GetType(JetNow), GetType(JetYesNoValue), GetType(JetDateValue)}
+                    For Each t In {GetType(JetDateDiff), GetType(JetCDate), GetType(JetDate), GetType(JetNow), GetType(JetYesNoValue), GetType(JetDateValue), GetType(JetLike)}
                         Global.Mono.Data.Sqlite.SqliteFunction.RegisterFunction(t)
                     Next
                     functionsRegistered = True
@@ -571,6 +572,23 @@ Namespace Global.System.Data.OleDb
             If TypeOf args(0) Is String AndAlso CStr(args(0)).Trim() = "" Then Return DBNull.Value
             Dim d = JetSql.AsDate(args(0))
             Return If(d Is Nothing, args(0), CObj(JetSql.DateText(d.Value)))
+        End Function
+    End Class
+    ''' <summary>X LIKE pattern, % and _ as wildcards, without regard to case; a stored date
+    ''' matches when its text as CStr writes it does, as in Jet.</summary>
+    <Global.Mono.Data.Sqlite.SqliteFunction(Name:="like", Arguments:=2, FuncType:=Global.Mono.Data.Sqlite.FunctionType.Scalar)>
+    Friend Class JetLike
+        Inherits Global.Mono.Data.Sqlite.SqliteFunction
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            If args(0) Is Nothing OrElse TypeOf args(0) Is DBNull OrElse args(1) Is Nothing OrElse TypeOf args(1) Is DBNull Then Return DBNull.Value
+            Dim pattern = "^" & Text.RegularExpressions.Regex.Escape(Convert.ToString(args(0), Globalization.CultureInfo.InvariantCulture)).Replace("%", ".*").Replace("_", ".") & "$"
+            Dim value = Convert.ToString(args(1), Globalization.CultureInfo.InvariantCulture)
+            Dim opt = Text.RegularExpressions.RegexOptions.IgnoreCase Or Text.RegularExpressions.RegexOptions.Singleline
+            If Text.RegularExpressions.Regex.IsMatch(value, pattern, opt) Then Return 1
+            Dim d As DateTime
+            If DateTime.TryParseExact(value, JetSql.IsoFormat, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, d) AndAlso
+                Text.RegularExpressions.Regex.IsMatch(CStr(d), pattern, opt) Then Return 1
+            Return 0
         End Function
     End Class
 End Namespace
