@@ -46,8 +46,8 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbParameter
-        Public ParameterName As String
-        Public Value As Object
+        Friend ParameterName As String
+        Friend Value As Object
     End Class
 
     Public Class OleDbParameterCollection
@@ -62,12 +62,9 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbCommand
-        Public CommandText As String
-        Public Connection As OleDbConnection
+        Friend CommandText As String
+        Friend Connection As OleDbConnection
         Public ReadOnly Parameters As New OleDbParameterCollection
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
             CommandText = cmdText
@@ -284,34 +281,35 @@ Namespace Global.System.Data.OleDb
             End SyncLock
         End Function
 
-        ''' <summary>Runs an INSERT or UPDATE, then brings the table's Yes/No and date columns to
-        ''' their stored forms, all inside one savepoint.</summary>
+        ''' <summary>Runs an INSERT or UPDATE, brings the table's Yes/No and date columns to their
+        ''' stored forms, and undoes it all, as Jet refuses it, when a value is left that its
+        ''' column cannot hold (text that is no date, no Yes/No or no number).</summary>
         Private Function WriteAndNormalise(ByVal con As OleDbConnection, ByVal cmd As Global.Mono.Data.Sqlite.SqliteCommand, ByVal table As String) As Integer
-            Dim yesno As New List(Of String), dates As New List(Of String)
+            Dim sets As New List(Of String), wheres As New List(Of String), bad As New List(Of String)
             For Each col In Columns(con, table)
                 Dim parts = col.Split(" "c)
-                If parts(1) = "YESNO" Then yesno.Add(parts(0))
-                If parts(1) = "DATETIME" Then dates.Add(parts(0))
+                Dim c = "[" & parts(0) & "]"
+                Select Case parts(1)
+                    Case "YESNO"
+                        sets.Add(c & "=JetYesNoValue(" & c & ")")
+                        wheres.Add("(" & c & " IS NOT NULL AND (typeof(" & c & ")<>'integer' OR " & c & " NOT IN (0,1)))")
+                        bad.Add("(" & c & " IS NOT NULL AND typeof(" & c & ")<>'integer')")
+                    Case "DATETIME"
+                        sets.Add(c & "=JetDateValue(" & c & ")")
+                        wheres.Add("(" & c & " IS NOT NULL AND (typeof(" & c & ")<>'text' OR " & c & " NOT GLOB " & IsoGlob & "))")
+                        bad.Add("(" & c & " IS NOT NULL AND NOT (typeof(" & c & ")='text' AND " & c & " GLOB " & IsoGlob & "))")
+                    Case "LONG", "DOUBLE"
+                        bad.Add("typeof(" & c & ")='text'")
+                End Select
             Next
-            If yesno.Count = 0 AndAlso dates.Count = 0 Then Return cmd.ExecuteNonQuery()
+            If bad.Count = 0 Then Return cmd.ExecuteNonQuery()
             Run(con, "SAVEPOINT jetwrite")
             Try
                 Dim n = cmd.ExecuteNonQuery()
-                Dim sets As New List(Of String), wheres As New List(Of String)
-                For Each c In yesno
-                    sets.Add(String.Format("[{0}]=JetYesNoValue([{0}])", c))
-                    wheres.Add(String.Format("([{0}] IS NOT NULL AND (typeof([{0}])<>'integer' OR [{0}] NOT IN (0,1)))", c))
-                Next
-                For Each c In dates
-                    sets.Add(String.Format("[{0}]=JetDateValue([{0}])", c))
-                    wheres.Add(String.Format("([{0}] IS NOT NULL AND (typeof([{0}])<>'text' OR [{0}] NOT GLOB {1}))", c, IsoGlob))
-                Next
-                Run(con, String.Format("UPDATE [{0}] SET {1} WHERE {2}", table, String.Join(",", sets), String.Join(" OR ", wheres)))
-                For Each c In dates
-                    If CLng(Run(con, String.Format("SELECT count(*) FROM [{0}] WHERE [{1}] IS NOT NULL AND NOT ([{1}] GLOB {2})", table, c, IsoGlob))) > 0 Then
-                        Throw New InvalidOperationException("Data type mismatch in criteria expression.")
-                    End If
-                Next
+                If sets.Count > 0 Then Run(con, "UPDATE [" & table & "] SET " & String.Join(",", sets) & " WHERE " & String.Join(" OR ", wheres))
+                If CLng(Run(con, "SELECT count(*) FROM [" & table & "] WHERE " & String.Join(" OR ", bad))) > 0 Then
+                    Throw New InvalidOperationException("Data type mismatch in criteria expression.")
+                End If
                 Run(con, "RELEASE jetwrite")
                 Return n
             Catch
@@ -475,10 +473,8 @@ Namespace Global.System.Data.OleDb
             Select Case kind
                 Case "YESNO"
                     Return YesNo(v)
-                Case "LONG"
-                    Return CInt(v)
                 Case "DOUBLE"
-                    Return CDbl(v)
+                    If TypeOf v Is Long OrElse TypeOf v Is Double Then Return CDbl(v)
             End Select
             If kind.StartsWith("TEXT") AndAlso Not TypeOf v Is String Then Return Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)
             If TypeOf v Is Long AndAlso CLng(v) >= Integer.MinValue AndAlso CLng(v) <= Integer.MaxValue Then Return CInt(v)
