@@ -196,6 +196,7 @@ Module MainModule
         ' connection.
         If con.State = ConnectionState.Open Then
             con.Close()
+            con1.Close()
         End If
 
         AppPath = Application.StartupPath

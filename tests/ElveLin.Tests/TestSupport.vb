@@ -33,28 +33,22 @@ Public Module TestSupport
     End Function
 
     ''' <summary>
-    ''' Starts a test on a fresh database: closes MainModule's two connections, deletes
-    ''' data/ODINData.mdb (and its WAL files) in the test's output folder, and connects as
-    ''' MainModule.Connect does, which creates the file again from data/ODINData.sql (the build
-    ''' copies it there). Connect itself is not called: under dotnet test Application.StartupPath
-    ''' is the SDK's TestHostNetFramework folder, which every test run on the machine shares, so
-    ''' AppPath is set to the test's own folder instead. A test that calls Connect (as frmMain_Load
-    ''' does) therefore leaves this database.
+    ''' Starts a test on a fresh database where the program itself looks for it: under dotnet test
+    ''' Application.StartupPath, from which MainModule.Connect (and so frmMain_Load) finds
+    ''' data\ODINData.mdb, is the SDK's TestHostNetFramework folder. The schema that the build
+    ''' copied beside the tests goes there, the old database file is deleted, and Connect creates
+    ''' it anew.
     ''' </summary>
     Public Sub FreshDatabase()
         ElveLin.MainModule.con.Close()
         ElveLin.MainModule.con1.Close()
-        Dim folder = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
+        Dim data = IO.Path.Combine(Application.StartupPath, "data")
+        IO.Directory.CreateDirectory(data)
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "ODINData.sql"), IO.Path.Combine(data, "ODINData.sql"), True)
         For Each f In {"ODINData.mdb", "ODINData.mdb-wal", "ODINData.mdb-shm"}
-            IO.File.Delete(IO.Path.Combine(folder, "data", f))
+            IO.File.Delete(IO.Path.Combine(data, f))
         Next
-        ElveLin.MainModule.AppPath = folder
-        ElveLin.MainModule.Path = folder & "\data\ODINData.mdb"
-        ElveLin.MainModule.constr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ElveLin.MainModule.Path
-        ElveLin.MainModule.con.ConnectionString = ElveLin.MainModule.constr
-        ElveLin.MainModule.con.Open()
-        ElveLin.MainModule.con1.ConnectionString = ElveLin.MainModule.constr
-        ElveLin.MainModule.con1.Open()
+        ElveLin.MainModule.Connect()
     End Sub
 
     ''' <summary>
