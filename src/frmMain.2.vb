@@ -103,12 +103,12 @@ Partial Public Class frmMain
             flag = True
             ' A missing registry value leaves the box empty, which the check below turns into the
             ' default of 10 seconds.
-            txtdelay.Text = Application.CommonAppDataRegistry.GetValue("Delay")
+            txtdelay.Text = Application.CommonAppDataRegistry.GetValue("Delay", "")
             If txtdelay.Text = "" Then
                 txtdelay.Text = 10
             End If
 
-            txtwebdelay.Text = Application.CommonAppDataRegistry.GetValue("WebDelay")
+            txtwebdelay.Text = Application.CommonAppDataRegistry.GetValue("WebDelay", "")
             If txtwebdelay.Text = "" Then
                 txtwebdelay.Text = 30
             End If
