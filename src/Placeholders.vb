@@ -1,12 +1,3 @@
-Public Class Dialog1
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class Dialog2
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmAboutUs1
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmTemplate
     Inherits System.Windows.Forms.Form
 End Class
