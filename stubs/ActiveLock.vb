@@ -97,13 +97,11 @@ Namespace Global.Axactivelock1884
             Dim first, last As Long
             If parts.Length = 3 AndAlso Integer.TryParse(parts(0), counter) AndAlso counter >= 0 _
                AndAlso Long.TryParse(parts(1), first) AndAlso Long.TryParse(parts(2), last) _
-               AndAlso first >= Date.MinValue.Ticks AndAlso first <= last AndAlso last <= Date.MaxValue.Ticks Then
+               AndAlso first >= 0 AndAlso first <= last AndAlso last <= Date.MaxValue.Ticks Then
                 firstRun = New Date(first)
                 lastRun = New Date(last)
             Else
                 counter = Integer.MaxValue
-                firstRun = Date.MinValue
-                lastRun = Date.MaxValue
             End If
         End Sub
 
