@@ -79,6 +79,7 @@ Public Class LicenceTests
     Public Sub KeyIsRefusedAndDialogComesBack()
         KeepingLicenceState(Sub()
                                 Try
+                                    FreshDatabase()
                                     ObjMain = Nothing
                                     Start()
                                     Dia.cmdregister.PerformClick()
@@ -89,13 +90,43 @@ Public Class LicenceTests
                                     Assert.False(isRegisteredUser)
                                     Assert.True(Dia1.IsDisposed)
                                     Assert.True(Dia.Visible)
+                                    ' From the main window's menu it is the main window that comes back.
+                                    AnsweringDialogs(Sub() Dia.cmddemo.PerformClick())
+                                    ObjMain.mnuregister.PerformClick()
+                                    Assert.False(ObjMain.Visible)
+                                    Dia1.txtkey.Text = "ABCD-EFGH-1234-5678"
+                                    AnsweringDialogs(Sub() Dia1.cmdregister.PerformClick())
+                                    Assert.False(isRegisteredUser)
+                                    Assert.True(ObjMain.Visible)
+                                    Assert.False(Dia.Visible)
                                     CloseAll()
                                     Start()
                                     Assert.False(isRegisteredUser)
                                 Finally
                                     CloseAll()
+                                    ObjMain = Nothing
                                 End Try
                             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UnregisterClearsRegistrationAndMainComesBack()
+        FreshDatabase()
+        isRegisteredUser = True
+        Try
+            AnsweringDialogs(Sub()
+                                 ObjMain = New frmMain
+                                 ObjMain.Show()
+                             End Sub)
+            AnsweringDialogs(Sub() ObjMain.mnuunregister.PerformClick(), DialogResult.Yes)
+            Assert.False(ObjMain.Visible)
+            Dia2.cmdok.PerformClick()
+            Assert.False(isRegisteredUser)
+            Assert.True(ObjMain.Visible)
+        Finally
+            CloseAll()
+            ObjMain = Nothing
+        End Try
     End Sub
 
     <Fact>
