@@ -6,6 +6,11 @@ Public Class StartTests
     ''' </summary>
     <Fact>
     Public Sub StartReachesDialogAndDemoOpensMainWindow()
+        LicenceTests.KeepingLicenceState(AddressOf StartOnFreshTrial)
+    End Sub
+
+    Private Sub StartOnFreshTrial()
+        Axactivelock1884.AxActiveLock.SetStoredForTests(0, Now, Now)
         FreshDatabase()
         Dim app As New ElveLin.My.MyApplication
         Dim hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
