@@ -1,0 +1,193 @@
+''' <summary>
+''' The main window's send, alert, auto-reply and post servers, each from its start button, on a
+''' fresh database. The SMS modem's queue folders are the folders that the code names, under the
+''' working folder (MONO_IOMAP=all).
+''' </summary>
+Public Class ServerTests
+    Private Shared ReadOnly Queue As String = IO.Path.Combine(Environment.CurrentDirectory, "C:", "Brasatix", "Sms", "Queue")
+    Private Shared ReadOnly Pending As String = IO.Path.Combine(Queue, "PendingMessages")
+    Private Shared ReadOnly Received As String = IO.Path.Combine(Queue, "receivedMessages")
+    Private Shared ReadOnly Urgent As String = IO.Path.Combine(Queue, "PendingUrgentMessages")
+
+    ''' <summary>The README's preparation of the queue folders: one folder a name, the other spellings linked.</summary>
+    Shared Sub New()
+        For Each folder In {Pending, Received, Urgent}
+            IO.Directory.CreateDirectory(folder)
+        Next
+        For Each link In {"Brasatix C:/brasatix", "Sms C:/Brasatix/SMS"}
+            Process.Start(New ProcessStartInfo("ln", "-sfn " & link) With {.UseShellExecute = False}).WaitForExit()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Empties the queue folders, puts setup's rows in a fresh database and opens the main window;
+    ''' its servers' start buttons are enabled as a running feed leaves them.
+    ''' </summary>
+    Private Shared Function OpenMain(ByVal setup As Action) As frmMain
+        For Each folder In {Pending, Received, Urgent}
+            For Each f In IO.Directory.GetFiles(folder)
+                IO.File.Delete(f)
+            Next
+        Next
+        FreshDatabase()
+        setup()
+        Dim main As New frmMain
+        Assert.Empty(AnsweringDialogs(Sub()
+                                          main.Show()
+                                          Pump()
+                                      End Sub))
+        For Each b In {main.cmdstartsend, main.cmdstartalert, main.cmdstartautoreply, main.cmdstartpost}
+            b.Enabled = True
+        Next
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' Clicks stop, ends the server's threads (asleep once their work is seen) and closes the
+    ''' windows; the workers' own connections close as they are collected, before the next test's
+    ''' fresh database replaces the file.
+    ''' </summary>
+    Private Shared Sub StopAll(ByVal stopButton As Button, ByVal ParamArray threads() As Threading.Thread)
+        stopButton.PerformClick()
+        For Each t In threads.Where(Function(x) x IsNot Nothing AndAlso x.IsAlive)
+            WaitFor(Function() (t.ThreadState And Threading.ThreadState.WaitSleepJoin) <> 0)
+            t.Abort()
+            t.Join(5000)
+        Next
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        For Each slots As Array In {MainModule.C_same_scr, MainModule.C_diff_scr, MainModule.C_var_same_scr, MainModule.C_var_diff_scr}
+            Array.Clear(slots, 0, slots.Length)
+        Next
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
+
+    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean), Optional ByVal ms As Integer = 15000)
+        Dim sw = Stopwatch.StartNew()
+        While Not done() AndAlso sw.ElapsedMilliseconds < ms
+            Pump(100)
+        End While
+    End Sub
+
+    Private Shared Sub AddClient(ByVal name As String, ByVal mobile As String, ByVal type As String, ByVal credit As Integer, ByVal group As String)
+        DbTable("insert into clientmaster values (?,?,?,?,?,?,?," & credit & ",True ) ", name, "City", mobile, "", type, Today.AddDays(-1), Today.AddDays(30))
+        DbTable("insert into groupclient values(?,?,?,True) ", name, mobile, group)
+    End Sub
+
+    ''' <summary>A script ACC with its last trade, quoted by group's scripts.</summary>
+    Private Shared Sub AddScript(ByVal group As String)
+        DbTable("insert into scriptinfo values ('ACC','ACC',120.5,1.5,'15:29',119,121,118,119,1000)")
+        DbTable("insert into groupscript values (?,'ACC',True)", group)
+    End Sub
+
+    ''' <summary>A read beside the running workers takes its turn on MainModule.con as they do.</summary>
+    Private Shared Function Value(ByVal sql As String, ByVal ParamArray values() As Object) As Object
+        SyncLock MainModule.con
+            Return DbTable(sql, values).Rows(0)(0)
+        End SyncLock
+    End Function
+
+    Private Shared Function Credit(ByVal mobile As String) As Integer
+        Return Value("select smscredit from clientmaster where mobileno=?", mobile)
+    End Function
+
+    ''' <summary>
+    ''' Through the queue folder a fixed group in its time window sends its quote to each active
+    ''' member at once: a credit client pays a credit, and a file still waiting for the modem is
+    ''' kept, the new one taking _1.
+    ''' </summary>
+    <Fact>
+    Public Sub FixedGroupQueuesItsQuoteForEachMember()
+        Dim main = OpenMain(Sub()
+                                DbTable("insert into fixedgroup values ('G1',5,'00:00','23:59:59',True,True)")
+                                AddScript("G1")
+                                AddClient("credit", "9000000001", "According To Credit", 5, "G1")
+                                AddClient("dated", "9000000002", "According To Date", 0, "G1")
+                                IO.File.WriteAllText(IO.Path.Combine(Pending, "9000000001.txt"), "waiting")
+                            End Sub)
+        Try
+            main.cmdstartsend.PerformClick()
+            Assert.False(main.cmdstartsend.Enabled)
+            Assert.True(main.cmdstopsend.Enabled)
+            WaitFor(Function() IO.File.Exists(IO.Path.Combine(Pending, "9000000002.txt")) AndAlso Credit("9000000001") = 4)
+            Assert.Equal("waiting", IO.File.ReadAllText(IO.Path.Combine(Pending, "9000000001.txt")))
+            Assert.Contains("LTP:120.5", IO.File.ReadAllText(IO.Path.Combine(Pending, "9000000001_1.txt")))
+            Assert.Contains("LTP:120.5", IO.File.ReadAllText(IO.Path.Combine(Pending, "9000000002.txt")))
+            Assert.Equal(4, Credit("9000000001"))
+            Assert.Equal(3, IO.Directory.GetFiles(Pending).Length)
+        Finally
+            StopAll(main.cmdstopsend, MainModule.thr_g(0))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A variable group sends once a time of its list has passed since its last send, and moves
+    ''' its last send on; a group that has sent since its time waits.
+    ''' </summary>
+    <Fact>
+    Public Sub VariableGroupSendsAtItsTime()
+        Dim due = Now.AddSeconds(-2).ToString("HH:mm:ss")
+        Dim main = OpenMain(Sub()
+                                DbTable("insert into variablegroup values ('V1',?,True,True,?)", due, Now.AddMinutes(-30))
+                                DbTable("insert into variablegroup values ('V2',?,True,True,?)", due, Now)
+                                AddScript("V1")
+                                AddClient("one", "9000000001", "According To Date", 0, "V1")
+                                AddClient("two", "9000000002", "According To Date", 0, "V2")
+                            End Sub)
+        Try
+            main.cmdstartsend.PerformClick()
+            WaitFor(Function() CDate(Value("select lasttime from variablegroup where groupname='V1'")) > Now.AddMinutes(-1))
+            Assert.Contains("LTP:120.5", IO.File.ReadAllText(IO.Path.Combine(Pending, "9000000001.txt")))
+            Assert.Equal(1, IO.Directory.GetFiles(Pending).Length)
+        Finally
+            StopAll(main.cmdstopsend, MainModule.thr_v(0), MainModule.thr_v(1))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' An alert whose script's last trade has crossed its value sends its text and turns to
+    ''' 'Process'; one not crossed stays 'Pending'.
+    ''' </summary>
+    <Fact>
+    Public Sub AlertFiresWhenLastTradeCrossesItsValue()
+        Dim main = OpenMain(Sub()
+                                AddScript("G1")
+                                For Each a In {"A100", "A200"}
+                                    DbTable("insert into alertmaster values (?,'ACC','LTP','GreaterEqual',?,'Mobile','9000000001','<Script> crossed <Value> at <LastTrade>','Pending')", a, CInt(a.Substring(1)))
+                                Next
+                            End Sub)
+        Try
+            main.cmdstartalert.PerformClick()
+            Assert.True(main.cmdstopalert.Enabled)
+            WaitFor(Function() Value("select alertstatus from alertmaster where alertname='A100'") = "Process")
+            Assert.Equal("Process", Value("select alertstatus from alertmaster where alertname='A100'"))
+            Assert.Equal("Pending", Value("select alertstatus from alertmaster where alertname='A200'"))
+            Assert.StartsWith("ACC crossed 100 at 120.5", IO.File.ReadAllText(IO.Path.Combine(Pending, "9000000001.txt")))
+        Finally
+            StopAll(main.cmdstopalert, MainModule.thr_alert)
+        End Try
+    End Sub
+
+    ''' <summary>A received SMS naming a group gets the group's quote as its reply and is removed.</summary>
+    <Fact>
+    Public Sub ReceivedSmsGetsItsReplyAndIsRemoved()
+        Dim main = OpenMain(Sub()
+                                DbTable("insert into fixedgroup values ('G1',5,'00:00','23:59:59',True,True)")
+                                AddScript("G1")
+                                AddClient("asker", "9000000001", "According To Credit", 5, "G1")
+                                IO.File.WriteAllText(IO.Path.Combine(Received, "9000000001.txt"), "g1" & vbNewLine)
+                            End Sub)
+        Try
+            main.cmdstartautoreply.PerformClick()
+            Assert.True(main.cmdstopautoreply.Enabled)
+            WaitFor(Function() Not IO.File.Exists(IO.Path.Combine(Received, "9000000001.txt")))
+            Assert.Empty(IO.Directory.GetFiles(Received))
+            Assert.Contains("LTP:120.5", IO.File.ReadAllText(IO.Path.Combine(Urgent, "9000000001.txt")))
+            Assert.Equal(4, Credit("9000000001"))
+        Finally
+            StopAll(main.cmdstopautoreply, MainModule.thr_auto)
+        End Try
+    End Sub
+End Class
