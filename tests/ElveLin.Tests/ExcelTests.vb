@@ -108,6 +108,25 @@ Public Class ExcelTests
     End Sub
 
     <Fact>
+    Public Sub ClientReimportUpdatesTheMobilesClientAndWelcomesItOnActivation()
+        DbTable("insert into clientmaster values ('Bina','Pune','9800000002','AC2','According To Credit',Null,Null,50,False)")
+        DbTable("update notificationsetting set welcomemessage='Welcome, <credit> SMS'")
+        Filepath = dir & "/"
+        ThruInternet = False
+        Dim path = WriteSheet("clients.xls", "Sheet1",
+            New Object() {"Client Name", "City", "Mobile No", "Account ID", "Client Type", "Start Date", "End Date", "SMS Credit", "Active"},
+            New Object() {"Bina", "Goa", 9800000002.0, "AC9", "According To Credit", Nothing, Nothing, 40, True})
+        Dim f As New frmClient
+        f.Show()
+        Assert.Empty(ChoosingFile(path, AddressOf f.cmdimport.PerformClick))
+        f.Close()
+        Dim t = DbTable("select * from clientmaster")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal("Bina|Goa|9800000002|AC9|According To Credit|||39|True", Row(t, 0))
+        Assert.StartsWith("Welcome, 40 SMS", IO.File.ReadAllText(Filepath & "9800000002.txt"))
+    End Sub
+
+    <Fact>
     Public Sub ScriptsImported()
         DbTable("insert into scriptmaster values ('GOLD','G','Stock',False)")
         Dim path = WriteSheet("scripts.xls", "Sheet1",
@@ -140,6 +159,17 @@ Public Class ExcelTests
         Assert.Equal(2, t.Rows.Count)
         Assert.Equal("GOLD|" & #2/5/2026# & "|" & #4/3/2026# & "||||", Row(t, 0))
         Assert.Equal("SILVER|" & #3/5/2026# & "|||||", Row(t, 1))
+    End Sub
+
+    <Fact>
+    Public Sub ExpiryDatesNeedTheNewMcxMarginSheet()
+        Dim path = WriteSheet("margin.xls", "Sheet1", New Object() {"Item", "Expiry"}, New Object() {"GOLD", #2/5/2026#})
+        Dim f As New frmDateSetting
+        f.Show()
+        Dim seen = ChoosingFile(path, AddressOf f.cmdimport.PerformClick)
+        f.Close()
+        Assert.Contains("Invalid index.", Assert.Single(seen))
+        Assert.Equal(0, DbTable("select * from datesetting").Rows.Count)
     End Sub
 
     <Fact>
