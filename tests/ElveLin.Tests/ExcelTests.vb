@@ -37,47 +37,6 @@ Public Class ExcelTests
         Return path
     End Function
 
-    ''' <summary>
-    ''' Runs action; a timer types path into the file dialog that it opens and clicks Open or Save,
-    ''' as a user would, and answers any other box with OK. Returns those boxes' texts.
-    ''' </summary>
-    Private Function ChoosingFile(ByVal path As String, ByVal action As Action) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If Not f.Modal Then Continue For
-                                   Dim all = Controls(f)
-                                   Dim name = all.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
-                                   If name IsNot Nothing Then
-                                       name.Text = path
-                                       all.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
-                                   Else
-                                       Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                       seen.Add(If(message Is Nothing, f.Text, CStr(message.GetValue(f))))
-                                       f.DialogResult = DialogResult.OK
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-        Return seen
-    End Function
-
-    Private Shared Function Controls(ByVal c As Control) As List(Of Control)
-        Dim all As New List(Of Control)
-        For Each child As Control In c.Controls
-            all.Add(child)
-            all.AddRange(Controls(child))
-        Next
-        Return all
-    End Function
-
     Private Shared Function Row(ByVal t As DataTable, ByVal i As Integer) As String
         Return String.Join("|", t.Rows(i).ItemArray.Select(Function(v) CStr(If(TypeOf v Is DBNull, "", v))))
     End Function
@@ -90,7 +49,7 @@ Public Class ExcelTests
             New Object() {"Anil", "Mumbai", "9800000001", "AC1", "According To Date", #1/1/2010#, #12/31/2030#, 0, False})
         Dim f As New frmClient
         f.Show()
-        Assert.Empty(ChoosingFile(path, AddressOf f.cmdimport.PerformClick))
+        Assert.Empty(AnsweringDialogs(AddressOf f.cmdimport.PerformClick, file:=path))
         Dim t = DbTable("select * from clientmaster order by clientname")
         Assert.Equal(2, t.Rows.Count)
         Assert.Equal("Anil|Mumbai|9800000001|AC1|According To Date|" & #1/1/2010# & "|" & #12/31/2030# & "|0|False", Row(t, 0))
@@ -99,12 +58,15 @@ Public Class ExcelTests
         ' The export starts from DummyClient.xls beside the program.
         IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DummyClient.xls"), IO.Path.Combine(AppPath, "DummyClient.xls"), True)
         Dim out = IO.Path.Combine(dir, "export")
-        Assert.Empty(ChoosingFile(out, AddressOf f.cmdexport.PerformClick))
+        Assert.Empty(AnsweringDialogs(AddressOf f.cmdexport.PerformClick, file:=out))
         f.Close()
-        Dim sh = New NPOI.HSSF.UserModel.HSSFWorkbook(IO.File.OpenRead(out & ".xls")).GetSheet("Sheet1")
-        Assert.Equal("Client Name", sh.GetRow(0).GetCell(0).StringCellValue)
-        Assert.Equal("Anil|Mumbai|9800000001|AC1|According To Date|" & #1/1/2010# & "|" & #12/31/2030# & "|0|FALSE", String.Join("|", sh.GetRow(1).Cells.Select(Function(c) If(c.CellType = NPOI.SS.UserModel.CellType.Numeric AndAlso NPOI.SS.UserModel.DateUtil.IsCellDateFormatted(c), CStr(c.DateCellValue), c.ToString()))))
-        Assert.Equal("Bina|Pune|9800000002|AC2|According To Credit|50|TRUE", String.Join("|", sh.GetRow(2).Cells.Select(Function(c) c.ToString())))
+        Using s = IO.File.OpenRead(out & ".xls")
+            Dim sh = New NPOI.HSSF.UserModel.HSSFWorkbook(s).GetSheet("Sheet1")
+            Dim cells = Function(r As Integer) String.Join("|", sh.GetRow(r).Cells.Select(Function(c) c.ToString()))
+            Assert.Equal("Client Name|City|Mobile No|Account ID|Client Type|Start Date|End Date|SMS Credit|Active", cells(0))
+            Assert.Equal("Anil|Mumbai|9800000001|AC1|According To Date|1/1/10|12/31/30|0|FALSE", cells(1))
+            Assert.Equal("Bina|Pune|9800000002|AC2|According To Credit|50|TRUE", cells(2))
+        End Using
     End Sub
 
     <Fact>
@@ -118,7 +80,7 @@ Public Class ExcelTests
             New Object() {"Bina", "Goa", 9800000002.0, "AC9", "According To Credit", Nothing, Nothing, 40, True})
         Dim f As New frmClient
         f.Show()
-        Assert.Empty(ChoosingFile(path, AddressOf f.cmdimport.PerformClick))
+        Assert.Empty(AnsweringDialogs(AddressOf f.cmdimport.PerformClick, file:=path))
         f.Close()
         Dim t = DbTable("select * from clientmaster")
         Assert.Equal(1, t.Rows.Count)
@@ -135,7 +97,7 @@ Public Class ExcelTests
             New Object() {"RELIANCE", "RELI", "Stock", False})
         Dim f As New frmScript
         f.Show()
-        Assert.Empty(ChoosingFile(path, AddressOf f.cmdimport.PerformClick))
+        Assert.Empty(AnsweringDialogs(AddressOf f.cmdimport.PerformClick, file:=path))
         f.Close()
         Dim t = DbTable("select * from scriptmaster order by scriptname")
         Assert.Equal(2, t.Rows.Count)
@@ -153,7 +115,7 @@ Public Class ExcelTests
             New Object() {"SILVER", #3/5/2026#})
         Dim f As New frmDateSetting
         f.Show()
-        Assert.Empty(ChoosingFile(path, AddressOf f.cmdimport.PerformClick))
+        Assert.Empty(AnsweringDialogs(AddressOf f.cmdimport.PerformClick, file:=path))
         f.Close()
         Dim t = DbTable("select * from datesetting order by itemname")
         Assert.Equal(2, t.Rows.Count)
@@ -166,7 +128,7 @@ Public Class ExcelTests
         Dim path = WriteSheet("margin.xls", "Sheet1", New Object() {"Item", "Expiry"}, New Object() {"GOLD", #2/5/2026#})
         Dim f As New frmDateSetting
         f.Show()
-        Dim seen = ChoosingFile(path, AddressOf f.cmdimport.PerformClick)
+        Dim seen = AnsweringDialogs(AddressOf f.cmdimport.PerformClick, file:=path)
         f.Close()
         Assert.Contains("Invalid index.", Assert.Single(seen))
         Assert.Equal(0, DbTable("select * from datesetting").Rows.Count)
@@ -182,10 +144,10 @@ Public Class ExcelTests
             New Object() {"Bina", "9800000002", 20})
         Dim f As New frmExcelToSMS
         f.Show()
-        Assert.Empty(ChoosingFile(path, AddressOf f.cmdpath.PerformClick))
+        Assert.Empty(AnsweringDialogs(AddressOf f.cmdpath.PerformClick, file:=path))
         f.cmbto.Text = "B"
         f.txtmessage.Text = "Dear <a>, <C> due"
-        Assert.Equal({"Messages are Generated."}, ChoosingFile(path, AddressOf f.cmdsend.PerformClick))
+        Assert.Equal({"Messages are Generated."}, AnsweringDialogs(AddressOf f.cmdsend.PerformClick))
         f.Close()
         Assert.Equal(2, IO.Directory.GetFiles(dir, "*.txt").Length)
         Assert.StartsWith("Dear Anil, 1500.5 due", IO.File.ReadAllText(Filepath & "9800000001.txt"))

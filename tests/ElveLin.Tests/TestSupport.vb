@@ -9,13 +9,19 @@ Public Module TestSupport
     ''' <summary>
     ''' Runs action; every 100 ms a timer on this thread closes any open modal form (a MsgBox, a
     ''' ShowDialog) with the given result and records its text. Returns the texts seen, in order.
+    ''' Given a file, it types that path into an open or save file dialog and clicks Open or Save.
     ''' </summary>
-    Public Function AnsweringDialogs(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+    Public Function AnsweringDialogs(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal file As String = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal Then
+                                   Dim all = If(file Is Nothing OrElse Not f.Modal, New List(Of Control), ControlsOf(f))
+                                   Dim name = all.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+                                   If name IsNot Nothing Then
+                                       name.Text = file
+                                       all.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                                   ElseIf f.Modal Then
                                        Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                        seen.Add(If(message Is Nothing, f.Text, CStr(message.GetValue(f))))
                                        f.DialogResult = answer
@@ -30,6 +36,15 @@ Public Module TestSupport
             t.Dispose()
         End Try
         Return seen
+    End Function
+
+    Private Function ControlsOf(ByVal c As Control) As List(Of Control)
+        Dim all As New List(Of Control)
+        For Each child As Control In c.Controls
+            all.Add(child)
+            all.AddRange(ControlsOf(child))
+        Next
+        Return all
     End Function
 
     ''' <summary>
