@@ -13,12 +13,6 @@ End Class
 Public Class frmClientScript
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmSettings
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmSelectOdin
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmItem
     Inherits System.Windows.Forms.Form
 End Class
@@ -26,8 +20,5 @@ Public Class frmFormulaItem
     Inherits System.Windows.Forms.Form
 End Class
 Public Class frmClientAutoReply
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmHttpSettings
     Inherits System.Windows.Forms.Form
 End Class
