@@ -32,6 +32,42 @@ Public Module TestSupport
         Return seen
     End Function
 
+    ''' <summary>
+    ''' Starts a test on a fresh database where the program itself looks for it: under dotnet test
+    ''' Application.StartupPath, from which MainModule.Connect (and so frmMain_Load) finds
+    ''' data\ODINData.mdb, is the SDK's TestHostNetFramework folder. The schema that the build
+    ''' copied beside the tests goes there, the old database file is deleted, and Connect creates
+    ''' it anew.
+    ''' </summary>
+    Public Sub FreshDatabase()
+        ElveLin.MainModule.con.Close()
+        ElveLin.MainModule.con1.Close()
+        Dim data = IO.Path.Combine(Application.StartupPath, "data")
+        IO.Directory.CreateDirectory(data)
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "ODINData.sql"), IO.Path.Combine(data, "ODINData.sql"), True)
+        For Each f In {"ODINData.mdb", "ODINData.mdb-wal", "ODINData.mdb-shm"}
+            IO.File.Delete(IO.Path.Combine(data, f))
+        Next
+        ElveLin.MainModule.Connect()
+    End Sub
+
+    ''' <summary>
+    ''' Runs sql on MainModule.con through the program's database stand-in, the ? marks taking
+    ''' values in order, and returns the rows (none for a write). The stand-in's OleDb types share
+    ''' their names with System.Data's, which makes them ambiguous here, so they are reached by
+    ''' late binding.
+    ''' </summary>
+    Public Function DbTable(ByVal sql As String, ParamArray values() As Object) As DataTable
+        Dim adapterType = GetType(ElveLin.MainModule).Assembly.GetType("System.Data.OleDb.OleDbDataAdapter")
+        Dim da As Object = Activator.CreateInstance(adapterType, sql, ElveLin.MainModule.con)
+        For Each v In values
+            da.SelectCommand.Parameters.AddWithValue("?", v)
+        Next
+        Dim dt As New DataTable
+        da.Fill(dt)
+        Return dt
+    End Function
+
     ''' <summary>Lets queued window messages and timers run, for about ms milliseconds.</summary>
     Public Sub Pump(Optional ByVal ms As Integer = 200)
         Dim sw = Stopwatch.StartNew()
