@@ -412,14 +412,14 @@ Public Class frmAlertManagement
         End If
         If rdocontacts.Checked Then
             sendto = "Contacts"
-            ' The search list is built without quotes, e.g. North,South.
+            ' The search list is quoted as cmdsave stores it, e.g. 'North','South'.
             str = ""
             If chkcontact.CheckedItems.Count >= 1 Then
                 For Each o In chkcontact.CheckedIndices
                     If str = "" Then
-                        str = chkcontact.Items(o)
+                        str = "'" & chkcontact.Items(o) & "'"
                     Else
-                        str += "," & chkcontact.Items(o)
+                        str += ",'" & chkcontact.Items(o) & "'"
                     End If
                 Next
             End If
@@ -430,9 +430,9 @@ Public Class frmAlertManagement
             If chkgroup.CheckedItems.Count >= 1 Then
                 For Each o In chkgroup.CheckedIndices
                     If str = "" Then
-                        str = chkgroup.Items(o)
+                        str = "'" & chkgroup.Items(o) & "'"
                     Else
-                        str += "," & chkgroup.Items(o)
+                        str += ",'" & chkgroup.Items(o) & "'"
                     End If
                 Next
             End If

@@ -21,6 +21,7 @@ Public Class frmClient2Group
     End Sub
     Public Sub ClearText()
         cmbclient.Text = ""
+        cmbclient.SelectedIndex = -1
         cmbmobile.Text = ""
         lstto.Items.Clear()
     End Sub
@@ -210,7 +211,7 @@ Public Class frmClient2Group
     ''' write changes nothing when the name already matches, so the two handlers do not keep
     ''' triggering each other.
     ''' </summary>
-    Private Sub cmbclient_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbclient.TextChanged
+    Private Sub cmbclient_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbclient.TextChanged, cmbclient.SelectedIndexChanged
         If Not cmbclient.Text = "" Then
             com = New OleDb.OleDbCommand("select * from clientmaster where clientname=? ", con)
             com.Parameters.AddWithValue("@clientname", cmbclient.Text)

@@ -103,7 +103,7 @@ Public Class frmClientSearch
         Me.txtstart.Text = Me.dtpstart.Text
     End Sub
 
-    Private Sub dtpend_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpend.ValueChanged
+    Private Sub dtpend_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpend.CloseUp
         Me.txtend.Text = Me.dtpend.Text
     End Sub
 
@@ -167,20 +167,8 @@ Public Class frmClientSearch
             str2 = query
             str2 = str2.Substring(str2.IndexOf("where"))
             str2 = str2.Replace("order by ClientMaster.clientname", "")
-
-            If Me.cmbgroup.Text <> "" Then
-                str2 = query
-                str2 = str2.Substring(str2.IndexOf("where"))
-                str2 = str2.Replace("order by ClientMaster.clientname", "")
-                str2 = str2.Replace("and GroupClient.GroupName = '" + Me.cmbgroup.Text.Replace("'", "''") + "'", "")
-                str2 = str2.Replace("and GroupClient.ClientName = ClientMaster.ClientName", "")
-            Else
-                str2 = query
-                str2 = str2.Substring(str2.IndexOf("where"))
-                str2 = str2.Replace("order by ClientMaster.clientname", "")
-                str2 = str2.Replace("and GroupClient.ClientName = ClientMaster.ClientName", "")
-            End If
-            str = "Delete * from Clientmaster " + str2
+            ' The search's own join and filters pick the clients to delete, so only the clients found go.
+            str = "Delete * from Clientmaster where ClientName in (select ClientMaster.ClientName from clientmaster,GroupClient " + str2 + ")"
             com = New OleDbCommand(str, con)
             com.ExecuteNonQuery()
             MsgBox("Records Deleted", , "Delete Finish")

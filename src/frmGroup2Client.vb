@@ -31,6 +31,7 @@ Public Class frmGroup2Client
     ''' </summary>
     Sub ClearText()
         cmbgroup.Text = ""
+        cmbgroup.SelectedIndex = -1
         lstto.Items.Clear()
     End Sub
     ''' <summary>
@@ -172,7 +173,7 @@ Public Class frmGroup2Client
     ''' Any non-empty group text reloads lstto from the database, so picking a group, including from
     ''' the grid, replaces any unsaved list.
     ''' </summary>
-    Private Sub cmbgroup_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbgroup.TextChanged
+    Private Sub cmbgroup_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbgroup.TextChanged, cmbgroup.SelectedIndexChanged
         If Not cmbgroup.Text = "" Then
             lstto.Items.Clear()
             com1 = New OleDbCommand("select * from groupclient where groupname=? order by clientname ", con)

@@ -33,6 +33,7 @@ Public Class frmGroupScript
     Public Sub ClearText()
         ' Setting empty text does not reload lstto in TextChanged, so lstto is cleared here.
         cmbgroup.Text = ""
+        cmbgroup.SelectedIndex = -1
         lstto.Items.Clear()
     End Sub
     Public Sub FillClient()
@@ -248,7 +249,7 @@ Public Class frmGroupScript
     ''' Any change of group reloads lstto from the database, so unsaved edits to the list are
     ''' dropped.
     ''' </summary>
-    Private Sub cmbgroup_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbgroup.TextChanged
+    Private Sub cmbgroup_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbgroup.TextChanged, cmbgroup.SelectedIndexChanged
         If cmbgroup.Text <> "" Then
             lstto.Items.Clear()
             com1 = New System.Data.OleDb.OleDbCommand("select * from groupscript where groupname=? ", con)

@@ -27,6 +27,7 @@ Public Class frmMissedClient2Group
     End Sub
     Public Sub ClearText()
         cmbclient.Text = ""
+        cmbclient.SelectedIndex = -1
         cmbmobile.Text = ""
         lstto.Items.Clear()
     End Sub
@@ -193,7 +194,7 @@ Public Class frmMissedClient2Group
         pos = dggroup.CurrentRowIndex
         cmbclient.Text = CStr(dggroup(pos, 0))
     End Sub
-    Private Sub cmbclient_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbclient.TextChanged
+    Private Sub cmbclient_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbclient.TextChanged, cmbclient.SelectedIndexChanged
         If cmbclient.Text <> "" Then
             Com = New OleDbCommand("select * from clientmaster where clientname=? ", con)
             Com.Parameters.AddWithValue("?", cmbclient.Text)

@@ -32,6 +32,7 @@ Public Class frmMissedGroup2Client
     Public Sub ClearText()
 
         cmbgroup.Text = ""
+        cmbgroup.SelectedIndex = -1
         lstto.Items.Clear()
 
     End Sub
@@ -168,7 +169,7 @@ Public Class frmMissedGroup2Client
         End Try
     End Sub
 
-    Private Sub cmbgroup_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbgroup.TextChanged
+    Private Sub cmbgroup_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbgroup.TextChanged, cmbgroup.SelectedIndexChanged
         ' Empty text, as set by ClearText, skips the reload.
         If cmbgroup.Text <> "" Then
             lstto.Items.Clear()
