@@ -518,6 +518,20 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    Private Sub cmdstartextract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstartextract.Click
+        ' The worker parses StrData, which Timer2 (ReadData) fills from the checked watch lists.
+        gflag1 = False
+        gDelay = txtdelay.Text * 1000
+        txtdelay.Enabled = False
+        C_Extract = New ScriptUpdate
+        thr_e = New System.Threading.Thread(AddressOf C_Extract.extract_rate)
+        thr_e.Start()
+        Timer2.Enabled = True
+        cmdstartextract.Enabled = False
+        cmdstopextract.Enabled = True
+        Check()
+    End Sub
+
     Private Sub cmdsmssetting_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Setting = New frmSMSSettings
         Setting.Show()

@@ -240,14 +240,14 @@ Partial Public Class frmMain
                     If MainModule.gCounter = 6 Then
                         If MainModule.ThruInternet = True Then
                             CheckInternetExpire(MainModule.OdinStopNo)
+                            Dim stopno As String
                             If MainModule.MobileFormat = "International" Then
-                                ' "91" is prepended only when MobileFormat is "International", and
-                                ' the result is stored back into OdinStopNo.
-                                MainModule.OdinStopNo = "91" + MainModule.OdinStopNo
+                                ' "91" is prepended only when MobileFormat is "International".
+                                stopno = "91" + MainModule.OdinStopNo
                             Else
-                                MainModule.OdinStopNo = MainModule.OdinStopNo
+                                stopno = MainModule.OdinStopNo
                             End If
-                            MakeWebRequest(MainModule.OdinStopNo, "Data Update Stopped thru Odin.")
+                            MakeWebRequest(stopno, "Data Update Stopped thru Odin.")
                             ' Only the web-gateway path increments gSMSCounter here; the modem
                             ' path through GenerateSMS does not touch it in this method.
                             MainModule.gSMSCounter = MainModule.gSMSCounter + 1
@@ -506,6 +506,18 @@ Partial Public Class frmMain
             MainModule.Web_Extract = Nothing
         End If
 
+    End Sub
+
+    Private Sub cmdstartweb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstartweb.Click
+        MainModule.gflag4 = False
+        MainModule.gWebDelay = Me.txtwebdelay.Text
+        Me.txtwebdelay.Enabled = False
+        MainModule.Web_Extract = New WebScriptUpdate
+        MainModule.thr_w = New System.Threading.Thread(AddressOf MainModule.Web_Extract.extract_webrate)
+        MainModule.thr_w.Start()
+        Me.cmdstartweb.Enabled = False
+        Me.cmdstopweb.Enabled = True
+        Check()
     End Sub
 
     Private Sub txtwebdelay_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtwebdelay.TextChanged

@@ -81,6 +81,18 @@ Partial Public Class frmMain
             C_Formula = Nothing
         End If
     End Sub
+
+    Private Sub cmdstartformula_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstartformula.Click
+        gflag5 = False
+        gFDelay = txtfdelay.Text
+        txtfdelay.Enabled = False
+        C_Formula = New FormulaUpdate
+        thr_f = New System.Threading.Thread(AddressOf C_Formula.Evaluate_Formula)
+        thr_f.Start()
+        cmdstartformula.Enabled = False
+        cmdstopformula.Enabled = True
+        Check()
+    End Sub
     ''''Ends here*********************
 
 
@@ -190,9 +202,7 @@ Partial Public Class frmMain
             gauto = True
             gpost = True
             glive = True
-            ' Timer2 is stopped in both branches of this handler.
-            Timer2.Stop()
-            txtdelay.Enabled = True
+            txtedelay.Enabled = True
             cmdstartexcel.Enabled = True
             cmdstopexcel.Enabled = False
             cmdstartsend.Enabled = False
@@ -208,12 +218,23 @@ Partial Public Class frmMain
             ' gflag6 is the Excel service's own flag. The last-source branch raises it together
             ' with all the others.
             gflag6 = True
-            Timer2.Enabled = False
-            txtdelay.Enabled = True
+            txtedelay.Enabled = True
             cmdstartexcel.Enabled = True
             cmdstopexcel.Enabled = False
             C_Excel = Nothing
         End If
+    End Sub
+
+    Private Sub cmdstartexcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstartexcel.Click
+        gflag6 = False
+        gEDelay = txtedelay.Text
+        txtedelay.Enabled = False
+        C_Excel = New ExcelUpdate
+        thr_ex = New System.Threading.Thread(AddressOf C_Excel.ReadExcel)
+        thr_ex.Start()
+        cmdstartexcel.Enabled = False
+        cmdstopexcel.Enabled = True
+        Check()
     End Sub
 
     Private Sub mnuautorepset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuautorepset.Click
@@ -323,6 +344,20 @@ Partial Public Class frmMain
             cmdstoplive.Enabled = False
             C_Live = Nothing
         End If
+    End Sub
+
+    Private Sub cmdstartlive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstartlive.Click
+        glive = False
+        gLDelay = txtbdelay.Text * 1000
+        LiveRateUrl = txturl.Text
+        txturl.Enabled = False
+        txtbdelay.Enabled = False
+        C_Live = New LiveRatesClass
+        thr_b = New System.Threading.Thread(AddressOf C_Live.ReadURL)
+        thr_b.Start()
+        cmdstartlive.Enabled = False
+        cmdstoplive.Enabled = True
+        Check()
     End Sub
 
     Private Sub ClientManagementAutoReplyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClientManagementAutoReplyToolStripMenuItem.Click
