@@ -5,24 +5,24 @@
 Public Class FeedTests
 
     ''' <summary>
-    ''' Opens the main window. Under the test host its load's Connect looks for the database in the
-    ''' test host's own folder and reports that (see FreshDatabase), so the fresh database is made
-    ''' after the load. The delay boxes are filled before that point; TextChanged of txtdelay and
-    ''' txtwebdelay saves to the registry, so their values are put back by CloseMain.
+    ''' Opens the main window on a fresh database. TextChanged of txtdelay and txtwebdelay saves to
+    ''' the registry, so their values are put back by CloseMain.
     ''' </summary>
     Private Function OpenMain() As frmMain
-        Dim f As New frmMain
         saved = {Application.CommonAppDataRegistry.GetValue("Delay"), Application.CommonAppDataRegistry.GetValue("WebDelay")}
-        AnsweringDialogs(Sub() f.Show())
         FreshDatabase()
+        Dim f As New frmMain
+        Assert.Empty(AnsweringDialogs(Sub() f.Show()))
         MainModule.globaltext = ""
         Return f
     End Function
 
     Private saved() As Object
 
-    Private Sub CloseMain(ByVal f As frmMain)
-        f.Dispose()
+    Private Sub CloseMain()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
         For Each k In {0, 1}
             Dim name = {"Delay", "WebDelay"}(k)
             If saved(k) Is Nothing Then Application.CommonAppDataRegistry.DeleteValue(name, False) Else Application.CommonAppDataRegistry.SetValue(name, saved(k))
@@ -89,7 +89,7 @@ Public Class FeedTests
             Assert.True(f.cmdstartextract.Enabled)
         Finally
             MainModule.gflag1 = True
-            CloseMain(f)
+            CloseMain()
         End Try
     End Sub
 
@@ -125,7 +125,7 @@ Public Class FeedTests
         Finally
             MainModule.gflag1 = True
             MainModule.ThruInternet = False
-            CloseMain(f)
+            CloseMain()
             s.Stop()
         End Try
     End Sub
@@ -148,7 +148,7 @@ Public Class FeedTests
             Assert.True(Box(f, "txtwebdelay").Enabled)
         Finally
             MainModule.gflag4 = True
-            CloseMain(f)
+            CloseMain()
             s.Stop()
         End Try
     End Sub
@@ -170,7 +170,7 @@ Public Class FeedTests
             Assert.True(MainModule.thr_f.Join(3000))
         Finally
             MainModule.gflag5 = True
-            CloseMain(f)
+            CloseMain()
         End Try
     End Sub
 
@@ -193,7 +193,7 @@ Public Class FeedTests
             Assert.True(Box(f, "txturl").Enabled)
         Finally
             MainModule.glive = True
-            CloseMain(f)
+            CloseMain()
             s.Stop()
         End Try
     End Sub
