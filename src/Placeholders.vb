@@ -4,12 +4,6 @@ End Class
 Public Class frmClientScript
     Inherits System.Windows.Forms.Form
 End Class
-Public Class frmSettings
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmSelectOdin
-    Inherits System.Windows.Forms.Form
-End Class
 Public Class frmItem
     Inherits System.Windows.Forms.Form
 End Class
@@ -17,8 +11,5 @@ Public Class frmFormulaItem
     Inherits System.Windows.Forms.Form
 End Class
 Public Class frmClientAutoReply
-    Inherits System.Windows.Forms.Form
-End Class
-Public Class frmHttpSettings
     Inherits System.Windows.Forms.Form
 End Class
