@@ -197,4 +197,45 @@ Public Class FeedTests
             s.Stop()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The Excel feed reads its sheet; stopping it while extract runs leaves extract's delay box
+    ''' and timer as they are.
+    ''' </summary>
+    <Fact>
+    Public Sub ExcelFeedReadsItsSheet()
+        Dim f = OpenMain()
+        Try
+            Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "feeds-quotes.xls")
+            Dim wb As New NPOI.HSSF.UserModel.HSSFWorkbook()
+            Dim row = wb.CreateSheet("Quotes").CreateRow(1)
+            row.CreateCell(0).SetCellValue("GOLD-F")
+            row.CreateCell(1).SetCellValue(100.5)
+            row.CreateCell(2).SetCellValue(1.5)
+            Using s = IO.File.Create(path)
+                wb.Write(s)
+            End Using
+            DbTable("insert into excelsetting values (?,'Quotes','A2','C2','Column1','Column2','Column3','','','','','')", path)
+            DbTable("insert into excelitems values ('GOLD','GLD','GOLD-F',True)")
+            MainModule.StrData = ""
+            Box(f, "txtdelay").Text = "1"
+            Click(f, f.cmdstartextract)
+            Box(f, "txtedelay").Text = "1"
+            Click(f, f.cmdstartexcel)
+            Assert.False(Box(f, "txtedelay").Enabled)
+            Dim gold = WaitRow("select * from scriptinfo where scriptname='GOLD'")
+            Assert.Equal("GLD 100.5 1.5", String.Join(" ", gold.ItemArray.Skip(1).Take(3)))
+            Click(f, f.cmdstopexcel)
+            Assert.True(MainModule.thr_ex.Join(3000))
+            Assert.True(Box(f, "txtedelay").Enabled)
+            Assert.False(Box(f, "txtdelay").Enabled)
+            Assert.True(f.Timer2.Enabled)
+            Click(f, f.cmdstopextract)
+            Assert.True(MainModule.thr_e.Join(3000))
+        Finally
+            MainModule.gflag6 = True
+            MainModule.gflag1 = True
+            CloseMain()
+        End Try
+    End Sub
 End Class
