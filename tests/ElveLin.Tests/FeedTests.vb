@@ -50,7 +50,7 @@ Public Class FeedTests
         Throw New TimeoutException(sql)
     End Function
 
-    Private Shared Function StartStandIn(ByRef root As String, ByRef folder As String) As HttpStandIn.StandIn
+    Friend Shared Function StartStandIn(ByRef root As String, ByRef folder As String) As HttpStandIn.StandIn
         Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         l.Start()
         Dim port = CType(l.LocalEndpoint, Net.IPEndPoint).Port

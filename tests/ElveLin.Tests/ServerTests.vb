@@ -52,7 +52,9 @@ Public Class ServerTests
         For Each t In threads.Where(Function(x) x IsNot Nothing AndAlso x.IsAlive)
             WaitFor(Function() (t.ThreadState And Threading.ThreadState.WaitSleepJoin) <> 0)
             t.Abort()
-            t.Join(5000)
+            ' A worker that catches the abort sleeps again in its Catch; woken, the abort ends it.
+            If Not t.Join(500) Then t.Interrupt()
+            Assert.True(t.Join(5000))
         Next
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
@@ -188,6 +190,62 @@ Public Class ServerTests
             Assert.Equal(4, Credit("9000000001"))
         Finally
             StopAll(main.cmdstopautoreply, MainModule.thr_auto)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Through the gateway a fixed group runs the thread count of its own gateway row (2, not the
+    ''' settings' 3); the workers take turns by batches of a request's numbers, and each member's
+    ''' number reaches the gateway with the group's quote.
+    ''' </summary>
+    <Fact>
+    Public Sub GatewayGetsEveryMemberThroughTheGroupsThreads()
+        Dim root = "", folder = ""
+        Dim gateway = FeedTests.StartStandIn(root, folder)
+        Dim url = root & "/sms?to=<mobileno>&text=<message>"
+        Dim main = OpenMain(Sub()
+                                DbTable("update settings set smsthruinternet=True, interneturl=?, mobperrequest=1, threadcount=3, response='Message Sent'", url)
+                                DbTable("insert into gsettings values ('G1',?,'National',1,2,'Message Sent')", url)
+                                DbTable("insert into fixedgroup values ('G1',5,'00:00','23:59:59',True,True)")
+                                AddScript("G1")
+                                For k = 1 To 3
+                                    AddClient("c" & k, "900000000" & k, "According To Credit", 5, "G1")
+                                Next
+                            End Sub)
+        Dim log = IO.Path.Combine(folder, "sms.log")
+        Try
+            main.cmdstartsend.PerformClick()
+            WaitFor(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllLines(log).Length >= 3)
+            Dim sent = IO.File.ReadAllLines(log).Select(Function(l) l.Split(vbTab))
+            Assert.Equal({"9000000001", "9000000002", "9000000003"}, sent.Select(Function(l) l(0)).OrderBy(Function(n) n))
+            Assert.All(sent, Sub(l) Assert.StartsWith("ACCLTP:120.5Chg:1.5", l(1)))
+            Assert.Equal(2, MainModule.C_same_scr.Count(Function(c) c IsNot Nothing))
+            Assert.Empty(IO.Directory.GetFiles(Pending))
+        Finally
+            StopAll(main.cmdstopsend, MainModule.thr_same_scr(0), MainModule.thr_same_scr(1))
+            gateway.Stop()
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    ''' <summary>The post server posts the message of each group of its setting to its URL.</summary>
+    <Fact>
+    Public Sub PostServerReceivesTheGroupsMessage()
+        Dim root = "", folder = ""
+        Dim server = FeedTests.StartStandIn(root, folder)
+        Dim main = OpenMain(Sub()
+                                DbTable("insert into postsetting values (?,?,1)", "'G1','G2'", root & "/post")
+                                AddScript("G1")
+                            End Sub)
+        Dim log = IO.Path.Combine(folder, "posts.log")
+        Try
+            main.cmdstartpost.PerformClick()
+            Assert.True(main.cmdstoppost.Enabled)
+            WaitFor(Function() IO.File.Exists(log))
+            Assert.StartsWith("G1|ACC LTP:120.5 Chg:1.5 #G2|#", IO.File.ReadAllLines(log)(0))
+        Finally
+            StopAll(main.cmdstoppost, MainModule.thr_post)
+            server.Stop()
+            IO.Directory.Delete(folder, True)
         End Try
     End Sub
 End Class
