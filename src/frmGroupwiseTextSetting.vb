@@ -285,12 +285,12 @@ Public Class frmGroupwiseTextSetting
                         ' becomes "1,234.50" and then "1234.50" once commas are removed. A value
                         ' of -1, or anything outside 0 to 5, keeps the raw value. A non-numeric
                         ' third part makes CInt throw.
-                        If UBound(aper) = 1 Then
+                        If UBound(aper) = 2 Then
 
-                            If CInt(aper(1)) <> -1 Then
-                                Select Case CInt(aper(1))
+                            If CInt(aper(2)) <> -1 Then
+                                Select Case CInt(aper(2))
                                     Case 0, 1, 2, 3, 4, 5
-                                        arrval(i) = FormatNumber(arrval(i), CInt(aper(1)))
+                                        arrval(i) = FormatNumber(arrval(i), CInt(aper(2)))
                                         arrval(i) = arrval(i).Replace(",", "")
 
                                     Case Else

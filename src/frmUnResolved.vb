@@ -39,8 +39,8 @@ Public Class frmUnResolved
                     matsplit = mat(i).Split(ControlChars.Tab)
                     strtotal = matsplit(0)
                     ' Substring match: a script counts as present if its name contains the first
-                    ' field of any line.
-                    If scriptname.Contains(strtotal) = True Then
+                    ' field of any line. The empty line after the last line break names none.
+                    If strtotal <> "" AndAlso scriptname.Contains(strtotal) = True Then
                         flag = True
                         Exit For
                     End If

@@ -1,0 +1,165 @@
+''' <summary>
+''' Shared by the message, settings and main-window tests: a fresh database with two groups, three
+''' clients and two quotes, and an empty queue folder for the SMS files that GenerateSMS writes.
+''' Gold (same scripts) holds Asha, a credit client, and quotes NIFTY1; Silver holds Ravi and quotes
+''' GOLD1; Mona is in no group and has GOLD1 as her own script.
+''' </summary>
+Friend Module MessageTestData
+    Public Function Market() As String
+        FreshDatabase()
+        For Each statement In {
+            "insert into clientmaster values ('Asha','Pune','9000000001','A1','According To Credit',#01/01/2026#,#12/01/2027#,5,True)",
+            "insert into clientmaster values ('Ravi','Pune','9000000002','A2','According To Date',#01/01/2026#,#12/01/2027#,0,True)",
+            "insert into clientmaster values ('Mona','Pune','9000000003','A3','According To Date',#01/01/2026#,#12/01/2027#,0,True)",
+            "insert into fixedgroup values ('Gold',5,'09:00','17:00',True,True)",
+            "insert into fixedgroup values ('Silver',5,'09:00','17:00',True,False)",
+            "insert into groupclient values ('Asha','9000000001','Gold',True)",
+            "insert into groupclient values ('Ravi','9000000002','Silver',True)",
+            "insert into clientscript values ('Mona','9000000003','GOLD1',True)",
+            "insert into scriptmaster values ('NIFTY1','NIFTY','Index',True)",
+            "insert into scriptmaster values ('GOLD1','GOLD','Commodity',True)",
+            "insert into groupscript values ('Gold','NIFTY1',True)",
+            "insert into groupscript values ('Silver','GOLD1',True)",
+            "insert into scriptinfo values ('NIFTY1','NIFTY',1234.5,12.25,'10:30',1220,1240,1215,1222.25,5000)",
+            "insert into scriptinfo values ('GOLD1','GOLD',61000,-150,'10:31',61100,61200,60900,61150,300)"}
+            DbTable(statement)
+        Next
+        ElveLin.MainModule.ThruInternet = False
+        ElveLin.MainModule.isRegisteredUser = False
+        ElveLin.MainModule.expire1 = ""
+        ElveLin.MainModule.expire2 = ""
+        Dim q = IO.Path.Combine(IO.Path.GetTempPath(), "elvelin-queue-" & Guid.NewGuid.ToString("N")) & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(q)
+        ElveLin.MainModule.Filepath = q
+        Return q
+    End Function
+
+    ''' <summary>The queue folder's files: name without .txt, and text.</summary>
+    Public Function Queue() As Dictionary(Of String, String)
+        Return IO.Directory.GetFiles(ElveLin.MainModule.Filepath).ToDictionary(Function(f) IO.Path.GetFileNameWithoutExtension(f), Function(f) IO.File.ReadAllText(f))
+    End Function
+
+    Public Const Footer As String = " Powered by smsmgr.example"
+
+    ''' <summary>A control by name, the designer's Private ones included.</summary>
+    Public Function Ctl(Of T As Control)(ByVal f As Form, ByVal name As String) As T
+        Return DirectCast(f.Controls.Find(name, True).Single(), T)
+    End Function
+
+    ''' <summary>Shows the form (its Load runs) and returns it; any box that opens is answered.</summary>
+    Public Function Opened(Of T As Form)(ByVal f As T) As T
+        Assert.Empty(AnsweringDialogs(Sub() f.Show()))
+        Return f
+    End Function
+
+    ''' <summary>Clicks the button as a user would and returns the boxes' texts.</summary>
+    Public Function Click(ByVal b As Button, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+        Return AnsweringDialogs(Sub() b.PerformClick(), answer)
+    End Function
+
+    ''' <summary>Ticks an item of a CheckOnClick list as a click does: checked, then selected.</summary>
+    Public Sub Tick(ByVal list As CheckedListBox, ByVal item As String)
+        Dim i = list.Items.IndexOf(item)
+        list.SetItemChecked(i, True)
+        list.SelectedIndex = i
+    End Sub
+End Module
+
+Public Class MessageFormTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub QuickSmsToATypedNumberSendsTheClientsGroupQuotesAndTakesACredit()
+        Market()
+        Dim f = Opened(New ElveLin.frmQuickSMS)
+        Ctl(Of TextBox)(f, "txtmobile").Text = "9000000001"
+        Assert.Equal({"Messages are Generated."}, Click(f.cmdsend))
+        Assert.Equal("NIFTY1LTP:1234.5Chg:12.25 " & Footer, Queue()("9000000001"))
+        Assert.Equal(4, DbTable("select smscredit from clientmaster where clientname='Asha'").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub QuickSmsToCheckedGroupsGivesEveryMemberTheQuotesOfAllCheckedGroups()
+        Market()
+        Dim f = Opened(New ElveLin.frmQuickSMS)
+        f.rdogroups.Checked = True
+        Tick(f.chkgroup, "Gold")
+        Tick(f.chkgroup, "Silver")
+        Click(f.cmdsend)
+        Dim q = Queue()
+        Assert.Equal({"9000000001", "9000000002"}, q.Keys.OrderBy(Function(k) k))
+        For Each sent In q.Values
+            Assert.Contains("NIFTY1LTP:1234.5Chg:12.25", sent)
+            Assert.Contains("GOLD1LTP:61000Chg:-150", sent)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub QuickSmsToCheckedContactsInANewLayoutWithChosenScripts()
+        Market()
+        Dim f = Opened(New ElveLin.frmQuickSMS)
+        f.rdocontacts.Checked = True
+        Tick(f.chkcontact, "Mona")
+        f.rdonew.Checked = True
+        f.rdoselection.Checked = True
+        Tick(f.chkscript, "NIFTY1")
+        f.chkshort.Checked = True
+        f.txtsn.Text = "S:"
+        f.chkhigh.Checked = True
+        f.txth.Text = "H:"
+        Click(f.cmdsend)
+        ' The chosen script, not Mona's own GOLD1, in the form's own layout.
+        Assert.Equal("S:NIFTYH:1240 " & Footer, Queue()("9000000003"))
+    End Sub
+
+    <Fact>
+    Public Sub TipGoesToAllToAScriptsGroupsAndToCheckedGroups()
+        Market()
+        Dim f = Opened(New ElveLin.frmTips)
+        f.cmbscript.Text = "All"
+        f.txttip.Text = "Markets open late"
+        Assert.Equal({"Messages are Generated"}, Click(f.cmdsend))
+        Assert.Equal({"9000000001", "9000000002", "9000000003"}, Queue().Keys.OrderBy(Function(k) k))
+        Assert.Equal("Markets open late" & Footer, Queue()("9000000003"))
+        ' The form is cleared for the next tip.
+        Assert.Equal("", f.txttip.Text)
+        Assert.Equal("", f.cmbscript.Text)
+
+        Market()
+        f.Dispose()
+        f = Opened(New ElveLin.frmTips)
+        f.cmbscript.Text = "GOLD1"
+        f.txttip.Text = "Gold tip"
+        Click(f.cmdsend)
+        Assert.Equal({"9000000002"}, Queue().Keys)
+
+        Market()
+        f.Dispose()
+        f = Opened(New ElveLin.frmTips)
+        Tick(f.chkgroup, "Gold")
+        f.txttip.Text = "Gold group tip"
+        Click(f.cmdsend)
+        Assert.Equal({"9000000001"}, Queue().Keys)
+        Assert.Equal(0, f.chkgroup.CheckedItems.Count)
+    End Sub
+
+    <Fact>
+    Public Sub BuySellExitTipIsBuiltFromTheTickedScriptsAndSentToTheCheckedGroup()
+        Market()
+        Dim f = Opened(New ElveLin.frmBuySellExit)
+        Tick(f.chkbuy, "NIFTY1")
+        Tick(f.chksell, "GOLD1")
+        Assert.Equal("Buy NIFTY 1234.5  Sell GOLD 61000  ", f.txtmessage.Text)
+        f.rdogroups.Checked = True
+        Tick(f.chkgroup, "Gold")
+        Assert.Equal({"Messages are Generated."}, Click(f.cmdsend))
+        Assert.Equal({"9000000001"}, Queue().Keys)
+        Assert.Equal("Buy NIFTY 1234.5  Sell GOLD 61000  " & Footer, Queue()("9000000001"))
+    End Sub
+End Class
