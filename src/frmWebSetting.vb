@@ -57,7 +57,8 @@ Public Class frmWebSetting
         pos = 0
         str1 = ""
         Do While pos < UBound(webline)
-            str1 = str1 & pos & ": " & webline(pos)
+            ' The split took the line feeds away; each numbered line gets its own back.
+            str1 = str1 & pos & ": " & webline(pos) & vbLf
             pos = pos + 1
         Loop
         rtbwebdata.Text = str1

@@ -162,4 +162,63 @@ Public Class MessageFormTests
         Assert.Equal({"9000000001"}, Queue().Keys)
         Assert.Equal("Buy NIFTY 1234.5  Sell GOLD 61000  " & Footer, Queue()("9000000001"))
     End Sub
+
+    ' The rules under every send above: queue files, credits and expiry reminders.
+
+    <Fact>
+    Public Sub LongMessageIsCutAtASpaceAndEachPartTakesTheNextFreeFile()
+        Market()
+        Dim words = String.Join(" ", Enumerable.Repeat("word", 40))
+        Try
+            ElveLin.MainModule.isRegisteredUser = True
+            ElveLin.MainModule.GenerateSMS("9000000009", words)
+            Dim q = Queue()
+            Assert.Equal(words.Substring(0, 154), q("9000000009"))
+            Assert.Equal(words.Substring(154), q("9000000009_1"))
+        Finally
+            ElveLin.MainModule.isRegisteredUser = False
+        End Try
+        ' A demo copy cuts a part over 135 characters to 134 and adds its footer: 160 in all.
+        ElveLin.MainModule.GenerateSMS("9000000009", words)
+        Assert.Equal(words.Substring(0, 134) & Footer, Queue()("9000000009_2"))
+        Assert.Equal(words.Substring(154) & Footer, Queue()("9000000009_3"))
+    End Sub
+
+    <Fact>
+    Public Sub CreditClientIsSwitchedOffAtZeroAndLaterSendsSkipIt()
+        Market()
+        DbTable("update clientmaster set smscredit=1 where clientname='Asha'")
+        Dim f = Opened(New ElveLin.frmQuickSMS)
+        f.rdogroups.Checked = True
+        Tick(f.chkgroup, "Gold")
+        Click(f.cmdsend)
+        Dim r = DbTable("select smscredit, active from clientmaster where clientname='Asha'").Rows(0)
+        Assert.Equal(0, CInt(r("smscredit")))
+        Assert.False(CBool(r("active")))
+        Click(f.cmdsend)
+        Assert.Equal({"9000000001"}, Queue().Keys)
+    End Sub
+
+    <Fact>
+    Public Sub DateClientGetsItsExpiryReminderOnceADayBeforeTheMessage()
+        Market()
+        DbTable("update clientmaster set enddate=? where clientname='Ravi'", Today.AddDays(5))
+        ' Reminders when 10 or fewer days are left, twice in that span: at 10 and 5. Days left are
+        ' the whole days from now to the end date's midnight, plus one: 4 + 1 here.
+        ElveLin.MainModule.expire1 = "Renew by <enddate>"
+        ElveLin.MainModule.remain1 = 10
+        ElveLin.MainModule.notime1 = 2
+        Dim f = Opened(New ElveLin.frmTips)
+        Tick(f.chkgroup, "Silver")
+        f.txttip.Text = "Tip one"
+        Click(f.cmdsend)
+        Tick(f.chkgroup, "Silver")
+        f.txttip.Text = "Tip two"
+        Click(f.cmdsend)
+        Dim q = Queue()
+        Assert.Equal(3, q.Count)
+        Assert.Equal("Renew by " & CStr(Today.AddDays(5)) & Footer, q("9000000002"))
+        Assert.Equal("Tip one" & Footer, q("9000000002_1"))
+        Assert.Equal("Tip two" & Footer, q("9000000002_2"))
+    End Sub
 End Class
