@@ -25,7 +25,7 @@ Public Class MainWindowTests
     ''' <summary>The main window on the test market, its lists filled as its activation fills them.</summary>
     Private Shared Function MainWindow() As ElveLin.frmMain
         Market()
-        Dim m = Opened(New ElveLin.frmMain)
+        Dim m = Open(Of ElveLin.frmMain)()
         m.FillClient()
         m.FillGroup()
         Return m
@@ -51,12 +51,12 @@ Public Class MainWindowTests
     <Fact>
     Public Sub DelayBoxSetsTheTimersAndTheTickShowsTheLogUntilClearEmptiesIt()
         Dim m = MainWindow()
-        Ctl(Of TextBox)(m, "txtdelay").Text = "1"
+        Ctl(m, "txtdelay").Text = "1"
         Assert.Equal(1000, ElveLin.MainModule.gDelay)
         Assert.Equal(1000, m.Timer1.Interval)
         Assert.Equal(1000, m.Timer2.Interval)
         Assert.Equal("1", Application.CommonAppDataRegistry.GetValue("Delay"))
-        Ctl(Of TextBox)(m, "txtwebdelay").Text = "45"
+        Ctl(m, "txtwebdelay").Text = "45"
         Assert.Equal(45, ElveLin.MainModule.gWebDelay)
         Assert.Equal("45", Application.CommonAppDataRegistry.GetValue("WebDelay"))
 
@@ -73,18 +73,18 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ExitSavesTheDelaysAndUrlAndClosesOnlyWhenTheUserAgrees()
         Dim m = MainWindow()
-        Ctl(Of TextBox)(m, "txtdelay").Text = "12"
-        Ctl(Of TextBox)(m, "txtwebdelay").Text = "35"
-        Ctl(Of TextBox)(m, "txtfdelay").Text = "40"
-        Ctl(Of TextBox)(m, "txtedelay").Text = "50"
-        Ctl(Of TextBox)(m, "txtbdelay").Text = "15"
-        Ctl(Of TextBox)(m, "txturl").Text = "http://127.0.0.1:9/live"
+        Ctl(m, "txtdelay").Text = "12"
+        Ctl(m, "txtwebdelay").Text = "35"
+        Ctl(m, "txtfdelay").Text = "40"
+        Ctl(m, "txtedelay").Text = "50"
+        Ctl(m, "txtbdelay").Text = "15"
+        Ctl(m, "txturl").Text = "http://127.0.0.1:9/live"
         Dim seen = AnsweringDialogs(Sub() m.mnuexit.PerformClick(), DialogResult.No)
         Assert.Equal({"Are You Sure Want To Quit From This Application ?"}, seen)
         Assert.True(m.Visible)
         Assert.Equal({"12", "35", "40", "50", "15", "http://127.0.0.1:9/live"}, names.Select(Function(n) CStr(Application.CommonAppDataRegistry.GetValue(n))))
 
-        Ctl(Of TextBox)(m, "txtbdelay").Text = "20"
+        Ctl(m, "txtbdelay").Text = "20"
         AnsweringDialogs(Sub() m.mnuexit.PerformClick(), DialogResult.Yes)
         ' Application.Exit posts a quit message to this thread; taking it here keeps it from ending
         ' the next test's first message box.

@@ -24,14 +24,8 @@ Friend Module MessageTestData
             "insert into scriptinfo values ('GOLD1','GOLD',61000,-150,'10:31',61100,61200,60900,61150,300)"}
             DbTable(statement)
         Next
-        ElveLin.MainModule.ThruInternet = False
         ElveLin.MainModule.isRegisteredUser = False
-        ElveLin.MainModule.expire1 = ""
-        ElveLin.MainModule.expire2 = ""
-        Dim q = IO.Path.Combine(IO.Path.GetTempPath(), "elvelin-queue-" & Guid.NewGuid.ToString("N")) & IO.Path.DirectorySeparatorChar
-        IO.Directory.CreateDirectory(q)
-        ElveLin.MainModule.Filepath = q
-        Return q
+        Return FreshQueue()
     End Function
 
     ''' <summary>The queue folder's files: name without .txt, and text.</summary>
@@ -40,22 +34,6 @@ Friend Module MessageTestData
     End Function
 
     Public Const Footer As String = " Powered by smsmgr.example"
-
-    ''' <summary>A control by name, the designer's Private ones included.</summary>
-    Public Function Ctl(Of T As Control)(ByVal f As Form, ByVal name As String) As T
-        Return DirectCast(f.Controls.Find(name, True).Single(), T)
-    End Function
-
-    ''' <summary>Shows the form (its Load runs) and returns it; any box that opens is answered.</summary>
-    Public Function Opened(Of T As Form)(ByVal f As T) As T
-        Assert.Empty(AnsweringDialogs(Sub() f.Show()))
-        Return f
-    End Function
-
-    ''' <summary>Clicks the button as a user would and returns the boxes' texts.</summary>
-    Public Function Click(ByVal b As Button, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
-        Return AnsweringDialogs(Sub() b.PerformClick(), answer)
-    End Function
 
     ''' <summary>Ticks an item of a CheckOnClick list as a click does: checked, then selected.</summary>
     Public Sub Tick(ByVal list As CheckedListBox, ByVal item As String)
@@ -77,8 +55,8 @@ Public Class MessageFormTests
     <Fact>
     Public Sub QuickSmsToATypedNumberSendsTheClientsGroupQuotesAndTakesACredit()
         Market()
-        Dim f = Opened(New ElveLin.frmQuickSMS)
-        Ctl(Of TextBox)(f, "txtmobile").Text = "9000000001"
+        Dim f = Open(Of ElveLin.frmQuickSMS)()
+        Ctl(f, "txtmobile").Text = "9000000001"
         Assert.Equal({"Messages are Generated."}, Click(f.cmdsend))
         Assert.Equal("NIFTY1LTP:1234.5Chg:12.25 " & Footer, Queue()("9000000001"))
         Assert.Equal(4, DbTable("select smscredit from clientmaster where clientname='Asha'").Rows(0)(0))
@@ -87,7 +65,7 @@ Public Class MessageFormTests
     <Fact>
     Public Sub QuickSmsToCheckedGroupsGivesEveryMemberTheQuotesOfAllCheckedGroups()
         Market()
-        Dim f = Opened(New ElveLin.frmQuickSMS)
+        Dim f = Open(Of ElveLin.frmQuickSMS)()
         f.rdogroups.Checked = True
         Tick(f.chkgroup, "Gold")
         Tick(f.chkgroup, "Silver")
@@ -103,7 +81,7 @@ Public Class MessageFormTests
     <Fact>
     Public Sub QuickSmsToCheckedContactsInANewLayoutWithChosenScripts()
         Market()
-        Dim f = Opened(New ElveLin.frmQuickSMS)
+        Dim f = Open(Of ElveLin.frmQuickSMS)()
         f.rdocontacts.Checked = True
         Tick(f.chkcontact, "Mona")
         f.rdonew.Checked = True
@@ -121,7 +99,7 @@ Public Class MessageFormTests
     <Fact>
     Public Sub TipGoesToAllToAScriptsGroupsAndToCheckedGroups()
         Market()
-        Dim f = Opened(New ElveLin.frmTips)
+        Dim f = Open(Of ElveLin.frmTips)()
         f.cmbscript.Text = "All"
         f.txttip.Text = "Markets open late"
         Assert.Equal({"Messages are Generated"}, Click(f.cmdsend))
@@ -133,7 +111,7 @@ Public Class MessageFormTests
 
         Market()
         f.Dispose()
-        f = Opened(New ElveLin.frmTips)
+        f = Open(Of ElveLin.frmTips)()
         f.cmbscript.Text = "GOLD1"
         f.txttip.Text = "Gold tip"
         Click(f.cmdsend)
@@ -141,7 +119,7 @@ Public Class MessageFormTests
 
         Market()
         f.Dispose()
-        f = Opened(New ElveLin.frmTips)
+        f = Open(Of ElveLin.frmTips)()
         Tick(f.chkgroup, "Gold")
         f.txttip.Text = "Gold group tip"
         Click(f.cmdsend)
@@ -152,7 +130,7 @@ Public Class MessageFormTests
     <Fact>
     Public Sub BuySellExitTipIsBuiltFromTheTickedScriptsAndSentToTheCheckedGroup()
         Market()
-        Dim f = Opened(New ElveLin.frmBuySellExit)
+        Dim f = Open(Of ElveLin.frmBuySellExit)()
         Tick(f.chkbuy, "NIFTY1")
         Tick(f.chksell, "GOLD1")
         Assert.Equal("Buy NIFTY 1234.5  Sell GOLD 61000  ", f.txtmessage.Text)
@@ -188,7 +166,7 @@ Public Class MessageFormTests
     Public Sub CreditClientIsSwitchedOffAtZeroAndLaterSendsSkipIt()
         Market()
         DbTable("update clientmaster set smscredit=1 where clientname='Asha'")
-        Dim f = Opened(New ElveLin.frmQuickSMS)
+        Dim f = Open(Of ElveLin.frmQuickSMS)()
         f.rdogroups.Checked = True
         Tick(f.chkgroup, "Gold")
         Click(f.cmdsend)
@@ -208,7 +186,7 @@ Public Class MessageFormTests
         ElveLin.MainModule.expire1 = "Renew by <enddate>"
         ElveLin.MainModule.remain1 = 10
         ElveLin.MainModule.notime1 = 2
-        Dim f = Opened(New ElveLin.frmTips)
+        Dim f = Open(Of ElveLin.frmTips)()
         Tick(f.chkgroup, "Silver")
         f.txttip.Text = "Tip one"
         Click(f.cmdsend)

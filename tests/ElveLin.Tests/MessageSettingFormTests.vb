@@ -1,4 +1,4 @@
-Public Class SettingFormTests
+Public Class MessageSettingFormTests
     Implements IDisposable
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -16,16 +16,10 @@ Public Class SettingFormTests
         Return box.Text.Replace(vbCr, "").Split(ControlChars.Lf)
     End Function
 
-    ''' <summary>Clicks a row of the grid as a user would.</summary>
-    Private Shared Sub GridClick(ByVal grid As DataGrid, ByVal rowIndex As Integer)
-        grid.CurrentRowIndex = rowIndex
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub SmsSettingsSaveTheDefaultLayoutThatTheFormShowsAgain()
         Market()
-        Dim f = Opened(New ElveLin.frmSMSSettings)
+        Dim f = Open(Of ElveLin.frmSMSSettings)()
         ' The Default row of a new database: space between quotes, symbol, last trade and change.
         Assert.Equal("GOLD1LTP:61000Chg:-150 NIFTY1LTP:1234.5Chg:12.25 ", f.txtmessage.Text)
         f.txtheader.Text = "Rates"
@@ -45,7 +39,7 @@ Public Class SettingFormTests
         f.Dispose()
 
         ' Loading sets the line feed after New Line, whose handler would otherwise choose CR LF.
-        f = Opened(New ElveLin.frmSMSSettings)
+        f = Open(Of ElveLin.frmSMSSettings)()
         Assert.True(f.OptNewline.Checked)
         Assert.True(f.rdlf.Checked)
         Assert.True(f.chkhigh.Checked)
@@ -55,7 +49,7 @@ Public Class SettingFormTests
     <Fact>
     Public Sub GroupSmsSettingsAddEditAndDeleteAGroupsLayout()
         Market()
-        Dim f = Opened(New ElveLin.frmGroupSMSSettings)
+        Dim f = Open(Of ElveLin.frmGroupSMSSettings)()
         Assert.Equal("0 Records", f.lblcount.Text)
         Click(f.cmdnew)
         f.cmbgroup.Text = "Gold"
@@ -71,7 +65,7 @@ Public Class SettingFormTests
         Assert.Equal("1 Records", f.lblcount.Text)
 
         ' Clicking the group's row shows it; Edit and Save replace it.
-        GridClick(f.dggroupsetting, 0)
+        PickRow(f.dggroupsetting, 0)
         Assert.Equal("Gold", f.cmbgroup.Text)
         Assert.Equal("G", f.txtheader.Text)
         Assert.True(f.chkshort.Checked)
@@ -81,7 +75,7 @@ Public Class SettingFormTests
         Assert.Equal({"Record Updated"}, Click(f.cmdsave))
         Assert.Equal("Gold rates", Row("select header from smssetting where groupname='Gold'")(0))
 
-        GridClick(f.dggroupsetting, 0)
+        PickRow(f.dggroupsetting, 0)
         Assert.Equal({"Record Deleted"}, Click(f.cmddelete))
         Assert.Equal(0, DbTable("select * from smssetting where groupname='Gold'").Rows.Count)
         Assert.Equal(1, DbTable("select * from smssetting where groupname='Default'").Rows.Count)
@@ -90,7 +84,7 @@ Public Class SettingFormTests
     <Fact>
     Public Sub GroupwiseScriptTemplateFillsEachQuoteWithItsDecimals()
         Market()
-        Dim f = Opened(New ElveLin.frmGroupwiseScriptSetting)
+        Dim f = Open(Of ElveLin.frmGroupwiseScriptSetting)()
         Assert.Equal("Default", f.cmbgroup.Items(0))
         Assert.Contains("Silver", f.cmbgroup.Items.Cast(Of String).ToList())
         Click(f.cmdnew)
@@ -114,7 +108,7 @@ Public Class SettingFormTests
     <Fact>
     Public Sub GroupwiseTextTemplateNamesAScriptAFieldAndItsDecimals()
         Market()
-        Dim f = Opened(New ElveLin.frmGroupwiseTextSetting)
+        Dim f = Open(Of ElveLin.frmGroupwiseTextSetting)()
         Click(f.cmdnew)
         Assert.True(f.rdlf.Checked)
         f.cmbgroup.Text = "Gold"
@@ -130,14 +124,14 @@ Public Class SettingFormTests
     <Fact>
     Public Sub GroupGatewayIsAddedOnceAndEdited()
         Market()
-        Dim f = Opened(New ElveLin.frmGroupSettings)
+        Dim f = Open(Of ElveLin.frmGroupSettings)()
         Click(f.cmdadd)
-        Ctl(Of ComboBox)(f, "cmbgroup").Text = "Gold"
-        Ctl(Of TextBox)(f, "txtURL").Text = "http://127.0.0.1:9/sms?to=<mobileno>&text=<message>"
-        Ctl(Of ComboBox)(f, "cmbmobformat").Text = "International"
-        Ctl(Of TextBox)(f, "txtrequest").Text = "10"
-        Ctl(Of TextBox)(f, "txtthreadcount").Text = "2"
-        Ctl(Of TextBox)(f, "txtresponse").Text = "Sent"
+        Ctl(f, "cmbgroup").Text = "Gold"
+        Ctl(f, "txtURL").Text = "http://127.0.0.1:9/sms?to=<mobileno>&text=<message>"
+        Ctl(f, "cmbmobformat").Text = "International"
+        Ctl(f, "txtrequest").Text = "10"
+        Ctl(f, "txtthreadcount").Text = "2"
+        Ctl(f, "txtresponse").Text = "Sent"
         Assert.Equal({"Record Saved"}, Click(f.cmdsave))
         Dim r = Row("select * from gsettings where groupname='Gold'")
         Assert.Equal("International", r("mobileformat"))
@@ -145,15 +139,15 @@ Public Class SettingFormTests
         Assert.Equal(2, CInt(r("threadcount")))
 
         Click(f.cmdadd)
-        Ctl(Of ComboBox)(f, "cmbgroup").Text = "Gold"
+        Ctl(f, "cmbgroup").Text = "Gold"
         Assert.Equal({"Record Already Exist."}, Click(f.cmdsave))
         Assert.Equal(1, DbTable("select * from gsettings").Rows.Count)
 
-        GridClick(f.dggsettings, 0)
-        Assert.Equal("10", Ctl(Of TextBox)(f, "txtrequest").Text)
+        PickRow(f.dggsettings, 0)
+        Assert.Equal("10", Ctl(f, "txtrequest").Text)
         Click(f.cmdedit)
-        Ctl(Of TextBox)(f, "txtresponse").Text = "Delivered"
-        Ctl(Of ComboBox)(f, "cmbmobformat").Text = "National"
+        Ctl(f, "txtresponse").Text = "Delivered"
+        Ctl(f, "cmbmobformat").Text = "National"
         Assert.Equal({"Record Updated"}, Click(f.cmdsave))
         r = Row("select * from gsettings where groupname='Gold'")
         Assert.Equal("Delivered", r("response"))
@@ -163,23 +157,23 @@ Public Class SettingFormTests
     <Fact>
     Public Sub SingleRowSettingsAreSavedAndShownAgain()
         Market()
-        Dim stop1 = Opened(New ElveLin.frmOdinStopSetting)
+        Dim stop1 = Open(Of ElveLin.frmOdinStopSetting)()
         stop1.txtmobile.Text = "9000000009"
         Assert.Equal({"Record Saved"}, Click(stop1.cmdsave))
         Assert.Equal("9000000009", ElveLin.MainModule.OdinStopNo)
-        Assert.Equal("9000000009", Opened(New ElveLin.frmOdinStopSetting).txtmobile.Text)
+        Assert.Equal("9000000009", Open(Of ElveLin.frmOdinStopSetting)().txtmobile.Text)
 
-        Dim post = Opened(New ElveLin.frmSMSPost)
+        Dim post = Open(Of ElveLin.frmSMSPost)()
         Tick(post.chkgroup, "Gold")
-        Ctl(Of TextBox)(post, "txtURL").Text = "http://127.0.0.1:9/post"
-        Ctl(Of TextBox)(post, "txtinterval").Text = "30"
+        Ctl(post, "txtURL").Text = "http://127.0.0.1:9/post"
+        Ctl(post, "txtinterval").Text = "30"
         Assert.Equal({"Record Saved"}, Click(post.cmdsave))
         Assert.Equal("'Gold'", Row("select groupname from postsetting")(0))
-        post = Opened(New ElveLin.frmSMSPost)
+        post = Open(Of ElveLin.frmSMSPost)()
         Assert.Equal({"Gold"}, post.chkgroup.CheckedItems.Cast(Of String))
-        Assert.Equal("30", Ctl(Of TextBox)(post, "txtinterval").Text)
+        Assert.Equal("30", Ctl(post, "txtinterval").Text)
 
-        Dim excel = Opened(New ElveLin.frmExcelSetting)
+        Dim excel = Open(Of ElveLin.frmExcelSetting)()
         excel.txtexcelpath.Text = "/tmp/live.xls"
         excel.txtsheet.Text = "Rates"
         excel.txtstartcell1.Text = "A2"
@@ -187,18 +181,18 @@ Public Class SettingFormTests
         excel.cmbcol1.Text = "scriptname"
         excel.cmbcol2.Text = "lasttrade"
         Assert.Equal({"Data Saved"}, Click(excel.cmdsave))
-        excel = Opened(New ElveLin.frmExcelSetting)
+        excel = Open(Of ElveLin.frmExcelSetting)()
         Assert.Equal({"/tmp/live.xls", "Rates", "A2", "H9", "scriptname", "lasttrade", ""},
                      {excel.txtexcelpath.Text, excel.txtsheet.Text, excel.txtstartcell1.Text, excel.txtstopcell1.Text, excel.cmbcol1.Text, excel.cmbcol2.Text, excel.cmbcol3.Text})
 
-        Dim auto = Opened(New ElveLin.frmAutoReplySetting)
-        Ctl(Of TextBox)(auto, "txtactdays").Text = "7"
+        Dim auto = Open(Of ElveLin.frmAutoReplySetting)()
+        Ctl(auto, "txtactdays").Text = "7"
         auto.txtactivemes.Text = "Welcome"
         auto.txtexpiremes.Text = "Expired"
         Assert.Equal({"Record Saved"}, Click(auto.cmdsave))
         Assert.Equal(7, CInt(Row("select activationdays from autoreplysetting")(0)))
-        auto = Opened(New ElveLin.frmAutoReplySetting)
-        Assert.Equal("7", Ctl(Of TextBox)(auto, "txtactdays").Text)
+        auto = Open(Of ElveLin.frmAutoReplySetting)()
+        Assert.Equal("7", Ctl(auto, "txtactdays").Text)
         Assert.Equal("Expired", auto.txtexpiremes.Text)
     End Sub
 
@@ -207,7 +201,7 @@ Public Class SettingFormTests
         Market()
         DbTable("insert into smscount values (#02/03/2026#,12)")
         DbTable("insert into smscount values (#02/01/2026#,7)")
-        Dim f = Opened(New ElveLin.frmSMSCount)
+        Dim f = Open(Of ElveLin.frmSMSCount)()
         Assert.Equal("2 Records", f.lblcount.Text)
         Dim t = DirectCast(f.dgcount.DataSource, DataTable)
         Assert.Equal({7, 12}, t.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("counter"))))
@@ -221,7 +215,7 @@ Public Class SettingFormTests
         ' break.
         ElveLin.MainModule.StrData = "Symbol" & vbTab & "Ser/Exp" & vbCrLf &
             "NIFTY" & vbTab & "NOV2026" & vbCrLf & "SILVER" & vbTab & "DEC2026" & vbCrLf
-        Dim f = Opened(New ElveLin.frmUnResolved)
+        Dim f = Open(Of ElveLin.frmUnResolved)()
         Assert.Equal({"GOLD1"}, f.lstScripts.Items.Cast(Of String))
     End Sub
 End Class
