@@ -28,10 +28,11 @@ Public Class frmSMSPost
         ' Only the first row is read; save keeps the table at a single row.
         If dr.Read Then
             If dr("groupname").ToString <> Nothing Then
-                ' Holds the quoted list built by cmdsave, such as 'North','South'.
+                ' Holds the quoted list built by cmdsave, such as 'North','South'; a name is
+                ' matched with its quotes, so North does not tick North East.
                 str = dr("groupname")
                 For i = 0 To chkgroup.Items.Count - 1
-                    If str.Contains(chkgroup.Items(i)) Then
+                    If str.Contains("'" & chkgroup.Items(i) & "'") Then
                         chkgroup.SetItemChecked(i, True)
                     End If
                 Next

@@ -9,10 +9,10 @@ Public Class frmWebSetting
     Dim webline() As String
     Dim pos As Integer
     ''' <summary>
-    ''' This runs on every activation, so while a URL is saved, saved values overwrite any edits and
-    ''' the source view is cleared.
+    ''' The form opens on the values last left by OK Done. It fills them once, on load: the window
+    ''' is activated again after each of Try Now's message boxes, and edits must stay.
     ''' </summary>
-    Private Sub frmWebSetting_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmWebSetting_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If modUrl <> "" Then
             txturl.Text = modUrl
             txtline.Text = modLineno

@@ -163,14 +163,16 @@ Public Class MessageSettingFormTests
         Assert.Equal("9000000009", ElveLin.MainModule.OdinStopNo)
         Assert.Equal("9000000009", Open(Of ElveLin.frmOdinStopSetting)().txtmobile.Text)
 
+        ' A group whose name holds another's is ticked alone when the form shows the row again.
+        DbTable("insert into fixedgroup values ('Gold Plus',5,'09:00','17:00',True,True)")
         Dim post = Open(Of ElveLin.frmSMSPost)()
-        Tick(post.chkgroup, "Gold")
+        Tick(post.chkgroup, "Gold Plus")
         Ctl(post, "txtURL").Text = "http://127.0.0.1:9/post"
         Ctl(post, "txtinterval").Text = "30"
         Assert.Equal({"Record Saved"}, Click(post.cmdsave))
-        Assert.Equal("'Gold'", Row("select groupname from postsetting")(0))
+        Assert.Equal("'Gold Plus'", Row("select groupname from postsetting")(0))
         post = Open(Of ElveLin.frmSMSPost)()
-        Assert.Equal({"Gold"}, post.chkgroup.CheckedItems.Cast(Of String))
+        Assert.Equal({"Gold Plus"}, post.chkgroup.CheckedItems.Cast(Of String))
         Assert.Equal("30", Ctl(post, "txtinterval").Text)
 
         Dim excel = Open(Of ElveLin.frmExcelSetting)()
