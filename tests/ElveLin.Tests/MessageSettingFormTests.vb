@@ -112,8 +112,9 @@ Public Class MessageSettingFormTests
         Click(f.cmdnew)
         Assert.True(f.rdlf.Checked)
         f.cmbgroup.Text = "Gold"
-        f.txtsmstext.Text = "<nifty1,shortname,-1> <nifty1,lasttrade,2> <gold1,change,0> at #time#"
-        Assert.Equal("NIFTY 1234.50 -150 at " & Now.ToShortTimeString, f.txtmessage.Text)
+        ' Without a third part the value stays as read.
+        f.txtsmstext.Text = "<nifty1,shortname,-1> <nifty1,lasttrade,2> <gold1,change,0> <gold1,lasttrade> at #time#"
+        Assert.Equal("NIFTY 1234.50 -150 61000 at " & Now.ToShortTimeString, f.txtmessage.Text)
         Click(f.cmdsave)
         Dim r = Row("select * from grouptextsetting where groupname='Gold'")
         Assert.Equal(vbLf, r("optseperator"))
