@@ -108,7 +108,10 @@ Public Class GroupClass
         While True
             If DateDiff(DateInterval.Second, Convert.ToDateTime(starttime), Now) > 0 And DateDiff(DateInterval.Second, Now, Convert.ToDateTime(stoptime)) > 0 Then
                 Try
-                    SendToMembers(tcon)
+                    SendToMembers(tcon, group, Function()
+                                                          MakeSMS()
+                                                          Return message
+                                                      End Function)
                 Catch ex As Exception
                     globaltext = globaltext.Insert(0, "Error while Generating SMS for Group " & group & " at " & Now & vbNewLine)
                 End Try
@@ -121,26 +124,6 @@ Public Class GroupClass
                 If gflag2 = True Then Exit Sub
             End If
         End While
-    End Sub
-
-    ''' <summary>
-    ''' MakeSMS and GenerateSMS share MainModule's connection, commands and readers, so the groups'
-    ''' threads take turns.
-    ''' </summary>
-    Private Sub SendToMembers(ByVal tcon As OleDbConnection)
-        Dim members As New DataTable
-        Dim mda As New OleDbDataAdapter("Select * from groupclient where groupname=? and Active=True order by clientname ", tcon)
-        mda.SelectCommand.Parameters.AddWithValue("?", group)
-        mda.Fill(members)
-        SyncLock MainModule.con
-            MakeSMS()
-            For Each m As DataRow In members.Rows
-                MainModule.GenerateSMS(m("mobileno"), message)
-            Next
-        End SyncLock
-        If members.Rows.Count > 0 Then
-            globaltext = globaltext.Insert(0, "Generated SMS for Group " & group & " at " & Now & vbNewLine)
-        End If
     End Sub
 
     ''' <summary>

@@ -577,6 +577,27 @@ Module MainModule
 
     End Sub
 
+    ''' <summary>
+    ''' The queue-folder senders' step (GroupClass, VariableClass): the group's message, built by
+    ''' makeMessage, goes to each active member through GenerateSMS. Making and sending share this
+    ''' module's connection, commands and readers, so the groups' threads take turns.
+    ''' </summary>
+    Sub SendToMembers(ByVal tcon As OleDbConnection, ByVal group As String, ByVal makeMessage As Func(Of String))
+        Dim members As New DataTable
+        Dim mda As New OleDbDataAdapter("Select * from groupclient where groupname=? and Active=True order by clientname ", tcon)
+        mda.SelectCommand.Parameters.AddWithValue("?", group)
+        mda.Fill(members)
+        SyncLock con
+            Dim message As String = makeMessage()
+            For Each m As DataRow In members.Rows
+                GenerateSMS(m("mobileno"), message)
+            Next
+        End SyncLock
+        If members.Rows.Count > 0 Then
+            globaltext = globaltext.Insert(0, "Generated SMS for Group " & group & " at " & Now & vbNewLine)
+        End If
+    End Sub
+
     Sub Generate(ByVal filename As String, ByVal message As String)
 
         If isRegisteredUser = False Then

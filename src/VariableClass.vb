@@ -116,7 +116,10 @@ Public Class VariableClass
                     Dim last As DateTime = dr.GetDateTime(0)
                     dr.Close()
                     If DateDiff(DateInterval.Second, Convert.ToDateTime(t(a)), last) < 0 And DateDiff(DateInterval.Second, Convert.ToDateTime(t(a)), Now) > 0 Then
-                        SendToMembers(tcon)
+                        SendToMembers(tcon, group, Function()
+                                                              MakeSMS()
+                                                              Return message
+                                                          End Function)
                         cmd = New OleDbCommand("update Variablegroup set LastTime=? where Groupname=? ", tcon)
                         cmd.Parameters.AddWithValue("?", Now.ToString("yyyy-MM-dd HH:mm:ss"))
                         cmd.Parameters.AddWithValue("?", group)
@@ -130,26 +133,6 @@ Public Class VariableClass
             Threading.Thread.Sleep(60000)
             If gflag2 = True Then Exit Sub
         Loop
-    End Sub
-
-    ''' <summary>
-    ''' MakeSMS and GenerateSMS share MainModule's connection, commands and readers, so the groups'
-    ''' threads take turns.
-    ''' </summary>
-    Private Sub SendToMembers(ByVal tcon As OleDbConnection)
-        Dim members As New DataTable
-        Dim mda As New OleDbDataAdapter("Select * from groupclient where groupname=? and Active=True order by clientname ", tcon)
-        mda.SelectCommand.Parameters.AddWithValue("?", group)
-        mda.Fill(members)
-        SyncLock MainModule.con
-            MakeSMS()
-            For Each m As DataRow In members.Rows
-                MainModule.GenerateSMS(m("mobileno"), message)
-            Next
-        End SyncLock
-        If members.Rows.Count > 0 Then
-            globaltext = globaltext.Insert(0, "Generated SMS for Group " & group & " at " & Now & vbNewLine)
-        End If
     End Sub
 
     ''' <summary>
