@@ -270,15 +270,15 @@ Public Class GroupClass
                             arrval(i) = tdr.Item("volume")
                         End If
                         aper = arr(i).Split(",")
-                        ' Decimals are applied only when the placeholder has exactly two
-                        ' comma-separated parts. A value of -1 leaves the number unchanged.
+                        ' Decimals are applied only when the placeholder has three
+                        ' comma-separated parts (script, field, decimals). A value of -1 leaves the number unchanged.
                         ' For 0 to 5, FormatNumber rounds and the group separators are then
                         ' removed, e.g. 1234.567 with 2 gives "1,234.57" and then "1234.57".
-                        If UBound(Me.aper) = 1 Then
-                            If CInt(aper(1)) <> -1 Then
-                                Select Case CInt(aper(1))
+                        If UBound(Me.aper) = 2 Then
+                            If CInt(aper(2)) <> -1 Then
+                                Select Case CInt(aper(2))
                                     Case 0, 1, 2, 3, 4, 5
-                                        arrval(i) = FormatNumber(arrval(i), CInt(aper(1)))
+                                        arrval(i) = FormatNumber(arrval(i), CInt(aper(2)))
                                         arrval(i) = arrval(i).Replace(",", "")
                                     Case Else
                                         arrval(i) = arrval(i)

@@ -377,19 +377,19 @@ Public Class SameScriptThread
                             arrval(i) = dr1("volume")
                         End If
                         aper = arr(i).Split(",")
-                        ' Rounding applies only when the placeholder splits into exactly two comma
-                        ' parts. The second part then must convert with CInt or this throws, and
-                        ' -1 leaves the value as read.
-                        If UBound(aper) = 1 Then
-                            If CInt(aper(1)) <> -1 Then
-                                Select Case CInt(aper(1))
+                        ' Rounding applies only when the placeholder splits into three comma parts
+                        ' (script, field, decimals). The third part then must convert with CInt or
+                        ' this throws, and -1 leaves the value as read.
+                        If UBound(aper) = 2 Then
+                            If CInt(aper(2)) <> -1 Then
+                                Select Case CInt(aper(2))
 
                                     Case 0, 1, 2, 3, 4, 5
                                         ' With 2 digits, 1234.5 formats to "1,234.50" under a
                                         ' comma grouping culture. The separator is stripped to
                                         ' give "1234.50", so it cannot clash with the comma in the
                                         ' number list.
-                                        arrval(i) = FormatNumber(arrval(i), CInt(aper(1)))
+                                        arrval(i) = FormatNumber(arrval(i), CInt(aper(2)))
                                         arrval(i) = arrval(i).Replace(",", "")
                                     Case Else
                                         arrval(i) = arrval(i)

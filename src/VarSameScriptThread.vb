@@ -323,16 +323,16 @@ Public Class VarSameScriptThread
                         If LCase(arr(i)).Contains("volume") Then arrval(i) = mydr1("volume")
 
                         aper = arr(i).Split(",")
-                        ' With exactly two comma parts, the second part goes through CInt and
+                        ' With three comma parts (script, field, decimals), the third goes through CInt and
                         ' throws if it is not a number.
-                        If UBound(aper) = 1 Then
-                            If CInt(aper(1)) <> -1 Then
-                                Select Case CInt(aper(1))
+                        If UBound(aper) = 2 Then
+                            If CInt(aper(2)) <> -1 Then
+                                Select Case CInt(aper(2))
                                     Case 0, 1, 2, 3, 4, 5
                                         ' Example: decimals 2 and value 1234.5 give "1,234.50"
                                         ' from FormatNumber. Removing the group separators leaves
                                         ' "1234.50".
-                                        arrval(i) = FormatNumber((arrval(i)), CInt(aper(1)))
+                                        arrval(i) = FormatNumber((arrval(i)), CInt(aper(2)))
                                         arrval(i) = arrval(i).Replace(",", "")
                                     Case Else
                                         arrval(i) = arrval(i)

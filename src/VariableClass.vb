@@ -278,14 +278,14 @@ Public Class VariableClass
                             arrval(i) = dr.Item("volume")
                         End If
                         aper = arr(i).Split(",")
-                        ' The part after the comma is a decimal count. -1 skips formatting, 0 to 5
+                        ' The third comma part is a decimal count. -1 skips formatting, 0 to 5
                         ' rounds, and anything else keeps the raw value. For example, 1234.5 with
                         ' 2 gives "1,234.50", then "1234.50" once the commas are stripped.
-                        If UBound(aper) = 1 Then
-                            If CInt(aper(1)) <> -1 Then
-                                Select Case CInt(aper(1))
+                        If UBound(aper) = 2 Then
+                            If CInt(aper(2)) <> -1 Then
+                                Select Case CInt(aper(2))
                                     Case 0, 1, 2, 3, 4, 5
-                                        arrval(i) = FormatNumber(arrval(i), aper(1), , , )
+                                        arrval(i) = FormatNumber(arrval(i), aper(2), , , )
                                         arrval(i) = arrval(i).Replace(",", "")
                                     Case Else
                                         arrval(i) = arrval(i)

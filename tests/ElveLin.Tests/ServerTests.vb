@@ -125,6 +125,27 @@ Public Class ServerTests
     End Sub
 
     ''' <summary>
+    ''' A group's text template names a script, a field and its decimals: the sent quote is
+    ''' rounded to those decimals.
+    ''' </summary>
+    <Fact>
+    Public Sub TextTemplateRoundsToItsDecimals()
+        Dim main = OpenMain(Sub()
+                                DbTable("insert into fixedgroup values ('G1',5,'00:00','23:59:59',True,True)")
+                                DbTable("insert into grouptextsetting values ('G1','Space','Rate <ACC,lasttrade,2>')")
+                                AddScript("G1")
+                                AddClient("dated", "9000000002", "According To Date", 0, "G1")
+                            End Sub)
+        Try
+            main.cmdstartsend.PerformClick()
+            WaitFor(Function() IO.File.Exists(IO.Path.Combine(Pending, "9000000002.txt")))
+            Assert.StartsWith("Rate 120.50", IO.File.ReadAllText(IO.Path.Combine(Pending, "9000000002.txt")))
+        Finally
+            StopAll(main.cmdstopsend, MainModule.thr_g(0))
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A variable group sends once a time of its list has passed since its last send, and moves
     ''' its last send on; a group that has sent since its time waits.
     ''' </summary>
