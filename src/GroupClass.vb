@@ -98,6 +98,35 @@ Public Class GroupClass
     End Sub
 
     ''' <summary>
+    ''' The thread body, as in SameScriptThread: strictly between the start and stop times the
+    ''' group's message goes to each active member's queue file, then it waits timediff minutes;
+    ''' outside the window it polls each minute. gflag2 ends it within a minute.
+    ''' </summary>
+    Public Sub Generatesms()
+        Dim tcon As New OleDbConnection(constr)
+        tcon.Open()
+        While True
+            If DateDiff(DateInterval.Second, Convert.ToDateTime(starttime), Now) > 0 And DateDiff(DateInterval.Second, Now, Convert.ToDateTime(stoptime)) > 0 Then
+                Try
+                    SendToMembers(tcon, group, Function()
+                                                          MakeSMS()
+                                                          Return message
+                                                      End Function)
+                Catch ex As Exception
+                    globaltext = globaltext.Insert(0, "Error while Generating SMS for Group " & group & " at " & Now & vbNewLine)
+                End Try
+                For i = 1 To timediff
+                    Threading.Thread.Sleep(60000)
+                    If gflag2 = True Then Exit Sub
+                Next
+            Else
+                Threading.Thread.Sleep(60000)
+                If gflag2 = True Then Exit Sub
+            End If
+        End While
+    End Sub
+
+    ''' <summary>
     ''' An empty newsmstype selects the field-by-field layout. Any other value selects the
     ''' placeholder template.
     ''' </summary>
@@ -241,15 +270,15 @@ Public Class GroupClass
                             arrval(i) = tdr.Item("volume")
                         End If
                         aper = arr(i).Split(",")
-                        ' Decimals are applied only when the placeholder has exactly two
-                        ' comma-separated parts. A value of -1 leaves the number unchanged.
+                        ' Decimals are applied only when the placeholder has three
+                        ' comma-separated parts (script, field, decimals). A value of -1 leaves the number unchanged.
                         ' For 0 to 5, FormatNumber rounds and the group separators are then
                         ' removed, e.g. 1234.567 with 2 gives "1,234.57" and then "1234.57".
-                        If UBound(Me.aper) = 1 Then
-                            If CInt(aper(1)) <> -1 Then
-                                Select Case CInt(aper(1))
+                        If UBound(Me.aper) = 2 Then
+                            If CInt(aper(2)) <> -1 Then
+                                Select Case CInt(aper(2))
                                     Case 0, 1, 2, 3, 4, 5
-                                        arrval(i) = FormatNumber(arrval(i), CInt(aper(1)))
+                                        arrval(i) = FormatNumber(arrval(i), CInt(aper(2)))
                                         arrval(i) = arrval(i).Replace(",", "")
                                     Case Else
                                         arrval(i) = arrval(i)

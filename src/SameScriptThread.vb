@@ -122,11 +122,14 @@ Public Class SameScriptThread
                     mobilestr = ""
                     Dim pre As Boolean = False
                     Dim val As Boolean = False
+                    Dim row As Integer = 0
                     While (dr.Read = True)
                         ' MyMobileRequest must be above zero. Dividing by zero gives infinity
-                        ' here, and assigning that to an Integer throws.
-                        allowmobilecount = Math.Truncate(count / MyMobileRequest)
-                        If allowmobilecount Mod ThreadCount = mynum Then
+                        ' here, and assigning that to an Integer throws. Batches of
+                        ' MyMobileRequest rows go to the threads in turn; row numbers them, as
+                        ' count restarts with each request below.
+                        allowmobilecount = Math.Truncate(row / MyMobileRequest)
+                        If allowmobilecount Mod mytotthread = mynum Then
                             val = True
 
                             mobileno = dr("mobileno")
@@ -167,6 +170,7 @@ Public Class SameScriptThread
                             mobilestr = ""
                         End If
                         count = count + 1
+                        row = row + 1
 
                         ' This flushes after every MyMobileRequest rows read, counting rows this
                         ' thread skipped, so one gateway request never carries more numbers than
@@ -373,19 +377,19 @@ Public Class SameScriptThread
                             arrval(i) = dr1("volume")
                         End If
                         aper = arr(i).Split(",")
-                        ' Rounding applies only when the placeholder splits into exactly two comma
-                        ' parts. The second part then must convert with CInt or this throws, and
-                        ' -1 leaves the value as read.
-                        If UBound(aper) = 1 Then
-                            If CInt(aper(1)) <> -1 Then
-                                Select Case CInt(aper(1))
+                        ' Rounding applies only when the placeholder splits into three comma parts
+                        ' (script, field, decimals). The third part then must convert with CInt or
+                        ' this throws, and -1 leaves the value as read.
+                        If UBound(aper) = 2 Then
+                            If CInt(aper(2)) <> -1 Then
+                                Select Case CInt(aper(2))
 
                                     Case 0, 1, 2, 3, 4, 5
                                         ' With 2 digits, 1234.5 formats to "1,234.50" under a
                                         ' comma grouping culture. The separator is stripped to
                                         ' give "1234.50", so it cannot clash with the comma in the
                                         ' number list.
-                                        arrval(i) = FormatNumber(arrval(i), CInt(aper(1)))
+                                        arrval(i) = FormatNumber(arrval(i), CInt(aper(2)))
                                         arrval(i) = arrval(i).Replace(",", "")
                                     Case Else
                                         arrval(i) = arrval(i)

@@ -123,9 +123,12 @@ Public Class VarSameScriptThread
                             mobilestr = ""
                             Dim prevcheck As Boolean = False
                             Dim mythread As Boolean = False
+                            Dim row As Integer = 0
                             Do While mydr.Read
-                                mobcount = Math.Truncate(count / MyMobileRequest)
-                                If mobcount Mod ThreadCount = mynum Then
+                                ' Batches of MyMobileRequest rows go to the threads in turn; row
+                                ' numbers them, as count restarts with each request below.
+                                mobcount = Math.Truncate(row / MyMobileRequest)
+                                If mobcount Mod mytotthread = mynum Then
                                     mythread = True
                                     mobileno = mydr("mobileno")
                                     If MyMobileFormat = "International" Then mobileno = "91" & mobileno
@@ -163,6 +166,7 @@ Public Class VarSameScriptThread
                                     End If
                                 End If
                                 count = count + 1
+                                row = row + 1
                                 ' count includes every active row, this worker's or not.
                                 If count >= MyMobileRequest Then
                                     MakeWebRequest1(mobilestr, message)
@@ -319,16 +323,16 @@ Public Class VarSameScriptThread
                         If LCase(arr(i)).Contains("volume") Then arrval(i) = mydr1("volume")
 
                         aper = arr(i).Split(",")
-                        ' With exactly two comma parts, the second part goes through CInt and
+                        ' With three comma parts (script, field, decimals), the third goes through CInt and
                         ' throws if it is not a number.
-                        If UBound(aper) = 1 Then
-                            If CInt(aper(1)) <> -1 Then
-                                Select Case CInt(aper(1))
+                        If UBound(aper) = 2 Then
+                            If CInt(aper(2)) <> -1 Then
+                                Select Case CInt(aper(2))
                                     Case 0, 1, 2, 3, 4, 5
                                         ' Example: decimals 2 and value 1234.5 give "1,234.50"
                                         ' from FormatNumber. Removing the group separators leaves
                                         ' "1234.50".
-                                        arrval(i) = FormatNumber((arrval(i)), CInt(aper(1)))
+                                        arrval(i) = FormatNumber((arrval(i)), CInt(aper(2)))
                                         arrval(i) = arrval(i).Replace(",", "")
                                     Case Else
                                         arrval(i) = arrval(i)

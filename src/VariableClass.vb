@@ -99,6 +99,43 @@ Public Class VariableClass
         End If
     End Sub
     ''' <summary>
+    ''' The thread body, as in VarSameScriptThread: each minute, the first time of day in t that
+    ''' has passed since the group's LastTime sends the group's message to each active member's
+    ''' queue file and moves LastTime to now. gflag2 ends it within a minute.
+    ''' </summary>
+    Public Sub Generatesms()
+        Dim tcon As New OleDbConnection(constr)
+        tcon.Open()
+        Do While True
+            Try
+                For a As Integer = 0 To UBound(t)
+                    Dim cmd As New OleDbCommand("Select LastTime from Variablegroup where groupname=?", tcon)
+                    cmd.Parameters.AddWithValue("?", group)
+                    Dim dr As OleDbDataReader = cmd.ExecuteReader
+                    dr.Read()
+                    Dim last As DateTime = dr.GetDateTime(0)
+                    dr.Close()
+                    If DateDiff(DateInterval.Second, Convert.ToDateTime(t(a)), last) < 0 And DateDiff(DateInterval.Second, Convert.ToDateTime(t(a)), Now) > 0 Then
+                        SendToMembers(tcon, group, Function()
+                                                              MakeSMS()
+                                                              Return message
+                                                          End Function)
+                        cmd = New OleDbCommand("update Variablegroup set LastTime=? where Groupname=? ", tcon)
+                        cmd.Parameters.AddWithValue("?", Now.ToString("yyyy-MM-dd HH:mm:ss"))
+                        cmd.Parameters.AddWithValue("?", group)
+                        cmd.ExecuteNonQuery()
+                        Exit For
+                    End If
+                Next
+            Catch ex As Exception
+                globaltext = globaltext.Insert(0, "Error while Generating SMS for Group " & group & " at " & Now & vbNewLine)
+            End Try
+            Threading.Thread.Sleep(60000)
+            If gflag2 = True Then Exit Sub
+        Loop
+    End Sub
+
+    ''' <summary>
     ''' Rebuilds message from scratch each call, using either the field layout or the template.
     ''' </summary>
     Private Sub MakeSMS()
@@ -241,14 +278,14 @@ Public Class VariableClass
                             arrval(i) = dr.Item("volume")
                         End If
                         aper = arr(i).Split(",")
-                        ' The part after the comma is a decimal count. -1 skips formatting, 0 to 5
+                        ' The third comma part is a decimal count. -1 skips formatting, 0 to 5
                         ' rounds, and anything else keeps the raw value. For example, 1234.5 with
                         ' 2 gives "1,234.50", then "1234.50" once the commas are stripped.
-                        If UBound(aper) = 1 Then
-                            If CInt(aper(1)) <> -1 Then
-                                Select Case CInt(aper(1))
+                        If UBound(aper) = 2 Then
+                            If CInt(aper(2)) <> -1 Then
+                                Select Case CInt(aper(2))
                                     Case 0, 1, 2, 3, 4, 5
-                                        arrval(i) = FormatNumber(arrval(i), aper(1), , , )
+                                        arrval(i) = FormatNumber(arrval(i), aper(2), , , )
                                         arrval(i) = arrval(i).Replace(",", "")
                                     Case Else
                                         arrval(i) = arrval(i)

@@ -9,13 +9,19 @@ Public Module TestSupport
     ''' <summary>
     ''' Runs action; every 100 ms a timer on this thread closes any open modal form (a MsgBox, a
     ''' ShowDialog) with the given result and records its text. Returns the texts seen, in order.
+    ''' Given a file, it types that path into an open or save file dialog and clicks Open or Save.
     ''' </summary>
-    Public Function AnsweringDialogs(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+    Public Function AnsweringDialogs(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal file As String = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal Then
+                                   Dim all = If(file Is Nothing OrElse Not f.Modal, New List(Of Control), ControlsOf(f))
+                                   Dim name = all.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+                                   If name IsNot Nothing Then
+                                       name.Text = file
+                                       all.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                                   ElseIf f.Modal Then
                                        Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                        seen.Add(If(message Is Nothing, f.Text, CStr(message.GetValue(f))))
                                        f.DialogResult = answer
@@ -30,6 +36,51 @@ Public Module TestSupport
             t.Dispose()
         End Try
         Return seen
+    End Function
+
+    Private Function ControlsOf(ByVal c As Control) As List(Of Control)
+        Dim all As New List(Of Control)
+        For Each child As Control In c.Controls
+            all.Add(child)
+            all.AddRange(ControlsOf(child))
+        Next
+        Return all
+    End Function
+
+    ''' <summary>
+    ''' Starts a test on a fresh database where the program itself looks for it: under dotnet test
+    ''' Application.StartupPath, from which MainModule.Connect (and so frmMain_Load) finds
+    ''' data\ODINData.mdb, is the SDK's TestHostNetFramework folder. The schema that the build
+    ''' copied beside the tests goes there, the old database file is deleted, and Connect creates
+    ''' it anew.
+    ''' </summary>
+    Public Sub FreshDatabase()
+        ElveLin.MainModule.con.Close()
+        ElveLin.MainModule.con1.Close()
+        Dim data = IO.Path.Combine(Application.StartupPath, "data")
+        IO.Directory.CreateDirectory(data)
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "ODINData.sql"), IO.Path.Combine(data, "ODINData.sql"), True)
+        For Each f In {"ODINData.mdb", "ODINData.mdb-wal", "ODINData.mdb-shm"}
+            IO.File.Delete(IO.Path.Combine(data, f))
+        Next
+        ElveLin.MainModule.Connect()
+    End Sub
+
+    ''' <summary>
+    ''' Runs sql on MainModule.con through the program's database stand-in, the ? marks taking
+    ''' values in order, and returns the rows (none for a write). The stand-in's OleDb types share
+    ''' their names with System.Data's, which makes them ambiguous here, so they are reached by
+    ''' late binding.
+    ''' </summary>
+    Public Function DbTable(ByVal sql As String, ParamArray values() As Object) As DataTable
+        Dim adapterType = GetType(ElveLin.MainModule).Assembly.GetType("System.Data.OleDb.OleDbDataAdapter")
+        Dim da As Object = Activator.CreateInstance(adapterType, sql, ElveLin.MainModule.con)
+        For Each v In values
+            da.SelectCommand.Parameters.AddWithValue("?", v)
+        Next
+        Dim dt As New DataTable
+        da.Fill(dt)
+        Return dt
     End Function
 
     ''' <summary>Lets queued window messages and timers run, for about ms milliseconds.</summary>
