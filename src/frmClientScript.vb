@@ -63,10 +63,11 @@ Public Class frmClientScript
             If cmbclient.Text <> "" Then
                 ' Each row also carries the client's mobile number, by which the sending threads
                 ' and frmQuickSMS look the scripts up.
-                Dim mobileno As Object = MasterCommand("select mobileno from clientmaster where clientname=? ", cmbclient.Text).ExecuteScalar
+                Dim mobile As New List(Of Object)
+                AddRows(mobile, "select mobileno from clientmaster where clientname=? ", cmbclient.Text)
                 RunSql("delete from clientscript where clientname=? ", cmbclient.Text)
                 For Each script As Object In lstto.Items
-                    RunSql("insert into clientscript (clientname,mobileno,scriptname,active) values (?,?,?,True)", cmbclient.Text, mobileno, script)
+                    RunSql("insert into clientscript (clientname,mobileno,scriptname,active) values (?,?,?,True)", cmbclient.Text, mobile(0), script)
                 Next
                 MsgBox("Record Saved", MsgBoxStyle.OkOnly, "Insert Record")
             End If
