@@ -149,8 +149,9 @@ Class MasterRecord
                 If TypeOf fields(i) Is CheckBox Then
                     CType(fields(i), CheckBox).Checked = grid(pos, i)
                 Else
-                    ' An empty cell (DBNull) gives empty text.
-                    fields(i).Text = grid(pos, i).ToString
+                    ' An empty cell (DBNull) gives empty text; CStr writes a date at midnight
+                    ' without its time.
+                    fields(i).Text = If(IsDBNull(grid(pos, i)), "", CStr(grid(pos, i)))
                 End If
             Next
         End If

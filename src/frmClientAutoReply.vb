@@ -37,12 +37,15 @@ Public Class frmClientAutoReply
         dtpend.Enabled = txtstart.Enabled
     End Sub
 
-    ''' <summary>Dates are written as frmAssignCredit writes them.</summary>
-    Private Sub dtpstart_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpstart.CloseUp
+    ''' <summary>
+    ''' A picked date goes into its box as frmAssignCredit writes dates (ValueChanged, as Mono's
+    ''' picker raises no CloseUp).
+    ''' </summary>
+    Private Sub dtpstart_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpstart.ValueChanged
         txtstart.Text = dtpstart.Value.ToString("MM/dd/yyyy")
     End Sub
 
-    Private Sub dtpend_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpend.CloseUp
+    Private Sub dtpend_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpend.ValueChanged
         txtend.Text = dtpend.Value.ToString("MM/dd/yyyy")
     End Sub
 

@@ -6,7 +6,7 @@
 Public Class frmClientScript
 
     Sub Entering(ByVal enable As Boolean)
-        EnableEntry(enable, New Control() {cmbclient, lstfrom, lstto, cmdadd, cmdaddall, cmdremove, cmdremoveall, cmdsave, cmdcancel}, New Control() {cmdnew, cmdedit, cmddelete})
+        EnableEntry(enable, New Control() {cmbclient, lstfrom, lstto, cmdadd, cmdaddall, cmdremove, cmdremoveall, cmdup, cmddown, cmdsave, cmdcancel}, New Control() {cmdnew, cmdedit, cmddelete})
     End Sub
 
     Sub ClearText()
