@@ -33,8 +33,8 @@ CREATE TABLE clientscript (clientname TEXT COLLATE NOCASE, mobileno TEXT COLLATE
 CREATE TABLE groupscript (groupname TEXT COLLATE NOCASE, scriptname TEXT COLLATE NOCASE, active YESNO);
 
 CREATE TABLE scriptmaster (scriptname TEXT COLLATE NOCASE, shortname TEXT COLLATE NOCASE, scripttype TEXT COLLATE NOCASE, active YESNO);
-CREATE TABLE itemmaster (scriptname TEXT COLLATE NOCASE, shortname TEXT COLLATE NOCASE, weburl TEXT COLLATE NOCASE, lineno LONG, startpos LONG, wordlength LONG, active YESNO);
-CREATE TABLE formulamaster (scriptname TEXT COLLATE NOCASE, shortname TEXT COLLATE NOCASE, formula TEXT COLLATE NOCASE, valueformat TEXT COLLATE NOCASE, active YESNO);
+CREATE TABLE itemmaster (scriptname TEXT COLLATE NOCASE, weburl TEXT COLLATE NOCASE, lineno LONG, startpos LONG, wordlength LONG, active YESNO);
+CREATE TABLE formulamaster (scriptname TEXT COLLATE NOCASE, formula TEXT COLLATE NOCASE, valueformat TEXT COLLATE NOCASE, active YESNO);
 CREATE TABLE excelitems (scriptname TEXT COLLATE NOCASE, shortname TEXT COLLATE NOCASE, excelname TEXT COLLATE NOCASE, active YESNO);
 CREATE TABLE scriptinfo (scriptname TEXT COLLATE NOCASE, shortname TEXT COLLATE NOCASE, lasttrade DOUBLE, change DOUBLE, lasttradetime TEXT COLLATE NOCASE,
   openprice DOUBLE, dayhigh DOUBLE, daylow DOUBLE, prevclose DOUBLE, volume DOUBLE);

@@ -130,8 +130,8 @@ Public Class DatabaseTests
         FreshDatabase()
         DbTable("insert into scriptmaster values (?,?,?,? ) ", "Zinc", "Z", "Market", True)
         DbTable("insert into scriptmaster values (?,?,?,? ) ", "Lead", "L", "Market", True)
-        DbTable("insert into itemmaster values (?,?,?,?,?,?,?)", "Gold", "G", "http://127.0.0.1/", 1, 1, 4, True)
-        DbTable("insert into formulamaster values (?,?,?,?,?)", "Alpha", "A", "Gold * 2", "0.00", True)
+        DbTable("insert into itemmaster values (?,?,?,?,?,?)", "Gold", "http://127.0.0.1/", 1, 1, 4, True)
+        DbTable("insert into formulamaster values (?,?,?,?)", "Alpha", "Gold * 2", "0.00", True)
         Dim scripts = "'Zinc','Lead','Gold','Alpha'"
         ' frmQuickSMS's statement.
         Dim rows = DbTable("Select scriptname from scriptmaster where scriptname in (" & scripts & ") order by scriptname union Select scriptname from itemmaster where scriptname in (" & scripts & ") order by scriptname union Select scriptname from formulamaster where scriptname in (" & scripts & ") order by scriptname").Rows

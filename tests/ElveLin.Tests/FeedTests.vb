@@ -137,7 +137,7 @@ Public Class FeedTests
         Dim f = OpenMain()
         Try
             IO.File.WriteAllText(IO.Path.Combine(folder, "acc.html"), "<html>" & vbLf & "<b>ACC 1,234.50</b>" & vbLf & "</html>" & vbLf)
-            DbTable("insert into itemmaster values ('ACC','ACC Ltd',?,1,8,8,True)", root & "/acc.html")
+            DbTable("insert into itemmaster values ('ACC',?,1,8,8,True)", root & "/acc.html")
             DbTable("insert into scriptinfo values ('ACC','ACC Ltd',0,0,'',0,0,0,0,0)")
             Box(f, "txtwebdelay").Text = "1"
             Click(f, f.cmdstartweb)
@@ -161,7 +161,7 @@ Public Class FeedTests
             DbTable("insert into scriptinfo values ('INFY','',1500,0,'',0,0,0,0,0)")
             DbTable("insert into scriptinfo values ('SPREAD','',0,0,'',0,0,0,0,0)")
             ' The last token of a formula is not looked up as a script.
-            DbTable("insert into formulamaster values ('SPREAD','','INFY - ACC + 0','0.00',True)")
+            DbTable("insert into formulamaster values ('SPREAD','INFY - ACC + 0','0.00',True)")
             Box(f, "txtfdelay").Text = "1"
             Click(f, f.cmdstartformula)
             Assert.False(Box(f, "txtfdelay").Enabled)
