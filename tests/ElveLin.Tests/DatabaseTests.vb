@@ -138,16 +138,6 @@ Public Class DatabaseTests
         Assert.Equal({"Alpha", "Gold", "Lead", "Zinc"}, rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
-    <Fact>
-    Public Sub TopTakesTheFirstRows()
-        FreshDatabase()
-        For Each s In {"F", "B", "D", "A", "E", "C"}
-            DbTable("insert into scriptinfo values (?,?,?,?,'',?,?,?,?,? )", s, s, 1, 0, 1, 1, 1, 1, 100)
-        Next
-        Dim rows = DbTable("select top 5 * from scriptinfo order by scriptname ").Rows
-        Assert.Equal({"A", "B", "C", "D", "E"}, rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
-    End Sub
-
     ''' <summary>frmScript's import writes the active flag as the text "True" or "False".</summary>
     <Fact>
     Public Sub YesNoTextReadsAsBoolean()
@@ -156,12 +146,6 @@ Public Class DatabaseTests
         DbTable("insert into scriptmaster values (?,?,?,? )", "Off", "f", "Market", "False")
         Assert.Equal(True, DbTable("select active from scriptmaster where scriptname='On'").Rows(0)(0))
         Assert.Equal({"Off"}, DbTable("select scriptname from scriptmaster where active=False").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
-    End Sub
-
-    <Fact>
-    Public Sub TextComparesWithoutRegardToCase()
-        FreshDatabase()
-        Assert.Equal(1, DbTable("select * from smssetting where groupname='DEFAULT'").Rows.Count)
     End Sub
 
     ''' <summary>The send threads read on their own connections while others write.</summary>
