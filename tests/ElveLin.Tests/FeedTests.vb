@@ -50,18 +50,6 @@ Public Class FeedTests
         Throw New TimeoutException(sql)
     End Function
 
-    Friend Shared Function StartStandIn(ByRef root As String, ByRef folder As String) As HttpStandIn.StandIn
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim port = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
-        folder = IO.Path.Combine(IO.Path.GetTempPath(), "feeds-standin-" & port)
-        root = "http://127.0.0.1:" & port
-        Dim s As New HttpStandIn.StandIn(port, folder, "Message Sent")
-        s.Start()
-        Return s
-    End Function
-
     <Fact>
     Public Sub ExtractStoresMarketWatchLines()
         Dim f = OpenMain()

@@ -34,7 +34,7 @@ Public Class MasterFormTests
     <Fact>
     Public Sub WebItemTakesTheWebSettingAndWebScriptUpdateReadsIt()
         Dim root = "", folder = ""
-        Dim s = FeedTests.StartStandIn(root, folder)
+        Dim s = StartStandIn(root, folder)
         Try
             IO.File.WriteAllText(IO.Path.Combine(folder, "gold.html"), "<html>" & vbLf & "Gold: 1,234.50 INR" & vbLf & "</html>" & vbLf)
             ' What Web Items Setting's OK leaves behind.

@@ -5,19 +5,12 @@
 Public Class MessageGatewayTests
     Implements IDisposable
 
-    Private ReadOnly folder As String
-    Private ReadOnly root As String
+    Private folder As String
+    Private root As String
     Private ReadOnly standIn As HttpStandIn.StandIn
 
     Public Sub New()
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim port = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
-        folder = IO.Path.Combine(IO.Path.GetTempPath(), "messages-standin-" & port)
-        root = "http://127.0.0.1:" & port
-        standIn = New HttpStandIn.StandIn(port, folder, "Message Sent")
-        standIn.Start()
+        standIn = StartStandIn(root, folder)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

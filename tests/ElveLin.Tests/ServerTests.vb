@@ -221,7 +221,7 @@ Public Class ServerTests
     <Fact>
     Public Sub GatewayGetsEveryMemberThroughTheGroupsThreads()
         Dim root = "", folder = ""
-        Dim gateway = FeedTests.StartStandIn(root, folder)
+        Dim gateway = StartStandIn(root, folder)
         Dim url = root & "/sms?to=<mobileno>&text=<message>"
         Dim main = OpenMain(Sub()
                                 DbTable("update settings set smsthruinternet=True, interneturl=?, mobperrequest=1, threadcount=3, response='Message Sent'", url)
@@ -252,7 +252,7 @@ Public Class ServerTests
     <Fact>
     Public Sub PostServerReceivesTheGroupsMessage()
         Dim root = "", folder = ""
-        Dim server = FeedTests.StartStandIn(root, folder)
+        Dim server = StartStandIn(root, folder)
         Dim main = OpenMain(Sub()
                                 DbTable("insert into postsetting values (?,?,1)", "'G1','G2'", root & "/post")
                                 AddScript("G1")

@@ -22,15 +22,10 @@ Public Class SettingsFormTests
     <Fact>
     Public Sub GatewaySettingsSavedAreUsedByLoadAndSender()
         FreshDatabase()
-        Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        free.Start()
-        Dim port = DirectCast(free.LocalEndpoint, Net.IPEndPoint).Port
-        free.Stop()
-        Dim listener As New Net.HttpListener
-        listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
-        listener.Start()
+        Dim root As String = Nothing, folder As String = Nothing
+        Dim standIn = StartStandIn(root, folder)
         Try
-            Dim gateway = "http://127.0.0.1:" & port & "/send?to=<mobileno>&text=<message>"
+            Dim gateway = root & "/sms?to=<mobileno>&text=<message>"
             Dim f As New frmSettings
             f.Show()
             Assert.False(f.txtURL.Enabled)
@@ -40,30 +35,21 @@ Public Class SettingsFormTests
             f.cmbmobformat.Text = "International"
             f.txtrequest.Text = "5"
             f.txtthreadcount.Text = "3"
-            f.txtresponse.Text = "Submitted"
+            f.txtresponse.Text = "Sent"
             Assert.Equal({"Record Updated"}, AnsweringDialogs(Sub() f.cmdsave.PerformClick()))
             Assert.Equal(gateway, URL)
 
             ThruInternet = False : URL = "" : MobileFormat = "" : MobileRequest = 0 : ThreadCount = 0 : ResponseAnswer = ""
             LoadMainWindow()
             Assert.True(ThruInternet)
-            Assert.Equal({gateway, "International", "5", "3", "Submitted"}, {URL, MobileFormat, CStr(MobileRequest), CStr(ThreadCount), ResponseAnswer})
+            Assert.Equal({gateway, "International", "5", "3", "Sent"}, {URL, MobileFormat, CStr(MobileRequest), CStr(ThreadCount), ResponseAnswer})
 
-            Dim asked As String = Nothing
-            Dim serve = Threading.Tasks.Task.Run(Sub()
-                                                     Dim c = listener.GetContext()
-                                                     asked = c.Request.QueryString("to")
-                                                     Dim reply = Text.Encoding.ASCII.GetBytes("Message Submitted")
-                                                     c.Response.OutputStream.Write(reply, 0, reply.Length)
-                                                     c.Response.Close()
-                                                 End Sub)
             globaltext = ""
             MakeWebRequest("919800000001", "hi")
-            Assert.True(serve.Wait(5000))
-            Assert.Equal("919800000001", asked)
+            Assert.StartsWith("919800000001" & vbTab, IO.File.ReadAllText(IO.Path.Combine(folder, "sms.log")))
             Assert.Equal("", globaltext)
         Finally
-            listener.Close()
+            standIn.Stop()
             CloseAll()
         End Try
     End Sub

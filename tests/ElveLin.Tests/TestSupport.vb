@@ -91,4 +91,20 @@ Public Module TestSupport
             Threading.Thread.Sleep(10)
         End While
     End Sub
+
+    ''' <summary>
+    ''' Starts the HTTP stand-in (gateway, live rates, post server, web pages) on a free port of
+    ''' 127.0.0.1, serving and logging in a folder of its own; root is its http://127.0.0.1:port.
+    ''' </summary>
+    Public Function StartStandIn(ByRef root As String, ByRef folder As String) As HttpStandIn.StandIn
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim port = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        folder = IO.Path.Combine(IO.Path.GetTempPath(), "standin-" & port)
+        root = "http://127.0.0.1:" & port
+        Dim s As New HttpStandIn.StandIn(port, folder, "Message Sent")
+        s.Start()
+        Return s
+    End Function
 End Module
