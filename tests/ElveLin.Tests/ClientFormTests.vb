@@ -13,9 +13,7 @@ Public Class ClientFormTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Application.OpenForms.Cast(Of Form).ToList()
-            f.Close()
-        Next
+        CloseForms()
         IO.Directory.Delete(queue, True)
     End Sub
 

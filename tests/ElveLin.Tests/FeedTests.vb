@@ -20,9 +20,7 @@ Public Class FeedTests
     Private saved() As Object
 
     Private Sub CloseMain()
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
+        CloseForms()
         For Each k In {0, 1}
             Dim name = {"Delay", "WebDelay"}(k)
             If saved(k) Is Nothing Then Application.CommonAppDataRegistry.DeleteValue(name, False) Else Application.CommonAppDataRegistry.SetValue(name, saved(k))

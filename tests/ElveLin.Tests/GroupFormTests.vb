@@ -14,9 +14,7 @@ Public Class GroupFormTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Application.OpenForms.Cast(Of Form).ToList()
-            f.Close()
-        Next
+        CloseForms()
     End Sub
 
     Private Shared Sub SelectItems(ByVal l As ListBox, ParamArray items() As String)

@@ -21,12 +21,6 @@ Public Class LicenceTests
                                 End Sub)
     End Function
 
-    Private Shared Sub CloseAll()
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
-    End Sub
-
     <Fact>
     Public Sub EachStartCountsOneUse()
         KeepingLicenceState(Sub()
@@ -36,11 +30,11 @@ Public Class LicenceTests
                                     Assert.Equal("Use 5 of 50.", Dia.lblusedtimes.Text)
                                     Assert.Equal("Used Days 2 of 15.", Dia.lbluseddays.Text)
                                     Assert.True(Dia.cmddemo.Enabled)
-                                    CloseAll()
+                                    CloseForms()
                                     Start()
                                     Assert.Equal("Use 6 of 50.", Dia.lblusedtimes.Text)
                                 Finally
-                                    CloseAll()
+                                    CloseForms()
                                 End Try
                             End Sub)
     End Sub
@@ -65,12 +59,12 @@ Public Class LicenceTests
                                     Assert.True(Dia.cmdregister.Enabled)
                                     If lastRunHours > 0 Then
                                         Assert.Contains(seen, Function(s) s.Contains("clock backwards"))
-                                        CloseAll()
+                                        CloseForms()
                                         Start()
                                         Assert.False(Dia.cmddemo.Enabled)
                                     End If
                                 Finally
-                                    CloseAll()
+                                    CloseForms()
                                 End Try
                             End Sub)
     End Sub
@@ -99,11 +93,11 @@ Public Class LicenceTests
                                     Assert.False(isRegisteredUser)
                                     Assert.True(ObjMain.Visible)
                                     Assert.False(Dia.Visible)
-                                    CloseAll()
+                                    CloseForms()
                                     Start()
                                     Assert.False(isRegisteredUser)
                                 Finally
-                                    CloseAll()
+                                    CloseForms()
                                     ObjMain = Nothing
                                 End Try
                             End Sub)
@@ -124,7 +118,7 @@ Public Class LicenceTests
             Assert.False(isRegisteredUser)
             Assert.True(ObjMain.Visible)
         Finally
-            CloseAll()
+            CloseForms()
             ObjMain = Nothing
         End Try
     End Sub

@@ -10,9 +10,7 @@ Public Class MainWindowTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
+        CloseForms()
         For i = 0 To names.Length - 1
             If kept(i) Is Nothing Then
                 Application.CommonAppDataRegistry.DeleteValue(names(i), False)

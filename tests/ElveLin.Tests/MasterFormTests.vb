@@ -10,9 +10,7 @@ Public Class MasterFormTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
+        CloseForms()
     End Sub
 
     ''' <summary>Runs a feed's loop on its own thread until done, then sets its stop flag and waits for its end.</summary>

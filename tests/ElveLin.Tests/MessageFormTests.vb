@@ -47,9 +47,7 @@ Public Class MessageFormTests
     Implements IDisposable
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
+        CloseForms()
     End Sub
 
     <Fact>

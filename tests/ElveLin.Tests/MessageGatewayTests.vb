@@ -15,9 +15,7 @@ Public Class MessageGatewayTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         standIn.Stop()
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
+        CloseForms()
         ElveLin.MainModule.ThruInternet = False
         ElveLin.MainModule.modUrl = ""
     End Sub

@@ -2,9 +2,7 @@ Public Class MessageSettingFormTests
     Implements IDisposable
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
+        CloseForms()
     End Sub
 
     Private Shared Function Row(ByVal sql As String, ParamArray values() As Object) As DataRow

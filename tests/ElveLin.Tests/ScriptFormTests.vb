@@ -9,9 +9,7 @@ Public Class ScriptFormTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Application.OpenForms.Cast(Of Form).ToList()
-            f.Close()
-        Next
+        CloseForms()
     End Sub
 
     <Fact>

@@ -56,9 +56,7 @@ Public Class ServerTests
             If Not t.Join(500) Then t.Interrupt()
             Assert.True(t.Join(5000))
         Next
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
+        CloseForms()
         For Each slots As Array In {MainModule.C_same_scr, MainModule.C_diff_scr, MainModule.C_var_same_scr, MainModule.C_var_diff_scr}
             Array.Clear(slots, 0, slots.Length)
         Next

@@ -1,9 +1,7 @@
 Public Class SettingsFormTests
 
     Private Shared Sub CloseAll()
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
+        CloseForms()
         ObjMain = Nothing
     End Sub
 

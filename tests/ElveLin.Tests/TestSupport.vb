@@ -107,4 +107,11 @@ Public Module TestSupport
         s.Start()
         Return s
     End Function
+
+    ''' <summary>Disposes every open form, as a test ends.</summary>
+    Public Sub CloseForms()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+    End Sub
 End Module
