@@ -9,16 +9,6 @@ Public Class ServerTests
     Private Shared ReadOnly Received As String = IO.Path.Combine(Queue, "receivedMessages")
     Private Shared ReadOnly Urgent As String = IO.Path.Combine(Queue, "PendingUrgentMessages")
 
-    ''' <summary>The README's preparation of the queue folders: one folder a name, the other spellings linked.</summary>
-    Shared Sub New()
-        For Each folder In {Pending, Received, Urgent}
-            IO.Directory.CreateDirectory(folder)
-        Next
-        For Each link In {"Brasatix C:/brasatix", "Sms C:/Brasatix/SMS"}
-            Process.Start(New ProcessStartInfo("ln", "-sfn " & link) With {.UseShellExecute = False}).WaitForExit()
-        Next
-    End Sub
-
     ''' <summary>
     ''' Empties the queue folders, puts setup's rows in a fresh database and opens the main window;
     ''' its servers' start buttons are enabled as a running feed leaves them.

@@ -64,7 +64,24 @@ Public Module TestSupport
             IO.File.Delete(IO.Path.Combine(data, f))
         Next
         ElveLin.MainModule.Connect()
+        PrepareQueueFolders()
     End Sub
+
+    ''' <summary>
+    ''' The README's start command: the SMS modem's queue folders under C: in the working folder,
+    ''' one folder a name and the other spellings linked. (C: is also where the file dialogs open.)
+    ''' </summary>
+    Private Sub PrepareQueueFolders()
+        If queuesPrepared Then Return
+        For Each folder In {"PendingMessages", "receivedMessages", "PendingUrgentMessages"}
+            IO.Directory.CreateDirectory(IO.Path.Combine(Environment.CurrentDirectory, "C:", "Brasatix", "Sms", "Queue", folder))
+        Next
+        For Each link In {"Brasatix C:/brasatix", "Sms C:/Brasatix/SMS"}
+            Process.Start(New ProcessStartInfo("ln", "-sfn " & link) With {.UseShellExecute = False}).WaitForExit()
+        Next
+        queuesPrepared = True
+    End Sub
+    Private queuesPrepared As Boolean
 
     ''' <summary>
     ''' Runs sql on MainModule.con through the program's database stand-in, the ? marks taking
