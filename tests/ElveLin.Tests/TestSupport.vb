@@ -13,14 +13,21 @@ Public Module TestSupport
     ''' </summary>
     Public Function AnsweringDialogs(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal file As String = Nothing) As List(Of String)
         Dim seen As New List(Of String)
+        Dim typedInto As New List(Of Form)
+        ' Mono's file dialog falls back to the Desktop folder, which a desktop session has.
+        If file IsNot Nothing Then IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                    Dim all = If(file Is Nothing OrElse Not f.Modal, New List(Of Control), ControlsOf(f))
                                    Dim name = all.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
                                    If name IsNot Nothing Then
+                                       If typedInto.Contains(f) Then Continue For
+                                       typedInto.Add(f)
                                        name.Text = file
-                                       all.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                                       ' Clicked after this tick, so that a box the click opens is answered by the next.
+                                       Dim ok = all.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save")
+                                       f.BeginInvoke(New Action(AddressOf ok.PerformClick))
                                    ElseIf f.Modal Then
                                        Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                        seen.Add(If(message Is Nothing, f.Text, CStr(message.GetValue(f))))
