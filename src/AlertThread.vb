@@ -304,11 +304,10 @@ Public Class AlertThread
                     End If
                 End If
             Else
-                ' A credit of 0 gets no reminder. The step comes from remain1 / notime1, not from
-                ' remain2.
+                ' A credit of 0 gets no reminder. The step is remain2 / notime2.
                 If ldr1.Item("smscredit") <= remain2 And ldr1.Item("smscredit") <> 0 Then
                     days = ldr1.Item("smscredit")
-                    incvalue = remain1 / notime1
+                    incvalue = remain2 / notime2
                     ' This path has no same-day guard. The reminder itself costs a credit, though,
                     ' so the count moves off the multiple after it is sent.
                     If days Mod incvalue = 0 Then

@@ -467,7 +467,7 @@ Public Class AutoReplyClass
         Else
 
             newgr = message
-            GenerateReply(answer)
+            ' No group message is built for a number that is no client, so it gets no reply.
 
         End If
 
@@ -616,7 +616,7 @@ Public Class AutoReplyClass
                 If tdr("smscredit") <= remain2 And tdr("smscredit") <> 0 Then
 
                     ll = tdr("smscredit")
-                    dd = CInt(remain1 / notime1)
+                    dd = CInt(remain2 / notime2)
 
                     If (ll Mod dd) = 0 Then
 

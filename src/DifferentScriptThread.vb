@@ -146,8 +146,7 @@ Public Class DifferentScriptThread
                                 mcom6.Parameters.AddWithValue("@groupname", sgroup)
                                 mdr6 = mcom6.ExecuteReader
                                 If mdr6.Read Then
-                                    ' The separator is stored as the word "Space" for a blank. The
-                                    ' template branch uses the stored value as is.
+                                    ' The separator is stored as the word "Space" for a blank.
                                     If mdr6("optseperator") = "Space" Then
                                         s = " "
                                     Else
@@ -218,29 +217,38 @@ Public Class DifferentScriptThread
                                     End If
                                 End If
                                 mdr6.Close()
-                                ' Expiry and credit reminders go before the quote message and are
-                                ' checked only when at least one reminder template is configured.
-                                If MainModule.expire1 <> "" Or MainModule.expire2 <> "" Then CheckInternetExpire1(filename)
-                                ' The International format prefixes "91" to the stored number.
-                                If MyMobileFormat = "International" Then
-                                    mobilestr = "91" & filename
+                                If ThruInternet = False Then
+                                    ' Through the SMS modem's queue folders, GenerateSMS checks the
+                                    ' reminders, writes <number>.txt and takes the credit.
+                                    SyncLock con
+                                        MainModule.GenerateSMS(filename, message)
+                                    End SyncLock
+                                    create = True
                                 Else
-                                    mobilestr = filename
+                                    ' Expiry and credit reminders go before the quote message and are
+                                    ' checked only when at least one reminder template is configured.
+                                    If MainModule.expire1 <> "" Or MainModule.expire2 <> "" Then CheckInternetExpire1(filename)
+                                    ' The International format prefixes "91" to the stored number.
+                                    If MyMobileFormat = "International" Then
+                                        mobilestr = "91" & filename
+                                    Else
+                                        mobilestr = filename
+                                    End If
+                                    MakeWebRequest1(mobilestr, message)
+                                    gSMSCounter = gSMSCounter + 1
+                                    create = True
+
+                                    mcom2 = New System.Data.OleDb.OleDbCommand("update clientmaster set smscredit=smscredit-1 where mobileno=? and clienttype='According To Credit' ", con1)
+                                    mcom2.Parameters.AddWithValue("@mobileno", filename)
+                                    mcom2.ExecuteNonQuery()
+
+                                    ' This runs after the decrement so it sees the new balance. A
+                                    ' client with 1 credit drops to 0 and is deactivated. The
+                                    ' clienttype filter leaves date-based clients unchanged.
+                                    mcom2 = New System.Data.OleDb.OleDbCommand("update clientmaster set active=False where mobileno=? and clienttype='According To Credit' and smscredit<=0 ", con1)
+                                    mcom2.Parameters.AddWithValue("@mobileno", filename)
+                                    mcom2.ExecuteNonQuery()
                                 End If
-                                MakeWebRequest1(mobilestr, message)
-                                gSMSCounter = gSMSCounter + 1
-                                create = True
-
-                                mcom2 = New System.Data.OleDb.OleDbCommand("update clientmaster set smscredit=smscredit-1 where mobileno=? and clienttype='According To Credit' ", con1)
-                                mcom2.Parameters.AddWithValue("@mobileno", filename)
-                                mcom2.ExecuteNonQuery()
-
-                                ' This runs after the decrement so it sees the new balance. A
-                                ' client with 1 credit drops to 0 and is deactivated. The
-                                ' clienttype filter leaves date-based clients unchanged.
-                                mcom2 = New System.Data.OleDb.OleDbCommand("update clientmaster set active=False where mobileno=? and clienttype='According To Credit' and smscredit<=0 ", con1)
-                                mcom2.Parameters.AddWithValue("@mobileno", filename)
-                                mcom2.ExecuteNonQuery()
                             End If
                             count = count + 1
                         Loop
@@ -260,7 +268,11 @@ Public Class DifferentScriptThread
                                 mcom6.Parameters.AddWithValue("@groupname", sgroup)
                                 mdr6 = mcom6.ExecuteReader
                                 If mdr6.Read Then
-                                    s = mdr6("optseperator")
+                                    If mdr6("optseperator") = "Space" Then
+                                        s = " "
+                                    Else
+                                        s = mdr6("optseperator")
+                                    End If
                                     If mdr6("header").ToString <> "" Then
                                         message = mdr6("header") & s
                                     Else
@@ -359,24 +371,31 @@ Public Class DifferentScriptThread
                                     End If
                                 End If
                                 mdr6.Close()
-                                If MainModule.expire1 <> "" Or MainModule.expire2 <> "" Then CheckInternetExpire1(filename)
-                                If MyMobileFormat = "International" Then
-                                    mobilestr = "91" & filename
+                                If ThruInternet = False Then
+                                    SyncLock con
+                                        MainModule.GenerateSMS(filename, message)
+                                    End SyncLock
+                                    create = True
                                 Else
-                                    mobilestr = filename
+                                    If MainModule.expire1 <> "" Or MainModule.expire2 <> "" Then CheckInternetExpire1(filename)
+                                    If MyMobileFormat = "International" Then
+                                        mobilestr = "91" & filename
+                                    Else
+                                        mobilestr = filename
+                                    End If
+                                    MakeWebRequest1(mobilestr, message)
+                                    gSMSCounter = gSMSCounter + 1
+
+                                    create = True
+
+                                    mcom2 = New System.Data.OleDb.OleDbCommand("update clientmaster set smscredit=smscredit-1 where mobileno=? and clienttype='According To Credit' ", con1)
+                                    mcom2.Parameters.AddWithValue("@mobileno", filename)
+                                    mcom2.ExecuteNonQuery()
+
+                                    mcom2 = New System.Data.OleDb.OleDbCommand("update clientmaster set active=False where mobileno=? and clienttype='According To Credit' and smscredit<=0 ", con1)
+                                    mcom2.Parameters.AddWithValue("@mobileno", filename)
+                                    mcom2.ExecuteNonQuery()
                                 End If
-                                MakeWebRequest1(mobilestr, message)
-                                gSMSCounter = gSMSCounter + 1
-
-                                create = True
-
-                                mcom2 = New System.Data.OleDb.OleDbCommand("update clientmaster set smscredit=smscredit-1 where mobileno=? and clienttype='According To Credit' ", con1)
-                                mcom2.Parameters.AddWithValue("@mobileno", filename)
-                                mcom2.ExecuteNonQuery()
-
-                                mcom2 = New System.Data.OleDb.OleDbCommand("update clientmaster set active=False where mobileno=? and clienttype='According To Credit' and smscredit<=0 ", con1)
-                                mcom2.Parameters.AddWithValue("@mobileno", filename)
-                                mcom2.ExecuteNonQuery()
                             End If
                             count = count + 1
                         Loop
@@ -456,12 +475,12 @@ Public Class DifferentScriptThread
                     End If
                 End If
             Else
-                ' Credit reminders use the remain2 threshold but the same remain1/notime1
+                ' Credit reminders use the remain2 threshold and the remain2/notime2
                 ' interval. Zero credit is excluded. Each reminder costs one credit and can
                 ' deactivate the client, in the same order as the main send.
                 If (mdr1("smscredit") <= remain2) And (mdr1("smscredit") <> 0) Then
                     Dim TotalCount As Integer = CInt(mdr1("smscredit"))
-                    Dim getnovall = CInt(remain1 / notime1)
+                    Dim getnovall = CInt(remain2 / notime2)
                     If TotalCount Mod getnovall = 0 Then
                         Dim message1 As String = MainModule.expire2
                         message1 = message1.Replace("<credit>", mdr1("smscredit"))

@@ -20,20 +20,18 @@ Public Class FormulaUpdate
                     formula = read("formula")
                     strn = formula
                     arr = formula.Split(" ")
-                    ' Only the tokens before the last space-separated one are looked up as script
-                    ' names.
-                    For i = 0 To UBound(arr) - 1
+                    For i = 0 To UBound(arr)
                         str = arr(i)
                         Dim com1 As New OleDb.OleDbCommand("select * from scriptinfo where scriptname=? ", con)
                         com1.Parameters.AddWithValue("?", str)
                         Dim read1 As OleDb.OleDbDataReader = com1.ExecuteReader
                         If read1.Read Then
-                            ' Replace changes every occurrence, including inside longer tokens.
-                            strn = strn.Replace(str, read1("lasttrade"))
+                            arr(i) = read1("lasttrade")
                          
                         End If
                         read1.Close()
                     Next
+                    strn = Join(arr, " ")
                     Dim dt As New DataTable
                     ' For example, "62.5 * 2" gives 125. Any token left unreplaced makes Compute
                     ' throw, which ends this pass.
@@ -55,8 +53,7 @@ Public Class FormulaUpdate
                 Next
             Catch ex As Exception
                 globaltext = globaltext.Insert(0, "Error while Calculating Rate From Formula " & Now & ex.Message & vbNewLine)
-                ' The error path waits gWebDelay, not gFDelay.
-                For i = 1 To gWebDelay
+                For i = 1 To gFDelay
                     System.Threading.Thread.Sleep(1000)
                     If gflag5 = True Then Exit Sub
                 Next

@@ -55,6 +55,7 @@ Public Class LiveRatesClass
                             ' least nine fields. Val gives 0 for text that does not start with
                             ' a number.
                             a = lines(i).Split(",")
+                            sname = ""
                             tcom1 = New OleDbCommand("select * from scriptmaster where scriptname='" & a(0).Replace("'", "''") & "' ", tcon1)
                             tdr1 = tcom1.ExecuteReader
                             If tdr1.Read = True Then

@@ -402,12 +402,12 @@ Module MainModule
                 End If
             Else
                 ' A credit reminder fires while credit is positive, at most remain2, and a
-                ' multiple of the same n taken from remain1 / notime1. The reminder itself costs
+                ' multiple of n, taken from remain2 / notime2. The reminder itself costs
                 ' one credit, so the next call sees a value that is no longer a multiple unless n
                 ' is 1.
                 If dr1("smscredit") <= remain2 And dr1("smscredit") <> 0 Then
                     Dim reAlert As Integer = dr1("smscredit")
-                    Dim n As Integer = remain1 / notime1
+                    Dim n As Integer = remain2 / notime2
                     If reAlert Mod n = 0 Then
                         Dim strtext As String = expire2
                         Dim pno As String
@@ -472,7 +472,7 @@ Module MainModule
                 ' needed here.
                 If dr1("smscredit") <= remain2 And dr1("smscredit") <> 0 Then
                     Dim reAlert As Integer = dr1("smscredit")
-                    Dim n As Integer = remain1 / notime1
+                    Dim n As Integer = remain2 / notime2
                     If reAlert Mod n = 0 Then
                         Dim strtext As String = expire2
                         strtext = strtext.Replace("<credit>", dr1("smscredit"))
@@ -601,9 +601,9 @@ Module MainModule
     Sub Generate(ByVal filename As String, ByVal message As String)
 
         If isRegisteredUser = False Then
-            ' An unregistered copy cuts a message longer than 135 characters to 134 before adding
+            ' An unregistered copy cuts a message longer than 134 characters to 134 before adding
             ' the 26-character footer, which gives 160 characters.
-            If message.Length > 135 Then
+            If message.Length > 134 Then
                 message = message.Remove(134)
                 message = message.Insert(134, " Powered by smsmgr.example")
             Else

@@ -185,10 +185,10 @@ Public Class SameScriptThread
                     End While
                     dr.Close()
 
-                    ' Numbers left after the last row go out here. create is not set, so a cycle
-                    ' whose only request is this one writes no log line.
+                    ' Numbers left after the last row go out here.
                     If mobilestr <> "" Then
                         MakeWebRequest1(mobilestr, message)
+                        create = True
                     End If
 
                     If create = True Then
@@ -468,13 +468,13 @@ Public Class SameScriptThread
                     End If
                 End If
             Else
-                ' Credit reminders use remain2 as the threshold but the remain1/notime1 step. They
+                ' Credit reminders use remain2 as the threshold and the remain2/notime2 step. They
                 ' have no daily guard and are skipped at exactly zero credit.
                 If mdr1("smscredit") <= remain2 And mdr1("smscredit") <> 0 Then
                     Dim k, mod1 As Integer
                     Dim aa, CurrentMsg As String
                     k = mdr1("smscredit")
-                    mod1 = CInt(remain1 / notime1)
+                    mod1 = CInt(remain2 / notime2)
                     If k Mod mod1 = 0 Then
                         aa = expire2
                         aa = aa.Replace("<credit>", mdr1("smscredit"))

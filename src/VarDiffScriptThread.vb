@@ -205,34 +205,43 @@ StartGenerate:
                             End If
                             msdr11.Close()
 
-                            ' Reminders are checked only when at least one reminder text is
-                            ' configured, and they go out before the regular message.
-                            If expire1 <> "" Or expire2 <> "" Then CheckInternetExpire1(filename)
-
-                            Dim temp1 As String
-                            ' In "International" format the fixed prefix "91" is added. Otherwise
-                            ' the number is sent as stored.
-                            If MyMobileFormat = "International" Then
-                                temp1 = "91" & filename
+                            If ThruInternet = False Then
+                                ' Through the SMS modem's queue folders, GenerateSMS checks the
+                                ' reminders, writes <number>.txt and takes the credit.
+                                SyncLock con
+                                    MainModule.GenerateSMS(filename, message)
+                                End SyncLock
+                                create = True
                             Else
-                                temp1 = filename
+                                ' Reminders are checked only when at least one reminder text is
+                                ' configured, and they go out before the regular message.
+                                If expire1 <> "" Or expire2 <> "" Then CheckInternetExpire1(filename)
+
+                                Dim temp1 As String
+                                ' In "International" format the fixed prefix "91" is added. Otherwise
+                                ' the number is sent as stored.
+                                If MyMobileFormat = "International" Then
+                                    temp1 = "91" & filename
+                                Else
+                                    temp1 = filename
+                                End If
+                                MakeWebRequest1(temp1, message)
+
+                                gSMSCounter = gSMSCounter + 1
+                                create = True
+
+                                ' Only 'According To Credit' clients are charged. This runs after
+                                ' every send attempt, since MakeWebRequest1 never reports failure.
+                                mcom10 = New OleDbCommand("update clientmaster set smscredit=smscredit-1 where mobileno=? and clienttype='According To Credit' ", mcon)
+                                mcom10.Parameters.AddWithValue("?", filename)
+                                mcom10.ExecuteNonQuery()
+
+                                ' Deactivated clients drop out of the Active=True client query on
+                                ' later passes.
+                                mcom10 = New OleDbCommand("update clientmaster set active=False where mobileno=? and clienttype='According To Credit' and smscredit<=0 ", mcon)
+                                mcom10.Parameters.AddWithValue("?", filename)
+                                mcom10.ExecuteNonQuery()
                             End If
-                            MakeWebRequest1(temp1, message)
-
-                            gSMSCounter = gSMSCounter + 1
-                            create = True
-
-                            ' Only 'According To Credit' clients are charged. This runs after
-                            ' every send attempt, since MakeWebRequest1 never reports failure.
-                            mcom10 = New OleDbCommand("update clientmaster set smscredit=smscredit-1 where mobileno=? and clienttype='According To Credit' ", mcon)
-                            mcom10.Parameters.AddWithValue("?", filename)
-                            mcom10.ExecuteNonQuery()
-
-                            ' Deactivated clients drop out of the Active=True client query on
-                            ' later passes.
-                            mcom10 = New OleDbCommand("update clientmaster set active=False where mobileno=? and clienttype='According To Credit' and smscredit<=0 ", mcon)
-                            mcom10.Parameters.AddWithValue("?", filename)
-                            mcom10.ExecuteNonQuery()
 
 
                         End If
@@ -265,7 +274,7 @@ StartGenerate:
                             mcom10.Parameters.AddWithValue("?", sstrgroup)
                             msdr11 = mcom10.ExecuteReader()
                             If msdr11.Read() Then
-                                s = msdr11("optseperator")
+                                If msdr11("optseperator") = "Space" Then s = " " Else s = msdr11("optseperator")
                                 If msdr11("header").ToString <> "" Then
                                     message = msdr11("header") & s
                                 Else
@@ -358,25 +367,32 @@ StartGenerate:
                             End If
                             msdr11.Close()
 
-                            If expire1 <> "" Or expire2 <> "" Then CheckInternetExpire1(filename)
-
-                            Dim temp1 As String
-                            If MyMobileFormat = "International" Then
-                                temp1 = "91" & filename
+                            If ThruInternet = False Then
+                                SyncLock con
+                                    MainModule.GenerateSMS(filename, message)
+                                End SyncLock
+                                create = True
                             Else
-                                temp1 = filename
+                                If expire1 <> "" Or expire2 <> "" Then CheckInternetExpire1(filename)
+
+                                Dim temp1 As String
+                                If MyMobileFormat = "International" Then
+                                    temp1 = "91" & filename
+                                Else
+                                    temp1 = filename
+                                End If
+                                MakeWebRequest1(temp1, message)
+                                gSMSCounter = gSMSCounter + 1
+                                create = True
+
+                                mcom10 = New OleDbCommand("update clientmaster set smscredit=smscredit-1 where mobileno=? and clienttype='According To Credit' ", mcon)
+                                mcom10.Parameters.AddWithValue("?", filename)
+                                mcom10.ExecuteNonQuery()
+
+                                mcom10 = New OleDbCommand("update clientmaster set active=False where mobileno=? and clienttype='According To Credit' and smscredit<=0 ", mcon)
+                                mcom10.Parameters.AddWithValue("?", filename)
+                                mcom10.ExecuteNonQuery()
                             End If
-                            MakeWebRequest1(temp1, message)
-                            gSMSCounter = gSMSCounter + 1
-                            create = True
-
-                            mcom10 = New OleDbCommand("update clientmaster set smscredit=smscredit-1 where mobileno=? and clienttype='According To Credit' ", mcon)
-                            mcom10.Parameters.AddWithValue("?", filename)
-                            mcom10.ExecuteNonQuery()
-
-                            mcom10 = New OleDbCommand("update clientmaster set active=False where mobileno=? and clienttype='According To Credit' and smscredit<=0 ", mcon)
-                            mcom10.Parameters.AddWithValue("?", filename)
-                            mcom10.ExecuteNonQuery()
 
 
                         End If
@@ -468,12 +484,12 @@ WaitNextMinute:
                     End If
                 End If
             Else
-                ' Credit reminders use remain2 as the threshold but the interval from remain1 and
-                ' notime1. A client with zero credit gets none.
+                ' Credit reminders use remain2 as the threshold and the interval from remain2 and
+                ' notime2. A client with zero credit gets none.
                 If mdr1("smscredit") <= remain2 And mdr1("smscredit") <> 0 Then
                     Dim remaining, multiple As Integer
                     remaining = mdr1("smscredit")
-                    multiple = remain1 / notime1
+                    multiple = remain2 / notime2
                     If (remaining Mod multiple) = 0 Then
                         Dim message As String
                         message = expire2

@@ -179,6 +179,7 @@ Public Class VarSameScriptThread
                             ' Sends the last partial batch.
                             If mobilestr <> "" Then
                                 MakeWebRequest1(mobilestr, message)
+                                create = True
                             End If
                             If create = True Then
                                 globaltext = globaltext.Insert(0, "Generated SMS for Group " & group & " at " & Now & vbNewLine)
@@ -405,11 +406,11 @@ Public Class VarSameScriptThread
                     End If
                 End If
             Else
-                ' Credit reminders have no daily limit. They use remain1/notime1 for the interval
+                ' Credit reminders have no daily limit. They use remain2/notime2 for the interval
                 ' and cost the client one extra credit each.
                 If mdr1("smscredit") <= remain2 And mdr1("smscredit") <> 0 Then
                     Dim diffdate As Integer = mdr1("smscredit")
-                    Dim notime As Integer = remain1 / notime1
+                    Dim notime As Integer = remain2 / notime2
                     If diffdate Mod notime = 0 Then
                         Dim msg1 As String
                         msg1 = expire2

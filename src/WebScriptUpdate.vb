@@ -11,7 +11,7 @@ Public Class WebScriptUpdate
         Dim webconn As OleDb.OleDbConnection
         webconn = New OleDb.OleDbConnection(constr)
         Dim sqlstr, ScriptName As String
-        Dim webrate As Single
+        Dim webrate As Double
         Dim newstr, webcontent As String
         Dim dr_item As OleDbDataReader
         webconn.Open()

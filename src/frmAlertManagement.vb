@@ -213,12 +213,12 @@ Public Class frmAlertManagement
                 txtmobile.Text = dgalert.Item(pos, 6)
             End If
             ' Groups and contacts are stored as a quoted list, e.g. 'North','South'. An item is
-            ' checked if its name appears in that text.
+            ' checked if its quoted name appears in that text.
             If str = "Groups" Then
                 rdogroups.Checked = True
                 groups = dgalert.Item(pos, 6)
                 For i = 0 To chkgroup.Items.Count - 1 Step 1
-                    If groups.Contains(chkgroup.Items(i)) Then
+                    If groups.Contains("'" & chkgroup.Items(i) & "'") Then
                         chkgroup.SetItemChecked(i, True)
                     End If
                 Next
@@ -227,7 +227,7 @@ Public Class frmAlertManagement
                 rdocontacts.Checked = True
                 contacts = dgalert.Item(pos, 6)
                 For i = 0 To chkcontact.Items.Count - 1 Step 1
-                    If contacts.Contains(chkcontact.Items(i)) Then
+                    If contacts.Contains("'" & chkcontact.Items(i) & "'") Then
                         chkcontact.SetItemChecked(i, True)
                     End If
                 Next

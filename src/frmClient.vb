@@ -144,6 +144,8 @@ Public Class frmClient
             ' assigned.
             If dgclient.Item(pos, 1).ToString <> vbNullString Then
                 cmbcity.Text = dgclient.Item(pos, 1)
+            Else
+                cmbcity.Text = ""
             End If
             txtmobileno.Text = dgclient.Item(pos, 2)
             If dgclient.Item(pos, 3).ToString <> vbNullString Then

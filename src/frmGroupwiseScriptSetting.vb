@@ -339,9 +339,8 @@ Public Class frmGroupwiseScriptSetting
                 mes = txtheader.Text & opt
             End If
             If chktime.Checked Then
-                ' The preview shows the current short time. txttime is stored but never added
-                ' here.
-                mes = mes & Now.ToShortTimeString() & opt
+                ' The preview shows txttime and the current short time.
+                mes = mes & txttime.Text & Now.ToShortTimeString() & opt
             End If
             ' Splitting on "<" leaves any text before the first tag in arr(0), which the loops
             ' skip. Each later piece is cut at ">", so "<shortname,-1> <lasttrade,2>" gives arr(1)

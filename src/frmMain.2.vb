@@ -574,6 +574,7 @@ Partial Public Class frmMain
                     gflag3 = 1
                     gflag4 = 1
                     gflag5 = 1
+                    gflag6 = 1
 
                     gauto = 1
                     gpost = 1
@@ -641,8 +642,9 @@ Partial Public Class frmMain
         da = New OleDbDataAdapter("select * from fixedgroup where active=True order by groupname", con)
         da.Fill(groups)
         For Each g As DataRow In groups.Rows
-            If ThruInternet Then
-                n = GroupThreadCount(g("groupname"))
+            If ThruInternet Or g("samescripts") = False Then
+                ' Through the queue folders a different-scripts group runs one thread.
+                n = If(ThruInternet, GroupThreadCount(g("groupname")), 1)
                 For k = 0 To n - 1
                     If g("samescripts") = True Then
                         C_same_scr(ns) = New SameScriptThread(g("groupname"), n, k, g("TimeInterval"), g("starttime"), g("endtime"))
@@ -668,8 +670,9 @@ Partial Public Class frmMain
         da = New OleDbDataAdapter("select * from variablegroup where active=True order by groupname", con)
         da.Fill(groups)
         For Each g As DataRow In groups.Rows
-            If ThruInternet Then
-                n = GroupThreadCount(g("groupname"))
+            If ThruInternet Or g("samescripts") = False Then
+                ' Through the queue folders a different-scripts group runs one thread.
+                n = If(ThruInternet, GroupThreadCount(g("groupname")), 1)
                 For k = 0 To n - 1
                     If g("samescripts") = True Then
                         C_var_same_scr(nvs) = New VarSameScriptThread(g("groupname"), n, k, g("TimeDifference"))

@@ -35,8 +35,7 @@ Public Class frmQuickSMS
     End Sub
 
     ''' <summary>
-    ''' Lists names from four tables, each sorted on its own. Names from excelitems appear here, but
-    ''' CreateMes never matches them.
+    ''' Lists names from four tables, each sorted on its own.
     ''' </summary>
     Public Sub FillScript()
         'Find Dyanamic Script
@@ -316,8 +315,8 @@ Public Class frmQuickSMS
                     End If
                 End If
             Else
-                ' Only scriptmaster, itemmaster and formulamaster are searched.
-                com2 = New OleDb.OleDbCommand("Select scriptname from scriptmaster where scriptname in (" & scripts & ") order by scriptname union Select scriptname from itemmaster where scriptname in (" & scripts & ") order by scriptname union Select scriptname from formulamaster where scriptname in (" & scripts & ") order by scriptname", con)
+                ' scriptmaster, itemmaster, formulamaster and excelitems are searched.
+                com2 = New OleDb.OleDbCommand("Select scriptname from scriptmaster where scriptname in (" & scripts & ") order by scriptname union Select scriptname from itemmaster where scriptname in (" & scripts & ") order by scriptname union Select scriptname from formulamaster where scriptname in (" & scripts & ") order by scriptname union Select scriptname from excelitems where scriptname in (" & scripts & ") order by scriptname", con)
                 dr2 = com2.ExecuteReader
             End If
 

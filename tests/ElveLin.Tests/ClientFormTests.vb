@@ -91,9 +91,12 @@ Public Class ClientFormTests
     <Fact>
     Public Sub DeletesPickedClient()
         AddClient("Asha", "9000000001")
-        AddClient("Ravi", "9000000002")
+        AddClient("Ravi", "9000000002", "")
         Dim f = Open(Of frmClient)()
+        PickRow(f.dgclient, 0)
+        ' A picked client with no city clears the box.
         PickRow(f.dgclient, 1)
+        Assert.Equal("", f.Ctl("cmbcity").Text)
         Assert.Equal({"Record Deleted"}, Click(f.cmddelete))
         Assert.Equal({"Asha"}, Column("select clientname from clientmaster"))
         Assert.Equal("1 Records", f.lblcount.Text)

@@ -122,13 +122,14 @@ Public Class FeedTests
         Dim s = StartStandIn(root, folder)
         Dim f = OpenMain()
         Try
-            IO.File.WriteAllText(IO.Path.Combine(folder, "acc.html"), "<html>" & vbLf & "<b>ACC 1,234.50</b>" & vbLf & "</html>" & vbLf)
+            ' The rate is stored as read, with no single-precision noise (1234.43994140625).
+            IO.File.WriteAllText(IO.Path.Combine(folder, "acc.html"), "<html>" & vbLf & "<b>ACC 1,234.44</b>" & vbLf & "</html>" & vbLf)
             DbTable("insert into itemmaster values ('ACC',?,1,8,8,True)", root & "/acc.html")
             DbTable("insert into scriptinfo values ('ACC','ACC Ltd',0,0,'',0,0,0,0,0)")
             Box(f, "txtwebdelay").Text = "1"
             Click(f, f.cmdstartweb)
             Assert.False(Box(f, "txtwebdelay").Enabled)
-            WaitRow("select * from scriptinfo where scriptname='ACC' and lasttrade=1234.5")
+            WaitRow("select * from scriptinfo where scriptname='ACC' and lasttrade=1234.44")
             Click(f, f.cmdstopweb)
             Assert.True(MainModule.thr_w.Join(3000))
             Assert.True(Box(f, "txtwebdelay").Enabled)
@@ -143,11 +144,11 @@ Public Class FeedTests
     Public Sub FormulaFeedComputesOverTwoScripts()
         Dim f = OpenMain()
         Try
-            DbTable("insert into scriptinfo values ('ACC','',1234.5,0,'',0,0,0,0,0)")
-            DbTable("insert into scriptinfo values ('INFY','',1500,0,'',0,0,0,0,0)")
+            DbTable("insert into scriptinfo values ('GOLD','',1500,0,'',0,0,0,0,0)")
+            DbTable("insert into scriptinfo values ('GOLDM','',1234.5,0,'',0,0,0,0,0)")
             DbTable("insert into scriptinfo values ('SPREAD','',0,0,'',0,0,0,0,0)")
-            ' The last token of a formula is not looked up as a script.
-            DbTable("insert into formulamaster values ('SPREAD','INFY - ACC + 0','0.00',True)")
+            ' Each word is looked up, the last one too, and a name inside a longer one is left alone.
+            DbTable("insert into formulamaster values ('SPREAD','GOLD - GOLDM','0.00',True)")
             Box(f, "txtfdelay").Text = "1"
             Click(f, f.cmdstartformula)
             Assert.False(Box(f, "txtfdelay").Enabled)
@@ -166,7 +167,7 @@ Public Class FeedTests
         Dim s = StartStandIn(root, folder)
         Dim f = OpenMain()
         Try
-            IO.File.WriteAllText(IO.Path.Combine(folder, "rates.txt"), "ACC,1234.5,12.5,1220,1240,1215,1222,34500,15:29" & vbLf)
+            IO.File.WriteAllText(IO.Path.Combine(folder, "rates.txt"), "ACC,1234.5,12.5,1220,1240,1215,1222,34500,15:29" & vbLf & "NIFTY,1.5,0,1,2,1,1,10,15:29" & vbLf)
             DbTable("insert into scriptmaster values ('ACC','ACC Ltd','Equity',True)")
             Box(f, "txturl").Text = root & "/live"
             Box(f, "txtbdelay").Text = "1"
@@ -174,6 +175,8 @@ Public Class FeedTests
             Assert.False(Box(f, "txturl").Enabled)
             Dim acc = WaitRow("select * from scriptinfo where scriptname='ACC'")
             Assert.Equal("ACC Ltd 1234.5 12.5 15:29 1220 1240 1215 1222 34500", String.Join(" ", acc.ItemArray.Skip(1)))
+            ' A script missing from the script master has no short name, not the line before's.
+            Assert.Equal("", WaitRow("select * from scriptinfo where scriptname='NIFTY'")("shortname"))
             Click(f, f.cmdstoplive)
             Assert.True(MainModule.thr_b.Join(3000))
             Assert.True(Box(f, "txturl").Enabled)

@@ -83,6 +83,7 @@ Public Class MainWindowTests
         Assert.Equal({"12", "35", "40", "50", "15", "http://127.0.0.1:9/live"}, names.Select(Function(n) CStr(Application.CommonAppDataRegistry.GetValue(n))))
 
         Ctl(m, "txtbdelay").Text = "20"
+        ElveLin.MainModule.gflag6 = False
         AnsweringDialogs(Sub() m.mnuexit.PerformClick(), DialogResult.Yes)
         ' Application.Exit posts a quit message to this thread; taking it here keeps it from ending
         ' the next test's first message box.
@@ -90,5 +91,7 @@ Public Class MainWindowTests
         Assert.True(m.IsDisposed)
         Assert.Equal("20", Application.CommonAppDataRegistry.GetValue("BrasatixDelay"))
         Assert.True(ElveLin.MainModule.gflag2)
+        ' The Excel feed is told to stop too.
+        Assert.True(ElveLin.MainModule.gflag6)
     End Sub
 End Class

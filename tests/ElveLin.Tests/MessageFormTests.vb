@@ -79,19 +79,22 @@ Public Class MessageFormTests
     <Fact>
     Public Sub QuickSmsToCheckedContactsInANewLayoutWithChosenScripts()
         Market()
+        DbTable("insert into excelitems values ('SILVERX','SILVER','SILVER-F',True)")
+        DbTable("insert into scriptinfo values ('SILVERX','SILVER',74,0,'10:32',74,75,73,74,100)")
         Dim f = Open(Of ElveLin.frmQuickSMS)()
         f.rdocontacts.Checked = True
         Tick(f.chkcontact, "Mona")
         f.rdonew.Checked = True
         f.rdoselection.Checked = True
         Tick(f.chkscript, "NIFTY1")
+        Tick(f.chkscript, "SILVERX")
         f.chkshort.Checked = True
         f.txtsn.Text = "S:"
         f.chkhigh.Checked = True
         f.txth.Text = "H:"
         Click(f.cmdsend)
-        ' The chosen script, not Mona's own GOLD1, in the form's own layout.
-        Assert.Equal("S:NIFTYH:1240 " & Footer, Queue()("9000000003"))
+        ' The chosen scripts, an Excel-fed one too, not Mona's own GOLD1, in the form's own layout.
+        Assert.Equal("S:NIFTYH:1240 S:SILVERH:75 " & Footer, Queue()("9000000003"))
     End Sub
 
     <Fact>
@@ -154,10 +157,12 @@ Public Class MessageFormTests
         Finally
             ElveLin.MainModule.isRegisteredUser = False
         End Try
-        ' A demo copy cuts a part over 135 characters to 134 and adds its footer: 160 in all.
+        ' A demo copy cuts a part over 134 characters to 134 and adds its footer: 160 in all.
         ElveLin.MainModule.GenerateSMS("9000000009", words)
         Assert.Equal(words.Substring(0, 134) & Footer, Queue()("9000000009_2"))
         Assert.Equal(words.Substring(154) & Footer, Queue()("9000000009_3"))
+        ElveLin.MainModule.GenerateSMS("9000000009", words.Substring(0, 135))
+        Assert.Equal(words.Substring(0, 134) & Footer, Queue()("9000000009_4"))
     End Sub
 
     <Fact>
@@ -196,5 +201,21 @@ Public Class MessageFormTests
         Assert.Equal("Renew by " & CStr(Today.AddDays(5)) & Footer, q("9000000002"))
         Assert.Equal("Tip one" & Footer, q("9000000002_1"))
         Assert.Equal("Tip two" & Footer, q("9000000002_2"))
+
+        ' A credit client's reminders step by the credit row's own count: "20, 2 times" reminds at
+        ' 20 and 10, with the date row's boxes empty.
+        Market()
+        DbTable("update clientmaster set smscredit=20 where clientname='Asha'")
+        ElveLin.MainModule.expire2 = "<credit> SMS left"
+        ElveLin.MainModule.remain1 = 0
+        ElveLin.MainModule.notime1 = 0
+        ElveLin.MainModule.remain2 = 20
+        ElveLin.MainModule.notime2 = 2
+        f.Dispose()
+        f = Open(Of ElveLin.frmTips)()
+        Tick(f.chkgroup, "Gold")
+        f.txttip.Text = "Tip three"
+        Click(f.cmdsend)
+        Assert.Equal({"20 SMS left" & Footer, "Tip three" & Footer}, {Queue()("9000000001"), Queue()("9000000001_1")})
     End Sub
 End Class

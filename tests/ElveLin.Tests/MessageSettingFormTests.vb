@@ -91,6 +91,11 @@ Public Class MessageSettingFormTests
         f.txtheader.Text = "Rates"
         f.txtformat.Text = "<shortname,-1> <lasttrade,2>"
         Assert.Equal("Rates GOLD 61000.00 NIFTY 1234.50 ", f.txtmessage.Text)
+        ' The time goes after its label, as the senders send it.
+        f.Ctl("txttime").Text = "Time:"
+        f.Ctl("chktime").Checked = True
+        Assert.Equal("Rates Time:" & Now.ToShortTimeString() & " GOLD 61000.00 NIFTY 1234.50 ", f.txtmessage.Text)
+        f.Ctl("chktime").Checked = False
         Click(f.cmdsave)
         Dim r = Row("select * from groupscriptsetting where groupname='Default'")
         Assert.Equal("<shortname,-1> <lasttrade,2>", r("messageformat"))

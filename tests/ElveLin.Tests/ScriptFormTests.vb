@@ -134,7 +134,9 @@ Public Class ScriptFormTests
         DbTable("insert into scriptmaster values ('INFY','Infosys','Stock',True)")
         DbTable("insert into fixedgroup values ('Morning',15,'09:00','15:30',True,True)")
         DbTable("insert into variablegroup values ('Swing','5',True,False,'')")
+        DbTable("insert into variablegroup values ('Morn','5',True,False,'')")
         AddClient("Asha", "9000000001")
+        AddClient("Ash", "9000000002")
         Dim f = Open(Of frmAlertManagement)()
         f.cmdadd.PerformClick()
         f.Ctl("txtalert").Text = "infy high"
@@ -149,14 +151,17 @@ Public Class ScriptFormTests
         Assert.Equal({"Infy High", "INFY", "LTP", "GreaterEqual", "1600", "Groups", "'Morning','Swing'", "INFY crossed 1600", "Pending"},
                      r.ItemArray.Select(Function(v) v.ToString()))
 
+        ' A picked alert ticks its own groups, not one whose name is inside theirs.
         PickRow(f.dgalert, 0)
-        Assert.True(f.chkgroup.GetItemChecked(1))
+        Assert.Equal({"Morning", "Swing"}, f.chkgroup.CheckedItems.Cast(Of String))
         f.cmdedit.PerformClick()
         f.rdocontacts.Checked = True
         Check(f.chkcontact, "Asha")
         f.cmbcondition.Text = "LessEqual"
         Assert.Equal({"Record Updated"}, Click(f.cmdsave))
         Assert.Equal({"Contacts|'Asha'|LessEqual"}, DbTable("select sendto, sendtext, condition from alertmaster").Rows.Cast(Of DataRow).Select(Function(x) String.Join("|", x.ItemArray)))
+        PickRow(f.dgalert, 0)
+        Assert.Equal({"Asha"}, f.chkcontact.CheckedItems.Cast(Of String))
 
         f.cmdadd.PerformClick()
         f.Ctl("txtalert").Text = "Infy High"

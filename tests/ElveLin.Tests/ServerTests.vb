@@ -86,7 +86,8 @@ Public Class ServerTests
     ''' <summary>
     ''' Through the queue folder a fixed group in its time window sends its quote to each active
     ''' member at once: a credit client pays a credit, and a file still waiting for the modem is
-    ''' kept, the new one taking _1.
+    ''' kept, the new one taking _1. A different-scripts group gives its member that member's own
+    ''' scripts in the group's Script Setting layout, with one footer.
     ''' </summary>
     <Fact>
     Public Sub FixedGroupQueuesItsQuoteForEachMember()
@@ -96,20 +97,35 @@ Public Class ServerTests
                                 AddClient("credit", "9000000001", "According To Credit", 5, "G1")
                                 AddClient("dated", "9000000002", "According To Date", 0, "G1")
                                 IO.File.WriteAllText(IO.Path.Combine(Pending, "9000000001.txt"), "waiting")
+                                AddDifferentScriptsGroup("G2", "9000000003")
                             End Sub)
+        Dim own = IO.Path.Combine(Pending, "9000000003.txt")
         Try
             main.cmdstartsend.PerformClick()
             Assert.False(main.cmdstartsend.Enabled)
             Assert.True(main.cmdstopsend.Enabled)
-            WaitFor(Function() IO.File.Exists(IO.Path.Combine(Pending, "9000000002.txt")) AndAlso Credit("9000000001") = 4)
+            WaitFor(Function() IO.File.Exists(IO.Path.Combine(Pending, "9000000002.txt")) AndAlso Credit("9000000001") = 4 AndAlso IO.File.Exists(own))
             Assert.Equal("waiting", IO.File.ReadAllText(IO.Path.Combine(Pending, "9000000001.txt")))
             Assert.Contains("LTP:120.5", IO.File.ReadAllText(IO.Path.Combine(Pending, "9000000001_1.txt")))
             Assert.Contains("LTP:120.5", IO.File.ReadAllText(IO.Path.Combine(Pending, "9000000002.txt")))
             Assert.Equal(4, Credit("9000000001"))
-            Assert.Equal(3, IO.Directory.GetFiles(Pending).Length)
+            WaitFor(Function() IO.File.ReadAllText(own) <> "")
+            Assert.Equal("FS ACC=120.50 ok" & If(MainModule.isRegisteredUser, "", " Powered by smsmgr.example"), IO.File.ReadAllText(own))
+            Assert.Equal(4, IO.Directory.GetFiles(Pending).Length)
         Finally
-            StopAll(main.cmdstopsend, MainModule.thr_g(0))
+            StopAll(main.cmdstopsend, MainModule.thr_g(0), MainModule.thr_diff_scr(0))
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' A fixed group of different scripts (its Script Setting: a Space separator, a header, each
+    ''' script as short name=last trade to two decimals, a footer) with one member quoting ACC.
+    ''' </summary>
+    Private Shared Sub AddDifferentScriptsGroup(ByVal group As String, ByVal mobile As String)
+        DbTable("insert into fixedgroup values (?,5,'00:00','23:59:59',True,False)", group)
+        DbTable("insert into groupscriptsetting values (?,False,'','Space','FS','<shortname,-1>=<lasttrade,2>','ok')", group)
+        AddClient("own", mobile, "According To Date", 0, group)
+        DbTable("insert into clientscript values ('own',?,'ACC',True)", mobile)
     End Sub
 
     ''' <summary>
@@ -181,7 +197,10 @@ Public Class ServerTests
         End Try
     End Sub
 
-    ''' <summary>A received SMS naming a group gets the group's quote as its reply and is removed.</summary>
+    ''' <summary>
+    ''' A received SMS naming a group gets the group's quote as its reply and is removed; one from a
+    ''' number that is no client gets no reply and is removed too.
+    ''' </summary>
     <Fact>
     Public Sub ReceivedSmsGetsItsReplyAndIsRemoved()
         Dim main = OpenMain(Sub()
@@ -189,13 +208,15 @@ Public Class ServerTests
                                 AddScript("G1")
                                 AddClient("asker", "9000000001", "According To Credit", 5, "G1")
                                 IO.File.WriteAllText(IO.Path.Combine(Received, "9000000001.txt"), "g1" & vbNewLine)
+                                IO.File.WriteAllText(IO.Path.Combine(Received, "9123456782.txt"), "G1" & vbNewLine)
                             End Sub)
         Try
             main.cmdstartautoreply.PerformClick()
             Assert.True(main.cmdstopautoreply.Enabled)
-            WaitFor(Function() Not IO.File.Exists(IO.Path.Combine(Received, "9000000001.txt")))
+            WaitFor(Function() IO.Directory.GetFiles(Received).Length = 0)
             Assert.Empty(IO.Directory.GetFiles(Received))
             Assert.Contains("LTP:120.5", IO.File.ReadAllText(IO.Path.Combine(Urgent, "9000000001.txt")))
+            Assert.Equal({"9000000001.txt"}, IO.Directory.GetFiles(Urgent).Select(Function(p) IO.Path.GetFileName(p)))
             Assert.Equal(4, Credit("9000000001"))
         Finally
             StopAll(main.cmdstopautoreply, MainModule.thr_auto)
@@ -204,7 +225,8 @@ Public Class ServerTests
     ''' <summary>
     ''' Through the gateway a fixed group runs the thread count of its own gateway row (2, not the
     ''' settings' 3); the workers take turns by batches of a request's numbers, and each member's
-    ''' number reaches the gateway with the group's quote.
+    ''' number reaches the gateway with the group's quote. A group whose members fit in one request
+    ''' logs its send too, and a different-scripts group's Space separator is a blank.
     ''' </summary>
     <Fact>
     Public Sub GatewayGetsEveryMemberThroughTheGroupsThreads()
@@ -214,23 +236,33 @@ Public Class ServerTests
         Dim main = OpenMain(Sub()
                                 DbTable("update settings set smsthruinternet=True, interneturl=?, mobperrequest=1, threadcount=3, response='Message Sent'", url)
                                 DbTable("insert into gsettings values ('G1',?,'National',1,2,'Message Sent')", url)
+                                DbTable("insert into gsettings values ('G2',?,'National',1,1,'Message Sent')", url)
+                                DbTable("insert into gsettings values ('G3',?,'National',5,1,'Message Sent')", url)
                                 DbTable("insert into fixedgroup values ('G1',5,'00:00','23:59:59',True,True)")
+                                DbTable("insert into fixedgroup values ('G3',5,'00:00','23:59:59',True,True)")
                                 AddScript("G1")
+                                DbTable("insert into groupscript values ('G3','ACC',True)")
                                 For k = 1 To 3
                                     AddClient("c" & k, "900000000" & k, "According To Credit", 5, "G1")
                                 Next
+                                AddDifferentScriptsGroup("G2", "9000000004")
+                                AddClient("c5", "9000000005", "According To Date", 0, "G3")
+                                MainModule.globaltext = ""
                             End Sub)
         Dim log = IO.Path.Combine(folder, "sms.log")
         Try
             main.cmdstartsend.PerformClick()
-            WaitFor(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllLines(log).Length >= 3)
-            Dim sent = IO.File.ReadAllLines(log).Select(Function(l) l.Split(vbTab))
-            Assert.Equal({"9000000001", "9000000002", "9000000003"}, sent.Select(Function(l) l(0)).OrderBy(Function(n) n))
-            Assert.All(sent, Sub(l) Assert.StartsWith("ACCLTP:120.5Chg:1.5", l(1)))
-            Assert.Equal(2, MainModule.C_same_scr.Count(Function(c) c IsNot Nothing))
+            WaitFor(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllLines(log).Length >= 5 AndAlso MainModule.globaltext.Contains("Generated SMS for Group G3"))
+            Dim sent = IO.File.ReadAllLines(log).Select(Function(l) l.Split(vbTab)).ToDictionary(Function(l) l(0), Function(l) l(1))
+            Assert.Equal({"9000000001", "9000000002", "9000000003", "9000000004", "9000000005"}, sent.Keys.OrderBy(Function(n) n))
+            Assert.All({1, 2, 3, 5}, Sub(k) Assert.StartsWith("ACCLTP:120.5Chg:1.5", sent("900000000" & k)))
+            Assert.StartsWith("FS ACC=120.50 ok", sent("9000000004"))
+            ' G1's two threads and G3's one.
+            Assert.Equal(3, MainModule.C_same_scr.Count(Function(c) c IsNot Nothing))
+            Assert.Contains("Generated SMS for Group G3", MainModule.globaltext)
             Assert.Empty(IO.Directory.GetFiles(Pending))
         Finally
-            StopAll(main.cmdstopsend, MainModule.thr_same_scr(0), MainModule.thr_same_scr(1))
+            StopAll(main.cmdstopsend, MainModule.thr_same_scr(0), MainModule.thr_same_scr(1), MainModule.thr_same_scr(2), MainModule.thr_diff_scr(0))
             gateway.Stop()
             IO.Directory.Delete(folder, True)
         End Try
