@@ -18,7 +18,6 @@ Public Class FormulaUpdate
                 Dim formulaformat As String
                 While read.Read
                     formula = read("formula")
-                    strn = formula
                     arr = formula.Split(" ")
                     For i = 0 To UBound(arr)
                         str = arr(i)
