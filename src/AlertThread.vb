@@ -22,9 +22,9 @@ Public Class AlertThread
         ' The loop ends only when gflag3 is set, and that is checked only after the gDelay sleep,
         ' so shutdown can take up to one full delay.
         While (True)
+            Dim ldr1, ldr2 As OleDbDataReader
             Try
                 Dim lcommand1, lcommand2 As OleDbCommand
-                Dim ldr1, ldr2 As OleDbDataReader
                 lcommand1 = New OleDbCommand("Select * from alertmaster where Alertstatus='Pending' order by alertname ", lcon1)
                 ldr1 = lcommand1.ExecuteReader()
                 While (ldr1.Read())
@@ -67,16 +67,19 @@ Public Class AlertThread
 
                         End If
                     End If
+                    ldr2.Close()
                 End While
                 ldr1.Close()
                 Threading.Thread.Sleep(gDelay)
-                If gflag3 = True Then Exit Sub
+                If gflag3 = True Then lcon1.Close() : mcon1.Close() : Exit Sub
             Catch ex As Exception
+                If ldr2 IsNot Nothing AndAlso Not ldr2.IsClosed Then ldr2.Close()
+                If ldr1 IsNot Nothing AndAlso Not ldr1.IsClosed Then ldr1.Close()
                 ' Errors are prepended, so the newest entry is first in globaltext. The loop then
                 ' sleeps and keeps polling.
                 globaltext = globaltext.Insert(0, "Alert Error" & ex.Message & ex.StackTrace & vbCrLf)
                 Threading.Thread.Sleep(gDelay)
-                If gflag3 = True Then Exit Sub
+                If gflag3 = True Then lcon1.Close() : mcon1.Close() : Exit Sub
             End Try
         End While
 
@@ -185,7 +188,9 @@ Public Class AlertThread
         For k As Integer = 0 To names.Count - 1
             marks(k) = "?"
         Next
-        Dim cmd As New OleDbCommand(sqlHead & String.Join(",", marks) & sqlTail, mcon1)
+        Dim inList As String = String.Join(",", marks)
+        If names.Count = 0 Then inList = "NULL"
+        Dim cmd As New OleDbCommand(sqlHead & inList & sqlTail, mcon1)
         For Each n As String In names
             cmd.Parameters.AddWithValue("?", n)
         Next
@@ -288,7 +293,7 @@ Public Class AlertThread
                             lstr = lstr.Replace("<enddate>", ldr1.Item("enddate"))
                             lcom2 = New OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Reminder') ", lcon1)
                             lcom2.Parameters.AddWithValue("?", filename)
-                            lcom2.ExecuteReader()
+                            lcom2.ExecuteNonQuery()
                             Dim mobstr As String
 
                             If MobileFormat = "International" Then
@@ -301,6 +306,7 @@ Public Class AlertThread
 
                             gSMSCounter = gSMSCounter + 1
                         End If
+                        ldr2.Close()
                     End If
                 End If
             Else
@@ -340,6 +346,7 @@ Public Class AlertThread
             ldr1.Close()
         End If
         ldr1.Close()
+        lcon1.Close()
 
     End Sub
 

@@ -131,6 +131,12 @@ Namespace Global.System.Data.OleDb
             Throw New IndexOutOfRangeException(name)
         End Function
 
+        Public ReadOnly Property IsClosed As Boolean
+            Get
+                Return closed
+            End Get
+        End Property
+
         Public Sub Close()
             closed = True
         End Sub
