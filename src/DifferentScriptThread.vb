@@ -264,7 +264,7 @@ Public Class DifferentScriptThread
                             If count Mod mytotthread = mynum Then
                                 message = ""
                                 filename = mdr1("mobileno")
-                                mcom6 = New System.Data.OleDb.OleDbCommand(sstr, con)
+                                mcom6 = New System.Data.OleDb.OleDbCommand(sstr, con1)
                                 mcom6.Parameters.AddWithValue("@groupname", sgroup)
                                 mdr6 = mcom6.ExecuteReader
                                 If mdr6.Read Then
@@ -412,22 +412,31 @@ Public Class DifferentScriptThread
                     ' within a minute. A delay of 0 starts the next pass at once.
                     For p = 1 To mydelay
                         Thread.Sleep(60000)
-                        If gflag2 = True Then Exit Sub
+                        If gflag2 = True Then CloseConnections(con1) : Exit Sub
                     Next
                 Catch ex As Exception
+                    If mdr3 IsNot Nothing AndAlso Not mdr3.IsClosed Then mdr3.Close()
+                    If mdr2 IsNot Nothing AndAlso Not mdr2.IsClosed Then mdr2.Close()
+                    If mdr6 IsNot Nothing AndAlso Not mdr6.IsClosed Then mdr6.Close()
+                    If mdr1 IsNot Nothing AndAlso Not mdr1.IsClosed Then mdr1.Close()
                     globaltext = globaltext.Insert(0, "Error while Generating SMS for Group " & group & " at " & Now & vbNewLine)
                     For p = 1 To mydelay
                         Thread.Sleep(60000)
-                        If gflag2 = True Then Exit Sub
+                        If gflag2 = True Then CloseConnections(con1) : Exit Sub
                     Next
                 End Try
             Else
                 Thread.Sleep(60000)
-                If gflag2 = True Then Exit Sub
+                If gflag2 = True Then CloseConnections(con1) : Exit Sub
             End If
         Loop
     End Sub
 
+
+    Private Sub CloseConnections(ByVal con1 As System.Data.OleDb.OleDbConnection)
+        con1.Close()
+        mcon1.Close()
+    End Sub
 
     Private Sub CheckInternetExpire1(ByVal filename As String)
         ' This uses the instance connection and fields, not the locals of Generatesms, so the
@@ -459,7 +468,7 @@ Public Class DifferentScriptThread
                             message1 = message1.Replace("<enddate>", mdr1("enddate"))
                             mcom2 = New System.Data.OleDb.OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Reminder') ", mcon1)
                             mcom2.Parameters.AddWithValue("@clientphone", filename)
-                            mcom2.ExecuteReader()
+                            mcom2.ExecuteNonQuery()
 
 
                             Dim mobilestr As String
@@ -471,6 +480,8 @@ Public Class DifferentScriptThread
                             MakeWebRequest1(mobilestr, message1)
 
                             gSMSCounter = gSMSCounter + 1
+                        Else
+                            mdr2.Close()
                         End If
                     End If
                 End If
