@@ -88,6 +88,7 @@ Public Class ExcelUpdate
         End If
       
         read.Close()
+        con1.Close()
         ' Leaves bare 1-based column numbers counted within the range.
         colstr = colstr.Replace("Column", "")
         b = colstr.Split(",")
@@ -99,11 +100,18 @@ Public Class ExcelUpdate
             con.Open()
         End If
 
-        excelApp = New Excel.ApplicationClass
-        wbook = excelApp.Workbooks.Open(excelpath)
-        wsheet = wbook.Worksheets(sheet)
-        ' Stops Excel dialogs, such as a save prompt on Close, from stalling this loop.
-        excelApp.Application.DisplayAlerts = False
+        Try
+            excelApp = New Excel.ApplicationClass
+            wbook = excelApp.Workbooks.Open(excelpath)
+            wsheet = wbook.Worksheets(sheet)
+            ' Stops Excel dialogs, such as a save prompt on Close, from stalling this loop.
+            excelApp.Application.DisplayAlerts = False
+        Catch
+            If excelApp IsNot Nothing Then excelApp.Quit()
+            excelApp = Nothing
+            con.Close()
+            Throw
+        End Try
 
         While True
             Try
@@ -143,7 +151,7 @@ Public Class ExcelUpdate
                     For j = 1 To columncount
                         For col = 0 To 7
                             If (b(col) <> "") AndAlso (j = Val(b(col))) Then
-                                a(col) = object1(rowstart, j)
+                                If object1(rowstart, j) IsNot Nothing Then a(col) = object1(rowstart, j)
                             End If
                         Next
                     Next
@@ -183,8 +191,8 @@ Public Class ExcelUpdate
                             com.Parameters.AddWithValue("?", a(6))
                             com.Parameters.AddWithValue("?", a(7))
                         End If
-                        com.ExecuteNonQuery()
                         read2.Close()
+                        com.ExecuteNonQuery()
                     End If
                     read1.Close()
                 Next
@@ -203,6 +211,7 @@ Public Class ExcelUpdate
 
                         excelApp.Quit()
                         excelApp = Nothing
+                        con.Close()
                         Exit Sub
                     End If
                 Next
@@ -219,6 +228,7 @@ Public Class ExcelUpdate
 
                         excelApp.Quit()
                         excelApp = Nothing
+                        con.Close()
 
                         Exit Sub
                     End If
