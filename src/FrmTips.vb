@@ -214,6 +214,7 @@ Public Class frmTips
             cmbscript.Text = ""
             txttip.Text = ""
         Catch ex As Exception
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
             MsgBox(ex.Message & ex.StackTrace, , "Error")
         End Try
     End Sub
