@@ -68,6 +68,7 @@ Public Class GenerateGroupMapData
                     ' two scripts gives "RATES GOLD=100 SILVER=50 ".
                     Message1 = Trim(Message1) & separator
                 End While
+                read0.Close()
                 If read1("footer").ToString <> "" Then
                     Message1 = Message1 & read1("footer")
                 End If
@@ -83,5 +84,6 @@ Public Class GenerateGroupMapData
             read1.Close()
         End While
         read.Close()
+        con.Close()
     End Sub
 End Class
