@@ -95,6 +95,7 @@ Public Class GroupClass
             End If
             tdr.Close()
         End If
+        tcon.Close()
     End Sub
 
     ''' <summary>
@@ -313,5 +314,6 @@ Public Class GroupClass
             message = message.Replace("<", "")
             message = message.Replace(">", "")
         End If
+        tcon.Close()
     End Sub
 End Class
