@@ -65,11 +65,11 @@ Public Class LiveRatesClass
                             tcom1 = New OleDbCommand("select * from scriptinfo where scriptname='" & a(0).Replace("'", "''") & "' ", tcon1)
                             tdr1 = tcom1.ExecuteReader
                             If tdr1.Read = True Then
-                                tcom2 = New OleDbCommand("update scriptinfo set shortname='" & Replace(sname, "'", "''") & "',lasttrade=" & Val(a(1)) & ",change=" & Val(a(2)) & ",lasttradetime='" & a(8).Replace("'", "''") & "',openprice=" & Val(a(3)) & ",dayhigh=" & Val(a(4)) & ",daylow=" & Val(a(5)) & ",prevclose=" & Val(a(6)) & ",volume=" & Val(a(7)) & " where scriptname='" & a(0).Replace("'", "''") & "' ", tcon1)
+                                tcom2 = New OleDbCommand("update scriptinfo set shortname='" & Replace(sname, "'", "''") & "',lasttrade=" & Conversion.Str(Val(a(1))) & ",change=" & Conversion.Str(Val(a(2))) & ",lasttradetime='" & a(8).Replace("'", "''") & "',openprice=" & Conversion.Str(Val(a(3))) & ",dayhigh=" & Conversion.Str(Val(a(4))) & ",daylow=" & Conversion.Str(Val(a(5))) & ",prevclose=" & Conversion.Str(Val(a(6))) & ",volume=" & Conversion.Str(Val(a(7))) & " where scriptname='" & a(0).Replace("'", "''") & "' ", tcon1)
                             Else
                                 ' This insert relies on scriptinfo's column order matching the
                                 ' order of this value list.
-                                tcom2 = New OleDbCommand("insert into scriptinfo values ('" & a(0).Replace("'", "''") & "','" & Replace(sname, "'", "''") & "'," & Val(a(1)) & "," & Val(a(2)) & ",'" & a(8).Replace("'", "''") & "'," & Val(a(3)) & "," & Val(a(4)) & "," & Val(a(5)) & "," & Val(a(6)) & "," & Val(a(7)) & ")", tcon1)
+                                tcom2 = New OleDbCommand("insert into scriptinfo values ('" & a(0).Replace("'", "''") & "','" & Replace(sname, "'", "''") & "'," & Conversion.Str(Val(a(1))) & "," & Conversion.Str(Val(a(2))) & ",'" & a(8).Replace("'", "''") & "'," & Conversion.Str(Val(a(3))) & "," & Conversion.Str(Val(a(4))) & "," & Conversion.Str(Val(a(5))) & "," & Conversion.Str(Val(a(6))) & "," & Conversion.Str(Val(a(7))) & ")", tcon1)
                             End If
                             tdr1.Close()
                             tcom2.ExecuteNonQuery()
@@ -83,10 +83,12 @@ Public Class LiveRatesClass
                 System.Threading.Thread.Sleep(gLDelay)
                 If glive = True Then Exit While
             Catch ex As Exception
+                If tdr1 IsNot Nothing AndAlso Not tdr1.IsClosed Then tdr1.Close()
                 System.Threading.Thread.Sleep(gLDelay)
                 If glive = True Then Exit While
 
             End Try
         End While
+        tcon1.Close()
     End Sub
 End Class
