@@ -384,7 +384,7 @@ Module MainModule
                             ' counts as sent even if the request fails.
                             com2 = New OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Reminder') ", con)
                             AddParam(com2, filename)
-                            com2.ExecuteReader()
+                            com2.ExecuteNonQuery()
 
                             If MobileFormat = "International" Then
                                 ' The "International" format prepends the 91 prefix to the stored
@@ -396,6 +396,8 @@ Module MainModule
 
                             MakeWebRequest(pno, strtext)
                             gSMSCounter = gSMSCounter + 1
+                        Else
+                            dr2.Close()
                         End If
 
                     End If
@@ -461,8 +463,10 @@ Module MainModule
                             Generate(filename, strtext)
                             com2 = New OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Reminder') ", con)
                             AddParam(com2, filename)
-                            com2.ExecuteReader()
+                            com2.ExecuteNonQuery()
 
+                        Else
+                            dr2.Close()
                         End If
 
                     End If
@@ -552,6 +556,7 @@ Module MainModule
 
                 Dim strtext As String = moresms.Substring(0, 159)
                 templength = strtext.LastIndexOf(" ")
+                If templength <= 0 Then templength = 159
                 strtext = moresms.Substring(0, templength)
                 ' The remainder keeps the space at the split point as its first character.
                 moresms = moresms.Substring(templength)
@@ -676,7 +681,9 @@ Module MainModule
             com2 = New OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=#" & Now.Date & "# and send='Yes' and messagetype='Activation' ", con)
             AddParam(com2, dr4("mobileno"))
             dr2 = com2.ExecuteReader
-            If dr2.HasRows = False Then
+            Dim alreadySent As Boolean = dr2.HasRows
+            dr2.Close()
+            If alreadySent = False Then
                 com = New OleDbCommand("select * from notificationsetting where accounttype='AccordingToDate' ", con)
                 dr = com.ExecuteReader()
                 If dr.Read Then
@@ -718,7 +725,7 @@ Module MainModule
                 ' welcome on a later call the same day.
                 com = New OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Activation') ", con)
                 AddParam(com, filename)
-                com.ExecuteReader()
+                com.ExecuteNonQuery()
             End If
             dr2.Close()
         End While
