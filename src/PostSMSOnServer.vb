@@ -43,6 +43,7 @@ Public Class PostSMSOnServer
         purl = tdr1(1)
         interval = tdr1(2)
         tdr1.Close()
+        tcon1.Close()
         ' The interval is stored in seconds; Thread.Sleep needs milliseconds, so 30 becomes 30000.
         interval = (interval * 1000)
         ' Quotes are stripped so a list such as 'A','B' becomes A,B, which MakeSMS then splits on
@@ -60,6 +61,7 @@ Public Class PostSMSOnServer
                     Exit Sub
                 End If
             Catch ex As Exception
+                globaltext = globaltext.Insert(0, "Error in MakeSMS " & ex.ToString & " " & ex.StackTrace & Now() & vbCrLf)
                 ' A failed round still waits the interval before retrying, so a persistent error
                 ' does not spin the loop.
                 Thread.Sleep(interval)
@@ -85,15 +87,17 @@ Public Class PostSMSOnServer
             postReq.ContentType = "application/x-www-form-urlencoded"
             postReq.ContentLength = byteData.Length
 
-            Dim postreqstream As Stream = postReq.GetRequestStream()
-            postreqstream.Write(byteData, 0, byteData.Length)
-            postreqstream.Close()
+            Using postreqstream As Stream = postReq.GetRequestStream()
+                postreqstream.Write(byteData, 0, byteData.Length)
+                postreqstream.Close()
+            End Using
 
-            Dim myHttpWebResponse As HttpWebResponse = CType(postReq.GetResponse(), HttpWebResponse)
-            Dim postreqreaderstream As Stream = myHttpWebResponse.GetResponseStream()
-            Dim objReader As New StreamReader(postreqreaderstream)
-            d = objReader.ReadToEnd()
-            objReader.Close()
+            Using myHttpWebResponse As HttpWebResponse = CType(postReq.GetResponse(), HttpWebResponse)
+                Dim postreqreaderstream As Stream = myHttpWebResponse.GetResponseStream()
+                Dim objReader As New StreamReader(postreqreaderstream)
+                d = objReader.ReadToEnd()
+                objReader.Close()
+            End Using
 
 
             d = Trim(d)
@@ -112,6 +116,7 @@ Public Class PostSMSOnServer
         Dim cmd, cmd2, cmd3, cmd4 As OleDbCommand
         Dim dr, dr2, dr3, dr4 As OleDbDataReader
         Dim sms As String
+        Try
         con.Open()
         message = ""
         a = group.Split(",")
@@ -206,5 +211,12 @@ Public Class PostSMSOnServer
             dr4.Close()
             message &= "#"
         Next
+        Finally
+            If dr3 IsNot Nothing AndAlso Not dr3.IsClosed Then dr3.Close()
+            If dr2 IsNot Nothing AndAlso Not dr2.IsClosed Then dr2.Close()
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
+            If dr4 IsNot Nothing AndAlso Not dr4.IsClosed Then dr4.Close()
+            con.Close()
+        End Try
     End Sub
 End Class
