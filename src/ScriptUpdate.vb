@@ -176,6 +176,7 @@ Public Class ScriptUpdate
                 If gflag1 = True Then Exit While
             End Try
         End While
+        con.Close()
     End Sub
 
 
