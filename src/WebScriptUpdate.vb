@@ -25,9 +25,11 @@ Public Class WebScriptUpdate
                     ' remaining items.
                     Try
                         Dim req As WebRequest = WebRequest.Create(dr_item("weburl"))
-                        Dim webresponse As HttpWebResponse = req.GetResponse
-                        Dim readstream As New System.IO.StreamReader(webresponse.GetResponseStream())
-                        webcontent = readstream.ReadToEnd()
+                        Using webresponse As HttpWebResponse = req.GetResponse
+                            Using readstream As New System.IO.StreamReader(webresponse.GetResponseStream())
+                                webcontent = readstream.ReadToEnd()
+                            End Using
+                        End Using
                         Dim lines As String() = webcontent.Split(Chr(10))
                         Dim i As Integer = 0
                         ' lineno is zero-based; if it is never matched, i ends on the last line.
@@ -58,6 +60,7 @@ Public Class WebScriptUpdate
                 For i As Integer = 1 To gWebDelay
                     System.Threading.Thread.Sleep(1000)
                     If gflag4 = True Then
+                        webconn.Close()
                         Exit Sub
                     End If
                 Next
@@ -66,6 +69,7 @@ Public Class WebScriptUpdate
                 For i As Integer = 1 To gWebDelay
                     System.Threading.Thread.Sleep(1000)
                     If gflag4 = True Then
+                        webconn.Close()
                         Exit Sub
                     End If
                 Next
