@@ -36,20 +36,30 @@ Public Class frmAutoReplySetting
 
     Private Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click
 
+        Dim tr As OleDbTransaction = Nothing
         Try
-            ' Delete then insert keeps a single settings row. If the insert fails, the table is
-            ' left empty.
-            com = New OleDbCommand("delete from autoreplysetting ", con)
+            ' Delete then insert keeps a single settings row. If the insert fails, the delete is
+            ' rolled back and the previous row is kept.
+            tr = con.BeginTransaction()
+            com = New OleDbCommand("delete from autoreplysetting ", con, tr)
             com.ExecuteNonQuery()
             ' Values are matched by the table's column order, not by the parameter names.
-            com1 = New OleDbCommand("insert into autoreplysetting values(?,?,?)", con)
+            com1 = New OleDbCommand("insert into autoreplysetting values(?,?,?)", con, tr)
             com1.Parameters.AddWithValue("@activationdays", txtactdays.Text)
             com1.Parameters.AddWithValue("@activationmessage", txtactivemes.Text)
             com1.Parameters.AddWithValue("@expiremessage", txtexpiremes.Text)
             com1.ExecuteNonQuery()
+            tr.Commit()
+            tr = Nothing
 
             MsgBox("Record Saved", , "Save")
         Catch ex As Exception
+            If tr IsNot Nothing Then
+                Try
+                    tr.Rollback()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message & ex.StackTrace, , "Error")
         End Try
     End Sub

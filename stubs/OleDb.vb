@@ -39,10 +39,35 @@ Namespace Global.System.Data.OleDb
                 Sqlite = Nothing
             End If
         End Sub
+
+        ''' <summary>SQLite's transaction is the connection's: until Commit or Rollback the
+        ''' connection serves only the thread that began it, and other threads' commands on it
+        ''' wait.</summary>
+        Public Function BeginTransaction() As OleDbTransaction
+            Threading.Monitor.Enter(Sqlite)
+            JetSql.Run(Me, "BEGIN")
+            Return New OleDbTransaction With {.Connection = Me}
+        End Function
     End Class
 
-    ''' <summary>Declared by MainModule; nothing begins, commits or rolls back one.</summary>
     Public Class OleDbTransaction
+        Friend Connection As OleDbConnection
+
+        Public Sub Commit()
+            [End]("COMMIT")
+        End Sub
+
+        Public Sub Rollback()
+            [End]("ROLLBACK")
+        End Sub
+
+        Private Sub [End](ByVal sql As String)
+            Try
+                JetSql.Run(Connection, sql)
+            Finally
+                Threading.Monitor.Exit(Connection.Sqlite)
+            End Try
+        End Sub
     End Class
 
     Public Class OleDbParameter
@@ -69,6 +94,12 @@ Namespace Global.System.Data.OleDb
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
             CommandText = cmdText
             Me.Connection = connection
+        End Sub
+
+        ''' <summary>The connection's transaction holds every command on it: the one given is
+        ''' not needed.</summary>
+        Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection, ByVal transaction As OleDbTransaction)
+            Me.New(cmdText, connection)
         End Sub
 
         Public Function ExecuteNonQuery() As Integer
@@ -325,7 +356,7 @@ Namespace Global.System.Data.OleDb
             End Try
         End Function
 
-        Private Function Run(ByVal con As OleDbConnection, ByVal sql As String) As Object
+        Function Run(ByVal con As OleDbConnection, ByVal sql As String) As Object
             Using cmd = con.Sqlite.CreateCommand()
                 cmd.CommandText = sql
                 Return cmd.ExecuteScalar()
