@@ -47,6 +47,7 @@ Public Class frmBuySellExit
             chksell.Items.Add(dr("scriptname"))
             chkexit.Items.Add(dr("scriptname"))
         Loop
+        dr.Close()
         com = New OleDbCommand("select * from excelitems order by scriptname", con)
         dr = com.ExecuteReader
         Do While dr.Read
@@ -153,6 +154,10 @@ Public Class frmBuySellExit
                 mobileno = str
                 CreateMes()
             Else
+                If str = "" Then
+                    MsgBox("Select at least one recipient.", MsgBoxStyle.OkOnly, "Messages")
+                    Exit Sub
+                End If
                 If sendto = "Contacts" Then
                     com = New OleDbCommand("select mobileno from clientmaster where active=True and clientname in (" & str & ") order by clientname", con)
                 ElseIf sendto = "Groups" Then
@@ -173,6 +178,7 @@ Public Class frmBuySellExit
             End If
             MsgBox("Messages are Generated.", MsgBoxStyle.OkOnly, "Messages")
         Catch ex As Exception
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
             MsgBox(ex.Message & vbNewLine & ex.Source & vbNewLine & ex.StackTrace, MsgBoxStyle.OkOnly, "Error in Send")
         End Try
     End Sub
@@ -276,13 +282,15 @@ Public Class frmBuySellExit
                         scr = scr & s
                     Next
                 End If
-            End If
-            If dr4("footer").ToString <> "" Then
-                scr = scr & dr4("footer")
+                If dr4("footer").ToString <> "" Then
+                    scr = scr & dr4("footer")
+                End If
             End If
             txtmessage.Text = scr
             dr4.Close()
         Catch ex As Exception
+            If dr1 IsNot Nothing AndAlso Not dr1.IsClosed Then dr1.Close()
+            If dr4 IsNot Nothing AndAlso Not dr4.IsClosed Then dr4.Close()
             MsgBox(ex.Message & ex.StackTrace, MsgBoxStyle.OkOnly, "Error")
         End Try
 
