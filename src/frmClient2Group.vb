@@ -143,7 +143,7 @@ Public Class frmClient2Group
         Try
             com = New OleDb.OleDbCommand("delete from groupclient where clientname=? ", con)
             com.Parameters.AddWithValue("@clientname", cmbclient.Text)
-            com.ExecuteReader()
+            com.ExecuteNonQuery()
             MsgBox("Record Deleted", MsgBoxStyle.OkOnly, "Delete Record")
             ClearText()
             ShowGrid()
@@ -216,10 +216,14 @@ Public Class frmClient2Group
             com = New OleDb.OleDbCommand("select * from clientmaster where clientname=? ", con)
             com.Parameters.AddWithValue("@clientname", cmbclient.Text)
             dr = com.ExecuteReader()
+            Dim mobile As Object = Nothing
             If dr.Read() Then
-                cmbmobile.Text = dr("mobileno")
+                mobile = dr("mobileno")
             End If
             dr.Close()
+            If mobile IsNot Nothing Then
+                cmbmobile.Text = mobile
+            End If
             lstto.Items.Clear()
             ' The right list is rebuilt from the saved rows, so picking a client always shows what
             ' is currently stored for them.
