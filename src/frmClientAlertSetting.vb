@@ -56,28 +56,38 @@ Public Class frmClientAlertSetting
     End Sub
 
     Private Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click
+        Dim tr As OleDbTransaction = Nothing
         Try
             ' Saving replaces the whole table: every row is removed, then exactly one row per
             ' account type is written back.
-            com = New OleDbCommand("delete from notificationsetting ", con)
+            tr = con.BeginTransaction()
+            com = New OleDbCommand("delete from notificationsetting ", con, tr)
             com.ExecuteNonQuery()
             ' Values are placed by column position, with no column list. The table order must be
             ' type, the three messages, threshold, then count. Val keeps only the leading number,
             ' so "5 days" gives 5 and "abc" gives 0.
-            com1 = New OleDbCommand("insert into notificationsetting values('AccordingToDate',?,?,?," & Val(txtrem1.Text) & "," & Val(txtnumtime1.Text) & ")", con)
+            com1 = New OleDbCommand("insert into notificationsetting values('AccordingToDate',?,?,?," & Val(txtrem1.Text) & "," & Val(txtnumtime1.Text) & ")", con, tr)
             ' OleDb binds ? markers by order, not by name, so these adds must stay in create,
             ' welcome, expire order.
             com1.Parameters.AddWithValue("@createmessage", txtcreate1.Text)
             com1.Parameters.AddWithValue("@welcomemessage", txtwelcome1.Text)
             com1.Parameters.AddWithValue("@expiremessage", txtexpire1.Text)
             com1.ExecuteNonQuery()
-            com2 = New OleDbCommand("insert into notificationsetting values('AccordingToCredit',?,?,?," & Val(txtrem2.Text) & "," & Val(txtnumtime2.Text) & ")", con)
+            com2 = New OleDbCommand("insert into notificationsetting values('AccordingToCredit',?,?,?," & Val(txtrem2.Text) & "," & Val(txtnumtime2.Text) & ")", con, tr)
             com2.Parameters.AddWithValue("@createmessage", txtcreate2.Text)
             com2.Parameters.AddWithValue("@welcomemessage", txtwelcome2.Text)
             com2.Parameters.AddWithValue("@expiremessage", txtexpire2.Text)
             com2.ExecuteNonQuery()
+            tr.Commit()
+            tr = Nothing
             MsgBox("Record Saved", , "Save")
         Catch ex As Exception
+            If tr IsNot Nothing Then
+                Try
+                    tr.Rollback()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message & ex.StackTrace, , "Error")
         End Try
     End Sub
