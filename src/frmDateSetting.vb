@@ -156,7 +156,7 @@ Public Class frmDateSetting
         Try
             com = New OleDb.OleDbCommand("delete from datesetting where itemname=? ", con)
             com.Parameters.AddWithValue("?", txtItem.Text)
-            com.ExecuteReader()
+            com.ExecuteNonQuery()
             MsgBox("Record Deleted", MsgBoxStyle.OkOnly, "Delete Record")
             ClearText()
             ShowGrid()
@@ -205,6 +205,8 @@ Public Class frmDateSetting
         ' edited.
         If cmdsave.Enabled = False Then
             pos = dgfuture.CurrentRowIndex
+            Dim t As DataTable = TryCast(dgfuture.DataSource, DataTable)
+            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
             txtItem.Text = dgfuture.Item(pos, 0)
             txtcurrent.Text = dgfuture.Item(pos, 1)
             ' A null cell's ToString gives an empty string, which VB treats as equal to Nothing.
@@ -285,7 +287,7 @@ Public Class frmDateSetting
                     ' example, rows GOLD/d1, GOLD/d2, SILVER/d3 store GOLD with d1, d2 and four
                     ' blanks, then start SILVER with d3 in aa(0).
                     If prev = curr Then
-                        aa(n) = s(2)
+                        If n <= 6 Then aa(n) = s(2)
                         n = n + 1
                     Else
                         ' The item's record is deleted before the insert, so an import replaces an
