@@ -87,6 +87,8 @@ Public Class frmExcelItem
             pos = dgexcel.CurrentRowIndex
             ' Columns 0 to 3 are read in the same order the insert writes them: script, short
             ' name, Excel name, active.
+            Dim t As DataTable = TryCast(dgexcel.DataSource, DataTable)
+            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
             txtscript.Text = dgexcel(pos, 0)
             txtshort.Text = dgexcel(pos, 1)
             txtexcelname.Text = dgexcel(pos, 2)
@@ -95,27 +97,37 @@ Public Class frmExcelItem
     End Sub
 
     Private Sub cmddelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddelete.Click
+        Dim tx As OleDbTransaction = Nothing
         Try
+            tx = con.BeginTransaction()
             ' The child rows in clientscript, groupscript and scriptinfo are deleted before the
             ' excelitems row, so that rows still pointing at the script cannot block the parent
             ' delete.
-            com = New OleDbCommand("delete from clientscript where scriptname=? ", con)
+            com = New OleDbCommand("delete from clientscript where scriptname=? ", con, tx)
             com.Parameters.AddWithValue("@scriptname", txtscript.Text)
             com.ExecuteNonQuery()
-            com = New OleDbCommand("delete from groupscript where scriptname=? ", con)
+            com = New OleDbCommand("delete from groupscript where scriptname=? ", con, tx)
             com.Parameters.AddWithValue("@scriptname", txtscript.Text)
             com.ExecuteNonQuery()
 
-            com1 = New OleDbCommand("delete from scriptinfo where scriptname=? ", con)
+            com1 = New OleDbCommand("delete from scriptinfo where scriptname=? ", con, tx)
             com1.Parameters.AddWithValue("@scriptname", txtscript.Text)
             com1.ExecuteNonQuery()
-            com = New OleDbCommand("delete from excelitems where scriptname=? ", con)
+            com = New OleDbCommand("delete from excelitems where scriptname=? ", con, tx)
             com.Parameters.AddWithValue("@scriptname", txtscript.Text)
             com.ExecuteNonQuery()
+            tx.Commit()
+            tx = Nothing
             MsgBox("Record Deleted", MsgBoxStyle.OkOnly, "Delete Record")
             ClearText()
             ShowGrid()
         Catch ex As Exception
+            If tx IsNot Nothing Then
+                Try
+                    tx.Rollback()
+                Catch
+                End Try
+            End If
             MsgBox("Child Table have Records Related to this.First remove records from child table." & vbCrLf & ex.Message, MsgBoxStyle.OkOnly, "First Remove Data from Child Table")
 
         End Try
