@@ -107,9 +107,9 @@ Public Class frmExcelSetting
         ' The text shows *.xls, but the pattern *.* lists every file.
         OpenFileDialog1.Filter = "*.xls|*.*"
         OpenFileDialog1.FileName = ""
-        ' The dialog result is ignored; because FileName was reset above, Cancel clears the path
-        ' box.
-        OpenFileDialog1.ShowDialog()
-        txtexcelpath.Text = OpenFileDialog1.FileName
+        ' The path box changes only when a file is chosen; Cancel keeps the current path.
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
+            txtexcelpath.Text = OpenFileDialog1.FileName
+        End If
     End Sub
 End Class
