@@ -48,6 +48,7 @@ Public Class frmExcelToSMS
                 ElseIf (str.Substring(str.LastIndexOf(".") + 1).ToLower = "txt") Or (str.Substring(str.LastIndexOf(".") + 1).ToLower = "csv") Then
                     filetype = "Text"
                 Else
+                    filetype = ""
                     MsgBox("Invalid File Type", , "Invalid Type")
                 End If
             Catch ex As Exception
@@ -70,6 +71,18 @@ Public Class frmExcelToSMS
 
         CheckActiveClientScripts()
 
+        filename = txtpath.Text
+        Select Case filename.Substring(filename.LastIndexOf(".") + 1).ToLower
+            Case "xls"
+                filetype = "Excel"
+            Case "txt", "csv"
+                filetype = "Text"
+            Case Else
+                filetype = ""
+                MsgBox("Invalid File Type", , "Invalid Type")
+                Exit Sub
+        End Select
+
         If filetype = "Excel" Then
             ReadExcel()
         ElseIf filetype = "Text" Then
@@ -82,6 +95,7 @@ Public Class frmExcelToSMS
     Private Sub ReadText()
 
         Dim SR As New StreamReader(filename)
+        Try
 
         ' The first line is treated as a header and discarded.
         SR.ReadLine()
@@ -91,6 +105,7 @@ Public Class frmExcelToSMS
             ' Splits on every comma. Quote marks get no special handling, so a quoted field that
             ' contains a comma becomes two fields.
             a = str.Split(CType(",", Char))
+            If Asc(cmbto.Text) - 65 > UBound(a) Then GoTo L1
 
             If rbaccount.Checked = True Then
                 ' Maps the chosen column letter to a zero-based field index. For example, "C" is
@@ -155,15 +170,18 @@ Public Class frmExcelToSMS
 
 L1:     End While
 
-        SR.Close()
+        Finally
+            SR.Close()
+        End Try
 
     End Sub
 
     Private Sub ReadExcel()
         Dim xlapp As New Excel.ApplicationClass
-        Dim xlbook As Excel.Workbook
+        Dim xlbook As Excel.Workbook = Nothing
         Dim xlsheet As Excel.Worksheet
 
+        Try
         xlbook = xlapp.Workbooks.Open(filename)
         ' The workbook must contain a worksheet named "Sheet1".
         xlsheet = xlbook.Worksheets.Item("Sheet1")
@@ -222,8 +240,10 @@ L1:     End While
             End If
             k += 1
 L1:     End While
-        xlbook.Close()
-        xlapp.Quit()
+        Finally
+            If xlbook IsNot Nothing Then xlbook.Close()
+            xlapp.Quit()
+        End Try
 
         xlsheet = Nothing
         xlbook = Nothing
