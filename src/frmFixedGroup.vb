@@ -82,6 +82,8 @@ Public Class frmFixedGroup
         ' cannot overwrite unsaved input. Columns 0 to 5 follow the order returned by select *.
         If cmdsave.Enabled = False Then
             pos = dggroup.CurrentRowIndex
+            Dim t As DataTable = TryCast(dggroup.DataSource, DataTable)
+            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
             txtgroup.Text = CStr(dggroup(pos, 0))
             txtinterval.Text = CStr(dggroup(pos, 1))
             txtstart.Text = CStr(dggroup(pos, 2))
@@ -97,10 +99,6 @@ Public Class frmFixedGroup
     ''' </summary>
     Private Sub cmddelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddelete.Click
         Try
-            com = New OleDb.OleDbCommand("delete from fixedgroup where groupname=? ", con)
-            com.Parameters.AddWithValue("?", txtgroup.Text)
-            com.ExecuteNonQuery()
-
             com1 = New OleDb.OleDbCommand("delete from groupscript where groupname=? ", con)
             com1.Parameters.AddWithValue("?", txtgroup.Text)
             com1.ExecuteNonQuery()
@@ -119,6 +117,10 @@ Public Class frmFixedGroup
             com1 = New OleDb.OleDbCommand("delete from gsettings where groupname=? ", con)
             com1.Parameters.AddWithValue("?", txtgroup.Text)
             com1.ExecuteNonQuery()
+
+            com = New OleDb.OleDbCommand("delete from fixedgroup where groupname=? ", con)
+            com.Parameters.AddWithValue("?", txtgroup.Text)
+            com.ExecuteNonQuery()
 
             MsgBox("Record Deleted", , "Delete Record")
             Call ClearText()
@@ -154,7 +156,7 @@ Public Class frmFixedGroup
                         ' group name, interval, start, stop, active, same scripts. Val gives 0 for
                         ' non-numeric text and reads only the leading number, so "12abc" saves as
                         ' 12.
-                        com = New OleDb.OleDbCommand("insert into fixedgroup values (?," + CStr(Val(txtinterval.Text)) + ",?,?," + CStr(chkactive.Checked) + "," + CStr(chkSame.Checked) + ") ", con)
+                        com = New OleDb.OleDbCommand("insert into fixedgroup values (?," + Val(txtinterval.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) + ",?,?," + CStr(chkactive.Checked) + "," + CStr(chkSame.Checked) + ") ", con)
                         com.Parameters.AddWithValue("?", txtgroup.Text)
                         com.Parameters.AddWithValue("?", txtstart.Text)
                         com.Parameters.AddWithValue("?", txtstop.Text)
@@ -164,7 +166,7 @@ Public Class frmFixedGroup
                 Else
                     ' OleDb parameters bind by position, not name, so the AddWithValue calls below
                     ' must stay in the order start, stop, group.
-                    com = New OleDb.OleDbCommand("update fixedgroup set TimeInterval=" + CStr(Val(txtinterval.Text)) + ",starttime=?,endtime=?,active=" + CStr(chkactive.Checked) + ",samescripts=" + CStr(chkSame.Checked) + " where groupname=? ", con)
+                    com = New OleDb.OleDbCommand("update fixedgroup set TimeInterval=" + Val(txtinterval.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) + ",starttime=?,endtime=?,active=" + CStr(chkactive.Checked) + ",samescripts=" + CStr(chkSame.Checked) + " where groupname=? ", con)
                     com.Parameters.AddWithValue("?", txtstart.Text)
                     com.Parameters.AddWithValue("?", txtstop.Text)
                     com.Parameters.AddWithValue("?", txtgroup.Text)
