@@ -193,14 +193,24 @@ Public Class frmGroupSMSSettings
                 com1.ExecuteNonQuery()
                 MsgBox("Record Saved", , "Insert Record")
             Else
-                ' The delete and the insert are separate commands with no transaction. If the
-                ' insert throws, the group is left without a settings row.
-                com = New OleDb.OleDbCommand("delete from smssetting where groupname=? ", con)
-                com.Parameters.AddWithValue("?", cmbgroup.Text)
-                com.ExecuteNonQuery()
-                com1 = New OleDb.OleDbCommand("insert into smssetting values(?," & chktime.Checked & ",?,?," & chksymbol.Checked & "," & chkshort.Checked & "," & chkltrade.Checked & "," & chkchange.Checked & "," & chklttime.Checked & "," & chkopen.Checked & "," & chkhigh.Checked & "," & chklow.Checked & "," & chkpclose.Checked & "," & chkvolume.Checked & ",?,?,?,?,?,?,?,?,?,?,?,?)", con)
-                AddSettingParameters(com1, seperator)
-                com1.ExecuteNonQuery()
+                ' The delete and the insert run in one transaction. If the
+                ' insert throws, the delete is rolled back and the error is passed on.
+                Dim tr As OleDb.OleDbTransaction = con.BeginTransaction()
+                Try
+                    com = New OleDb.OleDbCommand("delete from smssetting where groupname=? ", con, tr)
+                    com.Parameters.AddWithValue("?", cmbgroup.Text)
+                    com.ExecuteNonQuery()
+                    com1 = New OleDb.OleDbCommand("insert into smssetting values(?," & chktime.Checked & ",?,?," & chksymbol.Checked & "," & chkshort.Checked & "," & chkltrade.Checked & "," & chkchange.Checked & "," & chklttime.Checked & "," & chkopen.Checked & "," & chkhigh.Checked & "," & chklow.Checked & "," & chkpclose.Checked & "," & chkvolume.Checked & ",?,?,?,?,?,?,?,?,?,?,?,?)", con, tr)
+                    AddSettingParameters(com1, seperator)
+                    com1.ExecuteNonQuery()
+                    tr.Commit()
+                Catch
+                    Try
+                        tr.Rollback()
+                    Catch
+                    End Try
+                    Throw
+                End Try
                 MsgBox("Record Updated", , "Update Record")
             End If
             ClearText()
@@ -221,7 +231,7 @@ Public Class frmGroupSMSSettings
             com = New OleDb.OleDbCommand("delete from smssetting where groupname=? ", con)
             com.Parameters.AddWithValue("?", cmbgroup.Text)
             ' Removes every row with this group name. The message shows even when no row matched.
-            com.ExecuteReader()
+            com.ExecuteNonQuery()
             MsgBox("Record Deleted", , "Delete Record")
             ClearText()
             ShowGrid()
@@ -242,6 +252,8 @@ Public Class frmGroupSMSSettings
         ' Rows load from the grid only in browse mode.
         If cmdsave.Enabled = False Then
             pos = dggroupsetting.CurrentRowIndex
+            Dim t As DataTable = TryCast(dggroupsetting.DataSource, DataTable)
+            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
             ' Column 0 is groupname. Setting the combo text also fires CheckExist, which loads the
             ' same row.
             cmbgroup.Text = dggroupsetting.Item(pos, 0)
@@ -309,7 +321,7 @@ Public Class frmGroupSMSSettings
                         txtfooter.Clear()
                     End If
                 End If
-
+                dr.Close()
             End If
         End If
     End Sub
