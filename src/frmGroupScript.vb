@@ -169,7 +169,7 @@ Public Class frmGroupScript
         Try
             com = New System.Data.OleDb.OleDbCommand("delete from groupscript where groupname=? ", con)
             com.Parameters.AddWithValue("@groupname", cmbgroup.Text)
-            com.ExecuteReader()
+            com.ExecuteNonQuery()
             MsgBox("Record Deleted", MsgBoxStyle.OkOnly, "Delete Record")
             ClearText()
             ShowGrid()
