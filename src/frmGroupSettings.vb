@@ -104,6 +104,10 @@ Public Class frmGroupSettings
         ' browse mode and never overwrite unsaved input.
         If Not (cmdsave.Enabled) Then
             pos = dggsettings.CurrentRowIndex
+            Dim dt As DataTable = TryCast(dggsettings.DataSource, DataTable)
+            If dt Is Nothing OrElse pos < 0 OrElse pos >= dt.Rows.Count Then
+                Exit Sub
+            End If
             ' Columns 0 to 5 follow the select * order of gsettings, which the insert also relies
             ' on.
             cmbgroup.Text = dggsettings.Item(pos, 0)
@@ -119,8 +123,9 @@ Public Class frmGroupSettings
         Try
             com = New OleDb.OleDbCommand("delete from gsettings where groupname=?", con)
             com.Parameters.AddWithValue("@groupname", cmbgroup.Text)
-            com.ExecuteNonQuery()
-            MsgBox("Record Deleted", , "Delete Record")
+            If com.ExecuteNonQuery() > 0 Then
+                MsgBox("Record Deleted", , "Delete Record")
+            End If
             ClearText()
             ShowGrid()
         Catch ex As Exception
