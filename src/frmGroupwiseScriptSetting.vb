@@ -139,10 +139,12 @@ Public Class frmGroupwiseScriptSetting
                 Else
                     ' An edit is stored as a delete of the group's row followed by a full insert,
                     ' so every column is rewritten.
-                    com = New OleDb.OleDbCommand("delete from groupscriptsetting where groupname=?", con)
+                    Dim tr As OleDb.OleDbTransaction = con.BeginTransaction()
+                    Try
+                    com = New OleDb.OleDbCommand("delete from groupscriptsetting where groupname=?", con, tr)
                     com.Parameters.AddWithValue("groupname", cmbgroup.Text)
                     com.ExecuteNonQuery()
-                    com1 = New OleDb.OleDbCommand("insert into groupscriptsetting values(?,?,?,?,?,?,?)", con)
+                    com1 = New OleDb.OleDbCommand("insert into groupscriptsetting values(?,?,?,?,?,?,?)", con, tr)
                     com1.Parameters.AddWithValue("groupname", cmbgroup.Text)
                     com1.Parameters.AddWithValue("chktime", chktime.Checked)
                     com1.Parameters.AddWithValue("txttime", txttime.Text)
@@ -151,6 +153,14 @@ Public Class frmGroupwiseScriptSetting
                     com1.Parameters.AddWithValue("messageformat", txtformat.Text)
                     com1.Parameters.AddWithValue("footer", txtfooter.Text)
                     com1.ExecuteNonQuery()
+                    tr.Commit()
+                    Catch
+                        Try
+                            tr.Rollback()
+                        Catch
+                        End Try
+                        Throw
+                    End Try
                     MsgBox("Record Updated", , "Update Record")
                 End If
                 ClearText()
@@ -173,7 +183,7 @@ Public Class frmGroupwiseScriptSetting
 
             com = New OleDb.OleDbCommand("delete from groupscriptsetting where groupname=?", con)
             com.Parameters.AddWithValue("groupname", cmbgroup.Text)
-            com.ExecuteReader()
+            com.ExecuteNonQuery()
             MsgBox("Record Deleted", , "Delete Record")
             ClearText()
             ShowGrid()
@@ -201,6 +211,8 @@ Public Class frmGroupwiseScriptSetting
         If cmdsave.Enabled = False Then
 
             pos = dggroupsetting.CurrentRowIndex
+            Dim t As DataTable = TryCast(dggroupsetting.DataSource, DataTable)
+            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
             ' Column 0 of the grid is read as the group name, so groupname must stay the first
             ' column of groupscriptsetting.
             cmbgroup.Text = dggroupsetting.Item(pos, 0)
@@ -251,6 +263,7 @@ Public Class frmGroupwiseScriptSetting
                     End If
 
                 End If
+                dr.Close()
             End If
         End If
     End Sub
@@ -323,6 +336,7 @@ Public Class frmGroupwiseScriptSetting
     ''' </summary>
     Dim arr(30), arrval(30), aper(5) As String
     Private Sub CreateMessage()
+        Dim reader As OleDb.OleDbDataReader = Nothing
         Try
             Dim opt As String
             mes = ""
@@ -355,6 +369,7 @@ Public Class frmGroupwiseScriptSetting
             ' of the format followed by the separator.
             com1 = New OleDb.OleDbCommand("select top 5 * from scriptinfo order by scriptname ", con)
             dr1 = com1.ExecuteReader()
+            reader = dr1
             Do While dr1.Read
                 mes = mes & txtformat.Text
 
@@ -425,7 +440,7 @@ Public Class frmGroupwiseScriptSetting
 
             txtmessage.Text = mes
         Catch ex As Exception
-
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
