@@ -102,6 +102,7 @@ Public Class frmMissedClient2Group
         EnableText(True)
         EnableButton(False)
         cmbclient.Enabled = False
+        cmbmobile.Enabled = False
 
     End Sub
     ''' <summary>
@@ -110,6 +111,7 @@ Public Class frmMissedClient2Group
     ''' no rows.
     ''' </summary>
     Private Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click
+        If cmbclient.Text = "" Then Exit Sub
         Try
             Com = New OleDbCommand("delete from missedcallgroupclient where clientname=? ", con)
             Com.Parameters.AddWithValue("?", cmbclient.Text)
@@ -142,7 +144,7 @@ Public Class frmMissedClient2Group
         Try
             Com = New OleDbCommand("delete from missedcallgroupclient where clientname=? ", con)
             Com.Parameters.AddWithValue("?", cmbclient.Text)
-            Com.ExecuteReader()
+            Com.ExecuteNonQuery()
             MsgBox("Record Deleted", , "Delete Record")
             ClearText()
             ShowGrid()
@@ -192,6 +194,8 @@ Public Class frmMissedClient2Group
     Private Sub dggroup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dggroup.Click
         If cmdsave.Enabled = True Then Exit Sub
         pos = dggroup.CurrentRowIndex
+        Dim t As DataTable = TryCast(dggroup.DataSource, DataTable)
+        If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
         cmbclient.Text = CStr(dggroup(pos, 0))
     End Sub
     Private Sub cmbclient_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbclient.TextChanged, cmbclient.SelectedIndexChanged
@@ -201,10 +205,12 @@ Public Class frmMissedClient2Group
             ' Setting cmbmobile below fires cmbmobile_TextChanged, which looks the name up again
             ' from that number.
             dr = Com.ExecuteReader
+            Dim mobile As String = Nothing
             If dr.Read Then
-                cmbmobile.Text = CStr(dr("mobileno"))
+                mobile = CStr(dr("mobileno"))
             End If
             dr.Close()
+            If mobile IsNot Nothing Then cmbmobile.Text = mobile
             ' lstto is rebuilt from the stored rows, so any unsaved moves for the previous client
             ' are dropped.
             lstto.Items.Clear()
@@ -224,10 +230,12 @@ Public Class frmMissedClient2Group
             Com = New OleDbCommand("select * from clientmaster where mobileno=? ", con)
             Com.Parameters.AddWithValue("?", cmbmobile.Text)
             dr = Com.ExecuteReader
+            Dim client As String = Nothing
             If dr.Read Then
-                cmbclient.Text = CStr(dr("clientname"))
+                client = CStr(dr("clientname"))
             End If
             dr.Close()
+            If client IsNot Nothing Then cmbclient.Text = client
         End If
     End Sub
 
