@@ -160,7 +160,7 @@ Public Class frmMissedGroup2Client
         Try
             com = New OleDbCommand("delete from missedcallgroupclient where groupname=? ", con)
             com.Parameters.AddWithValue("@groupname", cmbgroup.Text)
-            com.ExecuteReader()
+            com.ExecuteNonQuery()
             MsgBox("Record Deleted", , "Delete Record")
             ClearText()
             ShowGrid()
