@@ -82,6 +82,7 @@ Public Class frmSMSSettings
     End Sub
 
     Private Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click
+        Dim tr As OleDb.OleDbTransaction = Nothing
         Try
             Dim str As String
             If OptSpace.Checked = True Then
@@ -91,9 +92,11 @@ Public Class frmSMSSettings
             Else
                 str = vbCrLf
             End If
-            ' The delete and the insert are separate commands, so a failed insert leaves no
-            ' Default row, and the next Load then keeps the designer defaults.
+            ' The delete and the insert run in one transaction, so a failed insert rolls back
+            ' the delete and the previous Default row stays.
+            tr = con.BeginTransaction()
             com = New OleDb.OleDbCommand("delete from smssetting where groupname='Default'", con)
+            com.Transaction = tr
             com.ExecuteNonQuery()
 
             ' Values are positional, so their order must match the smssetting column order. The
@@ -116,9 +119,18 @@ Public Class frmSMSSettings
             com1.Parameters.AddWithValue("?", txtv.Text)
             com1.Parameters.AddWithValue("?", txtheader.Text)
             com1.Parameters.AddWithValue("?", txtfooter.Text)
+            com1.Transaction = tr
             com1.ExecuteNonQuery()
+            tr.Commit()
+            tr = Nothing
             MsgBox("Record Saved", , "Save")
         Catch ex As Exception
+            If tr IsNot Nothing Then
+                Try
+                    tr.Rollback()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message + ex.StackTrace, MsgBoxStyle.OkOnly, "Error")
         End Try
     End Sub

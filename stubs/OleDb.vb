@@ -89,6 +89,7 @@ Namespace Global.System.Data.OleDb
     Public Class OleDbCommand
         Friend CommandText As String
         Friend Connection As OleDbConnection
+        Public Transaction As OleDbTransaction
         Public ReadOnly Parameters As New OleDbParameterCollection
 
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
