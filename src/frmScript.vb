@@ -98,6 +98,8 @@ Public Class frmScript
         ' or Edit.
         If cmdsave.Enabled = False Then
             pos = dgscript.CurrentRowIndex
+            Dim t As DataTable = TryCast(dgscript.DataSource, DataTable)
+            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
 
             ' Grid columns follow select * order: 0 scriptname, 1 shortname, 2 scripttype, 3
             ' active.
@@ -242,7 +244,6 @@ Public Class frmScript
 
         'Start Excel and get Application object.
         oExcel = New Microsoft.Office.Interop.Excel.ApplicationClass
-        oExcel = New Microsoft.Office.Interop.Excel.ApplicationClass
         oExcel.Visible = True
         'Open the sample workbook.
         oBooks = oExcel.Workbooks.Open(AppPath + "\SampleScript.xls")
@@ -266,9 +267,10 @@ Public Class frmScript
 
         If str = "" Then
         Else
+            Dim oexcel As Microsoft.Office.Interop.Excel.ApplicationClass = Nothing
+            Dim oBooks As Microsoft.Office.Interop.Excel.Workbook = Nothing ' Declare A Workbooks Object
             Try
-                Dim oexcel As New Microsoft.Office.Interop.Excel.ApplicationClass ' Instantiate A New Instance Of Excel
-                Dim oBooks As Microsoft.Office.Interop.Excel.Workbook ' Declare A Workbooks Object
+                oexcel = New Microsoft.Office.Interop.Excel.ApplicationClass ' Instantiate A New Instance Of Excel
                 Dim osheets As Microsoft.Office.Interop.Excel.Worksheet ' Declare A Worksheets Object
                 oBooks = oexcel.Workbooks.Open(filename) ' Open The Workbook
                 ' The workbook must have a sheet named Sheet1.
@@ -326,7 +328,11 @@ Public Class frmScript
                 oexcel = Nothing
                 ShowGrid()
             Catch ex As Exception
+                If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
                 MsgBox(ex.ToString + vbCrLf + ex.Message)
+            Finally
+                If oBooks IsNot Nothing Then oBooks.Close()
+                If oexcel IsNot Nothing Then oexcel.Quit()
             End Try
         End If
     End Sub     ' End Of Import Button
