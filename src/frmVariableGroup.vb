@@ -80,6 +80,8 @@ Public Class frmVariableGroup
         ' overwrite the fields being typed.
         If cmdsave.Enabled = False Then
             pos = dggroup.CurrentRowIndex
+            Dim t As DataTable = TryCast(dggroup.DataSource, DataTable)
+            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
             ' Columns 0 to 3 follow the column order of the select in frmVariableGroup_Load.
             txtgroup.Text = dggroup.Item(pos, 0)
             txttimediff.Text = dggroup.Item(pos, 1)
@@ -89,6 +91,7 @@ Public Class frmVariableGroup
     End Sub
 
     Private Sub cmddelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddelete.Click
+        If txtgroup.Text = "" Then Exit Sub
         Try
             com = New OleDbCommand("delete from variablegroup where groupname=? ", con)
             ' Rows are deleted by the name in txtgroup, so a group must be picked in the grid
