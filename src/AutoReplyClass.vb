@@ -599,7 +599,7 @@ Public Class AutoReplyClass
                             str2 = expire1
                             str2 = str2.Replace("<enddate>", tdr("enddate"))
                             tcom1 = New OleDbCommand("insert into ReminderEntry values ('" & filename & "','" & Now.Date & "','Yes','Reminder') ", tcon)
-                            tcom1.ExecuteReader()
+                            tcom1.ExecuteNonQuery()
                             If MobileFormat = "International" Then
                                 str3 = "91" & filename
                             Else

@@ -456,7 +456,7 @@ Public Class SameScriptThread
                             aa = aa.Replace("<enddate>", mdr1("enddate"))
                             mcom2 = New OleDb.OleDbCommand("insert into ReminderEntry values (?,'" + Now.Date + "','Yes','Reminder') ", mcon1)
                             mcom2.Parameters.AddWithValue("@clientphone", filename)
-                            mcom2.ExecuteReader()
+                            mcom2.ExecuteNonQuery()
                             If MyMobileFormat = "International" Then
                                 CurrentMsg = "91" + filename
                             Else

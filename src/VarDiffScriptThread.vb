@@ -467,7 +467,7 @@ WaitNextMinute:
 
                             mcom2 = New OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Reminder') ", mcon1)
                             mcom2.Parameters.AddWithValue("?", filename)
-                            mcom2.ExecuteReader()
+                            mcom2.ExecuteNonQuery()
 
                             Dim temp1 As String
                             If MyMobileFormat = "International" Then

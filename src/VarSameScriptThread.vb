@@ -393,7 +393,7 @@ Public Class VarSameScriptThread
                             msg1 = msg1.Replace("<enddate>", mdr1("enddate"))
                             mcom2 = New OleDb.OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Reminder') ", mcon1)
                             mcom2.Parameters.AddWithValue("?", If(filename, ""))
-                            mcom2.ExecuteReader()
+                            mcom2.ExecuteNonQuery()
                             Dim phone As String
                             If MyMobileFormat = "International" Then
                                 phone = "91" & filename

@@ -240,7 +240,7 @@ Public Class frmAlertManagement
         Try
             com = New OleDb.OleDbCommand("delete from alertmaster where alertname=? ", con)
             com.Parameters.AddWithValue("?", txtalert.Text)
-            com.ExecuteReader()
+            com.ExecuteNonQuery()
             MsgBox("Record Deleted", , "Delete Record")
             ClearText()
             ShowGrid()

@@ -182,7 +182,7 @@ Public Class frmClient
             com = New OleDb.OleDbCommand("delete from clientmaster where clientname=? and mobileno=?  ", con)
             com.Parameters.AddWithValue("?", txtcliname.Text)
             com.Parameters.AddWithValue("?", txtmobileno.Text)
-            com.ExecuteReader()
+            com.ExecuteNonQuery()
             MsgBox("Record Deleted", , "Delete Record")
             ClearText()
             ShowGrid()
@@ -465,7 +465,7 @@ Public Class frmClient
                 ' Only the internet path logs the activation in ReminderEntry, with today's date.
                 com = New OleDb.OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Activation') ", con)
                 com.Parameters.AddWithValue("?", If(mobileno, ""))
-                com.ExecuteReader()
+                com.ExecuteNonQuery()
                 com2 = New OleDb.OleDbCommand("update clientmaster set smscredit=smscredit-1 where mobileno=? and clienttype='According To Credit' ", con)
                 com2.Parameters.AddWithValue("?", If(mobileno, ""))
                 com2.ExecuteNonQuery()

@@ -160,7 +160,7 @@ Public Class frmGroup2Client
         Try
             com = New OleDbCommand("delete from groupclient where groupname=? ", con)
             com.Parameters.AddWithValue("@groupname", cmbgroup.Text)
-            com.ExecuteReader()
+            com.ExecuteNonQuery()
             MsgBox("Record Deleted", , "Delete Record")
             ClearText()
             ShowGrid()

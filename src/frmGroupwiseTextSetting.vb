@@ -141,7 +141,7 @@ Public Class frmGroupwiseTextSetting
         Try
             com = New OleDb.OleDbCommand("delete from grouptextsetting where groupname=? ", con)
             com.Parameters.AddWithValue("?", cmbgroup.Text)
-            com.ExecuteReader()
+            com.ExecuteNonQuery()
             MsgBox("Record Deleted", MsgBoxStyle.OkOnly, "Delete Record")
             ClearText()
             ShowGrid()
