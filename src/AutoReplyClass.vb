@@ -608,6 +608,8 @@ Public Class AutoReplyClass
                             MakeWebRequest1(str3, str2)
 
                             gSMSCounter += 1
+                        Else
+                            tdr1.Close()
                         End If
 
                     End If

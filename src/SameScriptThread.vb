@@ -464,6 +464,8 @@ Public Class SameScriptThread
                             End If
                             MakeWebRequest1(CurrentMsg, aa)
                             gSMSCounter = gSMSCounter + 1
+                        Else
+                            mdr2.Close()
                         End If
                     End If
                 End If

@@ -478,6 +478,8 @@ WaitNextMinute:
                             MakeWebRequest1(temp1, message)
 
                             gSMSCounter = gSMSCounter + 1
+                        Else
+                            mdr2.Close()
                         End If
 
 

@@ -402,6 +402,8 @@ Public Class VarSameScriptThread
                             End If
                             MakeWebRequest1(phone, msg1)
                             gSMSCounter = gSMSCounter + 1
+                        Else
+                            mdr2.Close()
                         End If
                     End If
                 End If
