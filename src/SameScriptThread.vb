@@ -310,7 +310,7 @@ Public Class SameScriptThread
             dr3.Close()
 
         Else
-            Dim cmd3 As New OleDb.OleDbCommand(sstr, con)
+            Dim cmd3 As New OleDb.OleDbCommand(sstr, con1)
             If sstr.Contains("?") Then cmd3.Parameters.AddWithValue("@groupname", group)
             Dim dr3 As OleDb.OleDbDataReader = cmd3.ExecuteReader
           

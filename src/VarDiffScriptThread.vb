@@ -270,7 +270,7 @@ StartGenerate:
                             filename = msdr("mobileno")
 
 
-                            mcom10 = New OleDbCommand(sstr, con)
+                            mcom10 = New OleDbCommand(sstr, mcon)
                             mcom10.Parameters.AddWithValue("?", sstrgroup)
                             msdr11 = mcom10.ExecuteReader()
                             If msdr11.Read() Then

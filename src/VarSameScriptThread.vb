@@ -282,8 +282,7 @@ Public Class VarSameScriptThread
             End If
             mydr.Close()
         Else
-            ' This query runs on the shared connection con, not on myexcon.
-            mycom = New OleDb.OleDbCommand(sstr, con)
+            mycom = New OleDb.OleDbCommand(sstr, myexcon)
             mycom.Parameters.AddWithValue("?", If(sstrgroup, ""))
             mydr = mycom.ExecuteReader()
             If mydr.Read() = True Then
