@@ -154,6 +154,10 @@ Public Class frmTips
                 End If
 
             Else
+                If str = "" Then
+                    MsgBox("Select at least one recipient.", MsgBoxStyle.OkOnly, "Messages")
+                    Exit Sub
+                End If
                 com = New OleDbCommand("select distinct(mobileno) from groupclient where active=True and groupname in (" & str & ") ", con)
                 For Each groupname In groupnames
                     com.Parameters.AddWithValue("?", groupname)

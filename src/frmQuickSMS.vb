@@ -244,6 +244,10 @@ Public Class frmQuickSMS
             mobileno = str
             CreateMes()
         Else
+            If str = "" Then
+                MsgBox("Select at least one recipient.", MsgBoxStyle.OkOnly, "Messages")
+                Exit Sub
+            End If
             If sendto = "Contacts" Then
                 ' Recipients are matched by name, so every active client sharing a checked name
                 ' gets a message.
