@@ -486,9 +486,10 @@ Public Class frmClient
         str = OpenFileDialog1.FileName
         filename = str
         If str <> "" Then
+            Dim xlapp As Microsoft.Office.Interop.Excel.ApplicationClass = Nothing
+            Dim xlwb As Microsoft.Office.Interop.Excel.Workbook = Nothing
             Try
-                Dim xlapp As New Microsoft.Office.Interop.Excel.ApplicationClass
-                Dim xlwb As Microsoft.Office.Interop.Excel.Workbook
+                xlapp = New Microsoft.Office.Interop.Excel.ApplicationClass
                 Dim xlst As Microsoft.Office.Interop.Excel.Worksheet
                 xlwb = xlapp.Workbooks.Open(filename)
                 xlst = xlwb.Worksheets("Sheet1")
@@ -554,6 +555,9 @@ Public Class frmClient
                 ShowGrid()
             Catch ex As Exception
                 MsgBox(ex.ToString & vbNewLine & ex.Message)
+            Finally
+                If xlwb IsNot Nothing Then xlwb.Close()
+                If xlapp IsNot Nothing Then xlapp.Quit()
             End Try
         End If
     End Sub
@@ -634,7 +638,6 @@ Public Class frmClient
         Dim xlapp As New Microsoft.Office.Interop.Excel.ApplicationClass
         Dim xlwb As Microsoft.Office.Interop.Excel.Workbook
         Dim xlst As Microsoft.Office.Interop.Excel.Worksheet
-        xlapp = New Microsoft.Office.Interop.Excel.ApplicationClass
         ' The sample workbook is left open for the user to view.
         xlapp.Visible = True
         xlwb = xlapp.Workbooks.Open(AppPath & "\SampleClient.xls")
@@ -695,6 +698,8 @@ Public Class frmClient
             xlwb = xlapp.Workbooks.Open(filename)
             xlst = xlwb.Worksheets("Sheet1")
             xlst.Activate()
+        Else
+            xlapp.Quit()
         End If
     End Sub
 End Class

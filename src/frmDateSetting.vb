@@ -240,8 +240,8 @@ Public Class frmDateSetting
     End Sub
 
     Private Sub cmdimport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdimport.Click
-        Dim app As Microsoft.Office.Interop.Excel.Application
-        Dim wb As Microsoft.Office.Interop.Excel.Workbook
+        Dim app As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim wb As Microsoft.Office.Interop.Excel.Workbook = Nothing
         Dim ws As Microsoft.Office.Interop.Excel.Worksheet
         Dim row As Integer
         Dim i, col As Integer
@@ -344,6 +344,9 @@ Public Class frmDateSetting
                 ShowGrid()
             Catch ex As Exception
                 MsgBox(ex.ToString & vbCrLf & ex.Message)
+            Finally
+                If wb IsNot Nothing Then wb.Close()
+                If app IsNot Nothing Then app.Quit()
             End Try
         End If
     End Sub

@@ -35,7 +35,7 @@ Public Class frmExcelToSMS
         OpenFileDialog1.InitialDirectory = ("C:\")
         OpenFileDialog1.Filter = ("Excel,CSV & Text (*.xls;*.csv*;.txt)|*.*")
         OpenFileDialog1.FileName = ("")
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         str = OpenFileDialog1.FileName
         filename = str
         txtpath.Text = str
