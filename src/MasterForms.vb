@@ -145,6 +145,8 @@ Class MasterRecord
     Sub LoadClicked()
         If Not saveButton.Enabled Then
             Dim pos As Integer = grid.CurrentRowIndex
+            Dim t As DataTable = TryCast(grid.DataSource, DataTable)
+            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
             For i As Integer = 0 To fields.Length - 1
                 If TypeOf fields(i) Is CheckBox Then
                     CType(fields(i), CheckBox).Checked = grid(pos, i)

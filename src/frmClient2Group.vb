@@ -200,6 +200,8 @@ Public Class frmClient2Group
         ' client while changes are in progress.
         If cmdsave.Enabled = False Then
             pos = dggroup.CurrentRowIndex
+            Dim t As DataTable = TryCast(dggroup.DataSource, DataTable)
+            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
             ' Column 0 is ClientName, following the column order of the adapter's select. Setting
             ' it loads the mobile number and groups.
             cmbclient.Text = dggroup.Item(pos, 0)

@@ -54,7 +54,10 @@ Public Class frmClientScript
     Private Sub dgcliscript_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgcliscript.Click
         ' Choosing the client loads its list, through SelectedIndexChanged.
         If Not cmdsave.Enabled Then
-            cmbclient.SelectedItem = CStr(dgcliscript(dgcliscript.CurrentRowIndex, 0))
+            Dim pos As Integer = dgcliscript.CurrentRowIndex
+            Dim t As DataTable = TryCast(dgcliscript.DataSource, DataTable)
+            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            cmbclient.SelectedItem = CStr(dgcliscript(pos, 0))
         End If
     End Sub
 

@@ -169,6 +169,8 @@ Public Class frmGroupwiseTextSetting
         ' Selecting a row loads it only when no edit is in progress.
         If cmdsave.Enabled = False Then
             pos = dggroupsetting.CurrentRowIndex
+            Dim t As DataTable = TryCast(dggroupsetting.DataSource, DataTable)
+            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
             ' Column 0 holds the group name, the first inserted column.
             cmbgroup.Text = dggroupsetting.Item(pos, 0)
             If cmbgroup.Text = "" Then Exit Sub
