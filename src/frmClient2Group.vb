@@ -97,6 +97,7 @@ Public Class frmClient2Group
             ' The client name is locked while editing because saving deletes and rewrites rows by
             ' that name.
             cmbclient.Enabled = False
+            cmbmobile.Enabled = False
         End If
     End Sub
 
@@ -106,6 +107,7 @@ Public Class frmClient2Group
     ''' client's groups.
     ''' </summary>
     Private Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click
+        If cmbclient.Text = "" Then Exit Sub
         Try
 
             com = New OleDb.OleDbCommand("delete from groupclient where clientname=? ", con)
@@ -140,6 +142,7 @@ Public Class frmClient2Group
     End Sub
 
     Private Sub cmddelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddelete.Click
+        If cmbclient.Text = "" Then Exit Sub
         Try
             com = New OleDb.OleDbCommand("delete from groupclient where clientname=? ", con)
             com.Parameters.AddWithValue("@clientname", cmbclient.Text)
@@ -245,10 +248,14 @@ Public Class frmClient2Group
             com = New OleDb.OleDbCommand("select * from clientmaster where mobileno=? ", con)
             com.Parameters.AddWithValue("@mobileno", cmbmobile.Text)
             dr = com.ExecuteReader()
+            Dim client As Object = Nothing
             If dr.Read() Then
-                cmbclient.Text = dr("clientname")
+                client = dr("clientname")
             End If
             dr.Close()
+            If client IsNot Nothing Then
+                cmbclient.Text = client
+            End If
         End If
     End Sub
 

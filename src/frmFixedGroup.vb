@@ -98,6 +98,7 @@ Public Class frmFixedGroup
     ''' in place.
     ''' </summary>
     Private Sub cmddelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddelete.Click
+        If txtgroup.Text = "" Then Exit Sub
         Try
             com1 = New OleDb.OleDbCommand("delete from groupscript where groupname=? ", con)
             com1.Parameters.AddWithValue("?", txtgroup.Text)

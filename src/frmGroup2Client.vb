@@ -112,6 +112,7 @@ Public Class frmGroup2Client
     ''' inserted per name in lstto. An empty list leaves the group with no members.
     ''' </summary>
     Private Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click
+        If cmbgroup.Text = "" Then Exit Sub
         Try
             com = New OleDbCommand("delete from groupclient where groupname=? ", con)
             com.Parameters.AddWithValue("@groupname", cmbgroup.Text)
@@ -157,6 +158,7 @@ Public Class frmGroup2Client
     ''' Only membership rows are removed. The group name stays in the combo list.
     ''' </summary>
     Private Sub cmddelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddelete.Click
+        If cmbgroup.Text = "" Then Exit Sub
         Try
             com = New OleDbCommand("delete from groupclient where groupname=? ", con)
             com.Parameters.AddWithValue("@groupname", cmbgroup.Text)

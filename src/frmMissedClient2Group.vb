@@ -141,6 +141,7 @@ Public Class frmMissedClient2Group
         Me.Close()
     End Sub
     Private Sub cmddelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddelete.Click
+        If cmbclient.Text = "" Then Exit Sub
         Try
             Com = New OleDbCommand("delete from missedcallgroupclient where clientname=? ", con)
             Com.Parameters.AddWithValue("?", cmbclient.Text)

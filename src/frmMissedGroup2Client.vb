@@ -113,6 +113,7 @@ Public Class frmMissedGroup2Client
     End Sub
 
     Private Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click
+        If cmbgroup.Text = "" Then Exit Sub
         Dim pno As String
         Try
             ' Saving replaces the whole membership. Every row for the group is deleted and lstto
@@ -157,6 +158,7 @@ Public Class frmMissedGroup2Client
     End Sub
 
     Private Sub cmddelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddelete.Click
+        If cmbgroup.Text = "" Then Exit Sub
         Try
             com = New OleDbCommand("delete from missedcallgroupclient where groupname=? ", con)
             com.Parameters.AddWithValue("@groupname", cmbgroup.Text)

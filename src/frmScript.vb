@@ -117,6 +117,7 @@ Public Class frmScript
     End Sub
 
     Private Sub cmddelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddelete.Click
+        If txtscript.Text = "" Then Exit Sub
 
         Try
             ' Each delete runs on its own. If a later one fails, the earlier ones stay done and
