@@ -149,6 +149,7 @@ Public Class AutoReplyClass
                 If gauto = True Then Exit While
             End Try
         End While
+        tcon1.Close()
     End Sub
     Private Sub CreateGroupMessage(ByVal gr As String)
         answer = ""
@@ -644,7 +645,7 @@ Public Class AutoReplyClass
             tdr.Close()
         End If
         tdr.Close()
-
+        tcon.Close()
 
     End Sub
     Private Sub MakeWebRequest1(ByVal mobstr As String, ByVal message As String)

@@ -48,13 +48,13 @@ Public Class FormulaUpdate
                 globaltext = globaltext.Insert(0, "Calculated Rate From Formula " & Now & vbNewLine)
                 For i = 1 To gFDelay
                     System.Threading.Thread.Sleep(1000)
-                    If gflag5 = True Then Exit Sub
+                    If gflag5 = True Then con.Close() : Exit Sub
                 Next
             Catch ex As Exception
                 globaltext = globaltext.Insert(0, "Error while Calculating Rate From Formula " & Now & ex.Message & vbNewLine)
                 For i = 1 To gFDelay
                     System.Threading.Thread.Sleep(1000)
-                    If gflag5 = True Then Exit Sub
+                    If gflag5 = True Then con.Close() : Exit Sub
                 Next
             End Try
         End While

@@ -118,11 +118,11 @@ Public Class GroupClass
                 End Try
                 For i = 1 To timediff
                     Threading.Thread.Sleep(60000)
-                    If gflag2 = True Then Exit Sub
+                    If gflag2 = True Then tcon.Close() : Exit Sub
                 Next
             Else
                 Threading.Thread.Sleep(60000)
-                If gflag2 = True Then Exit Sub
+                If gflag2 = True Then tcon.Close() : Exit Sub
             End If
         End While
     End Sub

@@ -202,6 +202,7 @@ Public Class SameScriptThread
                     For p = 1 To mydelay
                         Thread.Sleep(60000)
                         If gflag2 = True Then
+                            con.Close() : mcon1.Close()
                             Exit Sub
                         End If
                     Next
@@ -211,6 +212,7 @@ Public Class SameScriptThread
                     For p = 1 To mydelay
                         Thread.Sleep(60000)
                         If gflag2 = True Then
+                            con.Close() : mcon1.Close()
                             Exit Sub
                         End If
                     Next
@@ -223,6 +225,7 @@ Public Class SameScriptThread
 
                 Thread.Sleep(60000)
             If gflag2 = True Then
+                    con.Close() : mcon1.Close()
                     Exit Sub
 
                 End If
@@ -417,7 +420,7 @@ Public Class SameScriptThread
             message = message.Replace("<", "")
             message = message.Replace(">", "")
         End If
-
+        con1.Close()
     End Sub
     Dim MyURL As String
     Dim MyResponseAnswer As String

@@ -419,12 +419,14 @@ WaitNextMinute:
                 ' minute later, or after the current pass ends.
                 Thread.Sleep(60000)
                 If gflag2 = True Then
+                    mcon.Close() : mcon1.Close()
                     Return
                 End If
             Catch ex As Exception
                 globaltext = globaltext.Insert(0, "Error while Generating SMS for Group " & group & " at " & Now & vbNewLine)
                 Thread.Sleep(60000)
                 If gflag2 = True Then
+                    mcon.Close() : mcon1.Close()
                     Return
                 End If
             End Try

@@ -202,12 +202,14 @@ Public Class VarSameScriptThread
                 ' gflag2 is checked only after each 60-second sleep, so stopping can take up to a
                 ' minute.
                 If gflag2 = True Then
+                    myexcon.Close() : mcon1.Close()
                     Exit Sub
                 End If
             Catch ex As Exception
                 globaltext = globaltext.Insert(0, "Error while Generating SMS for Group " & group & " at " & Now & vbNewLine)
                 Thread.Sleep(60000)
                 If gflag2 = True Then
+                    myexcon.Close() : mcon1.Close()
                     Exit Sub
                 Else
                     Continue Do
@@ -358,6 +360,7 @@ Public Class VarSameScriptThread
             message = message.Replace("<", "")
             message = message.Replace(">", "")
         End If
+        myexcon.Close()
     End Sub
 
     Dim newsmstype As String

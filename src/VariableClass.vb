@@ -97,6 +97,7 @@ Public Class VariableClass
             End If
             dr.Close()
         End If
+        con.Close()
     End Sub
     ''' <summary>
     ''' The thread body, as in VarSameScriptThread: each minute, the first time of day in t that
@@ -131,7 +132,7 @@ Public Class VariableClass
                 globaltext = globaltext.Insert(0, "Error while Generating SMS for Group " & group & " at " & Now & vbNewLine)
             End Try
             Threading.Thread.Sleep(60000)
-            If gflag2 = True Then Exit Sub
+            If gflag2 = True Then tcon.Close() : Exit Sub
         Loop
     End Sub
 
@@ -315,6 +316,7 @@ Public Class VariableClass
             message = message.Replace("<", "")
             message = message.Replace(">", "")
         End If
+        con.Close()
     End Sub
 
 End Class
