@@ -249,7 +249,7 @@ Public Class frmClient
                     ' The insert has no column list, so values must follow the clientmaster column
                     ' order: name, city, mobile, account id, type, start, end, credit, active.
                     ' Credit goes through Val, so "" gives 0 and "12x" gives 12.
-                    com = New OleDb.OleDbCommand("insert into clientmaster values (?,?,?,?,?,?,?," & Val(txtsmscredit.Text) & "," & chkactive.Checked & " ) ", con)
+                    com = New OleDb.OleDbCommand("insert into clientmaster values (?,?,?,?,?,?,?," & Conversion.Str(Val(txtsmscredit.Text)) & "," & chkactive.Checked & " ) ", con)
                     com.Parameters.AddWithValue("?", txtcliname.Text)
                     com.Parameters.AddWithValue("?", cmbcity.Text)
                     com.Parameters.AddWithValue("?", txtmobileno.Text)
@@ -270,7 +270,7 @@ Public Class frmClient
                 ' The row is found by client name and the mobile captured at Edit, so the mobile
                 ' number itself can be changed. Parameters bind by position: six SET values, then
                 ' name, then old mobile.
-                com = New OleDb.OleDbCommand("update clientmaster set city=?,mobileno=?,accountid=?,clienttype=?,startdate=?,enddate=?,smscredit=" & Val(txtsmscredit.Text) & ",active=" & chkactive.Checked & " where clientname=? and mobileno=? ", con)
+                com = New OleDb.OleDbCommand("update clientmaster set city=?,mobileno=?,accountid=?,clienttype=?,startdate=?,enddate=?,smscredit=" & Conversion.Str(Val(txtsmscredit.Text)) & ",active=" & chkactive.Checked & " where clientname=? and mobileno=? ", con)
                 com.Parameters.AddWithValue("?", cmbcity.Text)
                 com.Parameters.AddWithValue("?", txtmobileno.Text)
                 com.Parameters.AddWithValue("?", txtaccountid.Text)
@@ -513,7 +513,7 @@ Public Class frmClient
                     ' A mobile number that already exists updates that client instead of adding a
                     ' duplicate. The WHERE uses the sheet's client name with the stored mobile.
                     If dr.Read Then
-                        com1 = New OleDb.OleDbCommand("update clientmaster set city=?,mobileno=?,accountid=?,clienttype=?,startdate=?,enddate=?,smscredit=" & Val(ar(8)) & ",active=? where clientname=? and mobileno=? ", con)
+                        com1 = New OleDb.OleDbCommand("update clientmaster set city=?,mobileno=?,accountid=?,clienttype=?,startdate=?,enddate=?,smscredit=" & Conversion.Str(Val(ar(8))) & ",active=? where clientname=? and mobileno=? ", con)
                         com1.Parameters.AddWithValue("?", If(ar(2), ""))
                         com1.Parameters.AddWithValue("?", If(ar(3), ""))
                         com1.Parameters.AddWithValue("?", If(ar(4), ""))
@@ -531,7 +531,7 @@ Public Class frmClient
                             SendActivationSMS(ar(9), ar(5), ar(3), ar(6), ar(7), ar(8))
                         End If
                     Else
-                        com1 = New OleDb.OleDbCommand("insert into clientmaster values (?,?,?,?,?,?,?," & Val(ar(8)) & ",? )", con)
+                        com1 = New OleDb.OleDbCommand("insert into clientmaster values (?,?,?,?,?,?,?," & Conversion.Str(Val(ar(8))) & ",? )", con)
                         com1.Parameters.AddWithValue("?", If(ar(1), ""))
                         com1.Parameters.AddWithValue("?", If(ar(2), ""))
                         com1.Parameters.AddWithValue("?", If(ar(3), ""))

@@ -66,14 +66,14 @@ Public Class frmClientAlertSetting
             ' Values are placed by column position, with no column list. The table order must be
             ' type, the three messages, threshold, then count. Val keeps only the leading number,
             ' so "5 days" gives 5 and "abc" gives 0.
-            com1 = New OleDbCommand("insert into notificationsetting values('AccordingToDate',?,?,?," & Val(txtrem1.Text) & "," & Val(txtnumtime1.Text) & ")", con, tr)
+            com1 = New OleDbCommand("insert into notificationsetting values('AccordingToDate',?,?,?," & Conversion.Str(Val(txtrem1.Text)) & "," & Conversion.Str(Val(txtnumtime1.Text)) & ")", con, tr)
             ' OleDb binds ? markers by order, not by name, so these adds must stay in create,
             ' welcome, expire order.
             com1.Parameters.AddWithValue("@createmessage", txtcreate1.Text)
             com1.Parameters.AddWithValue("@welcomemessage", txtwelcome1.Text)
             com1.Parameters.AddWithValue("@expiremessage", txtexpire1.Text)
             com1.ExecuteNonQuery()
-            com2 = New OleDbCommand("insert into notificationsetting values('AccordingToCredit',?,?,?," & Val(txtrem2.Text) & "," & Val(txtnumtime2.Text) & ")", con, tr)
+            com2 = New OleDbCommand("insert into notificationsetting values('AccordingToCredit',?,?,?," & Conversion.Str(Val(txtrem2.Text)) & "," & Conversion.Str(Val(txtnumtime2.Text)) & ")", con, tr)
             com2.Parameters.AddWithValue("@createmessage", txtcreate2.Text)
             com2.Parameters.AddWithValue("@welcomemessage", txtwelcome2.Text)
             com2.Parameters.AddWithValue("@expiremessage", txtexpire2.Text)

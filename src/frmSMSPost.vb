@@ -71,7 +71,7 @@ Public Class frmSMSPost
             End If
             ' Values fill columns by position: group list, URL, interval. Val turns "30s" into 30
             ' and blank text into 0.
-            com1 = New OleDbCommand("insert into postsetting values('" & Rep(str) & "',?," & Val(txtinterval.Text) & ")", con)
+            com1 = New OleDbCommand("insert into postsetting values('" & Rep(str) & "',?," & Conversion.Str(Val(txtinterval.Text)) & ")", con)
             com1.Parameters.AddWithValue("?", txtURL.Text)
             com1.ExecuteNonQuery()
             MsgBox("Record Saved", MsgBoxStyle.OkOnly, "Save")
