@@ -73,6 +73,48 @@ Public Class DatabaseTests
         End Try
     End Sub
 
+    ''' <summary>A message over 160 characters is cut at the last space of its first 159, or at
+    ''' 159 where there is none there (no space at all, or only the one that starts the rest).</summary>
+    <Fact>
+    Public Sub GenerateSmsCutsWhereverTheSpacesFall()
+        FreshDatabase()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "dbtests-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        MainModule.Filepath = folder & "/"
+        Dim saved = {MainModule.isRegisteredUser, MainModule.expire1, MainModule.expire2}
+        MainModule.isRegisteredUser = True
+        MainModule.expire1 = ""
+        MainModule.expire2 = ""
+        Try
+            Dim cases = {
+                (New String("X"c, 200), {New String("X"c, 159), New String("X"c, 41)}),
+                (New String("A"c, 100) & " " & New String("B"c, 200), {New String("A"c, 100), " " & New String("B"c, 158), New String("B"c, 42)})}
+            For i = 0 To cases.Length - 1
+                Dim message = cases(i).Item1, mobile = "900000000" & i
+                Dim failure As Exception = Nothing
+                ' On a thread of its own, so that a split that never ends fails the test.
+                Dim worker As New Threading.Thread(Sub()
+                                                       Try
+                                                           MainModule.GenerateSMS(mobile, message)
+                                                       Catch ex As Exception
+                                                           failure = ex
+                                                       End Try
+                                                   End Sub) With {.IsBackground = True}
+                worker.Start()
+                Dim ended = worker.Join(10000)
+                If Not ended Then worker.Abort()
+                Assert.True(ended, "GenerateSMS did not end")
+                Assert.Null(failure)
+                Assert.Equal(cases(i).Item2, Queued(folder, mobile))
+            Next
+        Finally
+            MainModule.isRegisteredUser = CBool(saved(0))
+            MainModule.expire1 = CStr(saved(1))
+            MainModule.expire2 = CStr(saved(2))
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     ''' <summary>frmMain_Load writes today's smscount row as CStr text and finds it, as the stop
     ''' buttons update it, with Like #date#; both must agree whatever the culture.</summary>
     <Theory>

@@ -123,6 +123,22 @@ Public Class ExcelTests
         Assert.Equal("SILVER|" & #3/5/2026# & "|||||", Row(t, 1))
     End Sub
 
+    ''' <summary>An item with more than six expiry rows keeps its first six, and the next item is imported.</summary>
+    <Fact>
+    Public Sub ExpiryDatesBeyondSixAreLeftOut()
+        Dim dates = Enumerable.Range(1, 8).Select(Function(m) New Date(2026, m, 5)).ToList()
+        Dim rows = {New Object() {"Item", "Expiry"}}.Concat(dates.Select(Function(d) New Object() {"GOLD", d})).Concat({New Object() {"SILVER", #3/5/2026#}})
+        Dim path = WriteSheet("margin.xls", "newmcxmargin", rows.ToArray())
+        Dim f As New frmDateSetting
+        f.Show()
+        Assert.Empty(AnsweringDialogs(AddressOf f.cmdimport.PerformClick, file:=path))
+        f.Close()
+        Dim t = DbTable("select * from datesetting order by itemname")
+        Assert.Equal(2, t.Rows.Count)
+        Assert.Equal("GOLD|" & String.Join("|", dates.Take(6).Select(Function(d) CStr(d))), Row(t, 0))
+        Assert.Equal("SILVER|" & #3/5/2026# & "|||||", Row(t, 1))
+    End Sub
+
     <Fact>
     Public Sub ExpiryDatesNeedTheNewMcxMarginSheet()
         Dim path = WriteSheet("margin.xls", "Sheet1", New Object() {"Item", "Expiry"}, New Object() {"GOLD", #2/5/2026#})
@@ -154,6 +170,25 @@ Public Class ExcelTests
         Assert.StartsWith("Dear Bina, 20 due", IO.File.ReadAllText(Filepath & "9800000002.txt"))
     End Sub
 
+    ''' <summary>A path typed into the box is sent too, and a row too short for the To column is skipped.</summary>
+    <Fact>
+    Public Sub TypedCsvPathIsSentSkippingShortRows()
+        Filepath = dir & "/"
+        ThruInternet = False
+        Dim path = IO.Path.Combine(dir, "tosms.csv")
+        IO.File.WriteAllText(path, "Name,Mobile" & vbCrLf & "Anil,9800000001" & vbCrLf & "Nobody" & vbCrLf & "Bina,9800000002" & vbCrLf)
+        Dim f As New frmExcelToSMS
+        f.Show()
+        f.txtpath.Text = path
+        f.cmbto.Text = "B"
+        f.txtmessage.Text = "Hello <a>"
+        Assert.Equal({"Messages are Generated."}, AnsweringDialogs(AddressOf f.cmdsend.PerformClick))
+        f.Close()
+        Assert.Equal(2, IO.Directory.GetFiles(dir, "*.txt").Length)
+        Assert.StartsWith("Hello Anil", IO.File.ReadAllText(Filepath & "9800000001.txt"))
+        Assert.StartsWith("Hello Bina", IO.File.ReadAllText(Filepath & "9800000002.txt"))
+    End Sub
+
     <Fact>
     Public Sub ExcelUpdateReadsTheSheetEveryPass()
         Dim rows = {New Object() {"Name", "LTP", "Chg", "Vol"},
@@ -181,6 +216,34 @@ Public Class ExcelTests
                 Threading.Thread.Sleep(100)
             End While
             Assert.Equal("GOLD|GLD|101|1.5||0|0|0|0|2000", quote())
+        Finally
+            gflag6 = True
+            worker.Join()
+        End Try
+    End Sub
+
+    ''' <summary>An empty cell in a mapped column stores that column's 0, and the next row is read too.</summary>
+    <Fact>
+    Public Sub ExcelUpdateTakesAnEmptyCellAsZero()
+        Dim path = WriteSheet("quotes.xls", "Quotes",
+            New Object() {"Name", "LTP", "Chg", "Vol"},
+            New Object() {"GOLD-F", 100, Nothing, 2000},
+            New Object() {"SILVER-F", 50, -0.5, 10})
+        DbTable("insert into excelsetting values (?,'Quotes','A2','D3','Column1','Column2','Column3','','','','','Column4')", path.Replace("/", "\"))
+        DbTable("insert into excelitems values ('GOLD','GLD','GOLD-F',True)")
+        DbTable("insert into excelitems values ('SILVER','SLV','SILVER-F',True)")
+        gEDelay = 1
+        gflag6 = False
+        Dim u As New ExcelUpdate
+        Dim worker As New Threading.Thread(AddressOf u.ReadExcel)
+        worker.Start()
+        Try
+            Dim quotes = Function() DbTable("select * from scriptinfo order by scriptname").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToList()
+            Dim sw = Stopwatch.StartNew()
+            While quotes().Count < 2 AndAlso sw.ElapsedMilliseconds < 10000
+                Threading.Thread.Sleep(100)
+            End While
+            Assert.Equal({"GOLD|GLD|100|0||0|0|0|0|2000", "SILVER|SLV|50|-0.5||0|0|0|0|10"}, quotes())
         Finally
             gflag6 = True
             worker.Join()

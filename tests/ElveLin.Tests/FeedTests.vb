@@ -161,8 +161,12 @@ Public Class FeedTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub LiveFeedReadsTheRateService()
+    ''' <summary>Also where the worker's culture writes numbers with a decimal comma.</summary>
+    <Theory>
+    <InlineData("")>
+    <InlineData("de-DE")>
+    Public Sub LiveFeedReadsTheRateService(ByVal culture As String)
+        Dim before = Globalization.CultureInfo.DefaultThreadCurrentCulture
         Dim root = "", folder = ""
         Dim s = StartStandIn(root, folder)
         Dim f = OpenMain()
@@ -171,10 +175,11 @@ Public Class FeedTests
             DbTable("insert into scriptmaster values ('ACC','ACC Ltd','Equity',True)")
             Box(f, "txturl").Text = root & "/live"
             Box(f, "txtbdelay").Text = "1"
+            If culture <> "" Then Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo(culture)
             Click(f, f.cmdstartlive)
             Assert.False(Box(f, "txturl").Enabled)
             Dim acc = WaitRow("select * from scriptinfo where scriptname='ACC'")
-            Assert.Equal("ACC Ltd 1234.5 12.5 15:29 1220 1240 1215 1222 34500", String.Join(" ", acc.ItemArray.Skip(1)))
+            Assert.Equal("ACC Ltd 1234.5 12.5 15:29 1220 1240 1215 1222 34500", String.Join(" ", acc.ItemArray.Skip(1).Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture))))
             ' A script missing from the script master has no short name, not the line before's.
             Assert.Equal("", WaitRow("select * from scriptinfo where scriptname='NIFTY'")("shortname"))
             Click(f, f.cmdstoplive)
@@ -182,6 +187,7 @@ Public Class FeedTests
             Assert.True(Box(f, "txturl").Enabled)
         Finally
             MainModule.glive = True
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = before
             CloseMain()
             s.Stop()
         End Try

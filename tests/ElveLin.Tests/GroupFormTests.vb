@@ -60,6 +60,25 @@ Public Class GroupFormTests
         Assert.Equal(2, DbTable("select * from fixedgroup").Rows.Count)
     End Sub
 
+    ''' <summary>A fractional interval is saved whatever the culture's decimal sign.</summary>
+    <Fact>
+    Public Sub FixedGroupSavesAFractionalIntervalUnderACommaCulture()
+        Dim before = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim f = Open(Of frmFixedGroup)()
+            f.cmdadd.PerformClick()
+            f.txtgroup.Text = "Evening"
+            f.Ctl("txtinterval").Text = "2.5"
+            f.txtstart.Text = "15:00"
+            f.txtstop.Text = "18:00"
+            Assert.Equal({"Record Saved"}, Click(f.cmdsave))
+            Assert.Single(DbTable("select * from fixedgroup where groupname='Evening'").Rows)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = before
+        End Try
+    End Sub
+
     <Fact>
     Public Sub VariableGroupAddAndEdit()
         Dim f = Open(Of frmVariableGroup)()
@@ -137,6 +156,29 @@ Public Class GroupFormTests
         Assert.Empty(DbTable("select * from groupscript").Rows)
     End Sub
 
+    ''' <summary>
+    ''' A click on a form's empty grid loads nothing and shows nothing (under Mono an empty
+    ''' DataGrid has row 0 current, whose cells read DBNull). One case a form: its grid, the box
+    ''' that a row would fill, and the table to empty where this class seeds rows.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmFixedGroup", "dggroup", "txtgroup", "fixedgroup")>
+    <InlineData("frmVariableGroup", "dggroup", "txtgroup", "variablegroup")>
+    <InlineData("frmMissedClient2Group", "dggroup", "cmbclient", "")>
+    <InlineData("frmGroupSMSSettings", "dggroupsetting", "cmbgroup", "")>
+    <InlineData("frmGroupwiseScriptSetting", "dggroupsetting", "cmbgroup", "")>
+    <InlineData("frmGroupSettings", "dggsettings", "cmbgroup", "")>
+    <InlineData("frmDateSetting", "dgfuture", "txtItem", "")>
+    <InlineData("frmExcelItem", "dgexcel", "txtscript", "")>
+    <InlineData("frmScript", "dgscript", "txtscript", "")>
+    Public Sub EmptyGridClickDoesNothing(ByVal form As String, ByVal grid As String, ByVal key As String, ByVal seeded As String)
+        If seeded <> "" Then DbTable("delete from " & seeded)
+        Dim f = DirectCast(Activator.CreateInstance(GetType(frmMain).Assembly.GetType("ElveLin." & form)), Form)
+        Assert.Empty(AnsweringDialogs(AddressOf f.Show))
+        Assert.Empty(Click(f.Ctl(grid)))
+        Assert.Equal("", f.Ctl(key).Text)
+    End Sub
+
     ''' <summary>Give a client groups, then take one away, then delete the rest (and the missed-call twin).</summary>
     <Theory>
     <InlineData("groupclient")>
@@ -162,6 +204,23 @@ Public Class GroupFormTests
         c("cmbclient").Text = "Ravi"
         Assert.Equal({"Record Deleted"}, Click(c("cmddelete")))
         Assert.Empty(Links(table))
+    End Sub
+
+    ''' <summary>A save with no client stores nothing; in Edit the client's mobile cannot change it.</summary>
+    <Fact>
+    Public Sub MissedClientToGroupsKeepsItsClient()
+        DbTable("insert into missedcallgroupclient values ('Ravi','9000000002','Swing',True)")
+        Dim f = Open(Of frmMissedClient2Group)()
+        Click(f.cmdnew)
+        SelectItems(f.lstfrom, "Morning")
+        Click(f.cmdadd)
+        Assert.Empty(Click(f.cmdsave))
+        Assert.Equal({"Ravi|9000000002|Swing"}, Links("missedcallgroupclient"))
+
+        Click(f.cmdcancel)
+        PickRow(f.dggroup, 0)
+        Click(f.cmdedit)
+        Assert.False(f.cmbmobile.Enabled)
     End Sub
 
     ''' <summary>Give a group clients (their mobiles looked up), take one away, delete the rest.</summary>

@@ -142,6 +142,14 @@ Public Class MessageFormTests
         Assert.Equal("Buy NIFTY 1234.5  Sell GOLD 61000  " & Footer, Queue()("9000000001"))
     End Sub
 
+    ''' <summary>Without the Default layout row the form opens with an empty text and no error.</summary>
+    <Fact>
+    Public Sub BuySellExitOpensWithoutTheDefaultLayout()
+        Market()
+        DbTable("delete from smssetting where groupname='Default'")
+        Assert.Equal("", Open(Of ElveLin.frmBuySellExit)().txtmessage.Text)
+    End Sub
+
     ' The rules under every send above: queue files, credits and expiry reminders.
 
     <Fact>

@@ -200,6 +200,11 @@ Public Class MessageSettingFormTests
         auto = Open(Of ElveLin.frmAutoReplySetting)()
         Assert.Equal("7", Ctl(auto, "txtactdays").Text)
         Assert.Equal("Expired", auto.txtexpiremes.Text)
+
+        ' A save that fails (no activation days) keeps the row saved before.
+        Ctl(auto, "txtactdays").Text = ""
+        Assert.NotEqual("Record Saved", Assert.Single(Click(auto.cmdsave)))
+        Assert.Equal(7, CInt(Row("select activationdays from autoreplysetting")(0)))
     End Sub
 
     <Fact>
