@@ -171,6 +171,14 @@ Public Class GroupFormTests
     <InlineData("frmDateSetting", "dgfuture", "txtItem", "")>
     <InlineData("frmExcelItem", "dgexcel", "txtscript", "")>
     <InlineData("frmScript", "dgscript", "txtscript", "")>
+    <InlineData("frmGroupScript", "dgcliscript", "cmbgroup", "")>
+    <InlineData("frmClient2Group", "dggroup", "cmbclient", "")>
+    <InlineData("frmGroup2Client", "dggroup", "cmbgroup", "")>
+    <InlineData("frmMissedGroup2Client", "dggroup", "cmbgroup", "")>
+    <InlineData("frmGroupwiseTextSetting", "dggroupsetting", "cmbgroup", "")>
+    <InlineData("frmAlertManagement", "dgalert", "txtalert", "")>
+    <InlineData("frmClient", "dgclient", "txtcliname", "clientmaster")>
+    <InlineData("frmClientScript", "dgcliscript", "cmbclient", "")>
     Public Sub EmptyGridClickDoesNothing(ByVal form As String, ByVal grid As String, ByVal key As String, ByVal seeded As String)
         If seeded <> "" Then DbTable("delete from " & seeded)
         Dim f = DirectCast(Activator.CreateInstance(GetType(frmMain).Assembly.GetType("ElveLin." & form)), Form)
