@@ -214,21 +214,26 @@ Public Class GroupFormTests
         Assert.Empty(Links(table))
     End Sub
 
-    ''' <summary>A save with no client stores nothing; in Edit the client's mobile cannot change it.</summary>
-    <Fact>
-    Public Sub MissedClientToGroupsKeepsItsClient()
-        DbTable("insert into missedcallgroupclient values ('Ravi','9000000002','Swing',True)")
-        Dim f = Open(Of frmMissedClient2Group)()
-        Click(f.cmdnew)
-        SelectItems(f.lstfrom, "Morning")
-        Click(f.cmdadd)
-        Assert.Empty(Click(f.cmdsave))
-        Assert.Equal({"Ravi|9000000002|Swing"}, Links("missedcallgroupclient"))
+    ''' <summary>A save or a delete with no client touches nothing; in Edit the client's mobile
+    ''' cannot change it (and the missed-call twin).</summary>
+    <Theory>
+    <InlineData("groupclient")>
+    <InlineData("missedcallgroupclient")>
+    Public Sub ClientToGroupsKeepsItsClient(ByVal table As String)
+        DbTable("insert into " & table & " values ('Ravi','9000000002','Swing',True)")
+        Dim f As Form = If(table = "groupclient", CType(Open(Of frmClient2Group)(), Form), Open(Of frmMissedClient2Group)())
+        Dim c = Function(n As String) f.Controls.Find(n, True)(0)
+        Click(c("cmdnew"))
+        SelectItems(c("lstfrom"), "Morning")
+        Click(c("cmdadd"))
+        Assert.Empty(Click(c("cmdsave")))
+        Click(c("cmdcancel"))
+        Assert.Empty(Click(c("cmddelete")))
+        Assert.Equal({"Ravi|9000000002|Swing"}, Links(table))
 
-        Click(f.cmdcancel)
-        PickRow(f.dggroup, 0)
-        Click(f.cmdedit)
-        Assert.False(f.cmbmobile.Enabled)
+        PickRow(c("dggroup"), 0)
+        Click(c("cmdedit"))
+        Assert.False(c("cmbmobile").Enabled)
     End Sub
 
     ''' <summary>Give a group clients (their mobiles looked up), take one away, delete the rest.</summary>
