@@ -34,6 +34,14 @@ Module MasterForms
         r.Close()
     End Sub
 
+    ''' <summary>The grid's current row, or -1 where the grid's table has no such row: under Mono an
+    ''' empty grid's current row is 0 and its cells read DBNull.</summary>
+    Function ClickedRow(ByVal grid As DataGrid) As Integer
+        Dim t As DataTable = TryCast(grid.DataSource, DataTable)
+        If t Is Nothing OrElse grid.CurrentRowIndex >= t.Rows.Count Then Return -1
+        Return grid.CurrentRowIndex
+    End Function
+
     ''' <summary>
     ''' A new table on each call, so refilling does not add the rows twice; a grid click reads the
     ''' cells by the column order of sql.
@@ -144,9 +152,8 @@ Class MasterRecord
     ''' <summary>Only while browsing, so a click does not overwrite what is being typed.</summary>
     Sub LoadClicked()
         If Not saveButton.Enabled Then
-            Dim pos As Integer = grid.CurrentRowIndex
-            Dim t As DataTable = TryCast(grid.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            Dim pos As Integer = ClickedRow(grid)
+            If pos < 0 Then Exit Sub
             For i As Integer = 0 To fields.Length - 1
                 If TypeOf fields(i) Is CheckBox Then
                     CType(fields(i), CheckBox).Checked = grid(pos, i)

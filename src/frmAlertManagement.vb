@@ -200,9 +200,8 @@ Public Class frmAlertManagement
             sflag = False
             EnableText(False)
             ClearText()
-            pos = dgalert.CurrentRowIndex
-            Dim t As DataTable = TryCast(dgalert.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            pos = ClickedRow(dgalert)
+            If pos < 0 Then Exit Sub
             ' Indexes 0 to 8 follow the alertmaster column order returned by select *.
             txtalert.Text = dgalert.Item(pos, 0)
             cmbscript.Text = dgalert.Item(pos, 1)

@@ -138,9 +138,8 @@ Public Class frmClient
     Private Sub dgclient_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgclient.Click
         If Not cmdsave.Enabled Then
             sflag = False
-            pos = dgclient.CurrentRowIndex
-            Dim t As DataTable = TryCast(dgclient.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            pos = ClickedRow(dgclient)
+            If pos < 0 Then Exit Sub
             txtcliname.Text = dgclient.Item(pos, 0)
             ' A DBNull cell's ToString is empty, so empty cells clear the box instead of being
             ' assigned.

@@ -202,9 +202,8 @@ Public Class frmClient2Group
         ' Save is disabled only outside add or edit mode, so clicking the grid cannot replace a
         ' client while changes are in progress.
         If cmdsave.Enabled = False Then
-            pos = dggroup.CurrentRowIndex
-            Dim t As DataTable = TryCast(dggroup.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            pos = ClickedRow(dggroup)
+            If pos < 0 Then Exit Sub
             ' Column 0 is ClientName, following the column order of the adapter's select. Setting
             ' it loads the mobile number and groups.
             cmbclient.Text = dggroup.Item(pos, 0)

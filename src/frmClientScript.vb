@@ -54,9 +54,8 @@ Public Class frmClientScript
     Private Sub dgcliscript_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgcliscript.Click
         ' Choosing the client loads its list, through SelectedIndexChanged.
         If Not cmdsave.Enabled Then
-            Dim pos As Integer = dgcliscript.CurrentRowIndex
-            Dim t As DataTable = TryCast(dgcliscript.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            Dim pos As Integer = ClickedRow(dgcliscript)
+            If pos < 0 Then Exit Sub
             cmbclient.SelectedItem = CStr(dgcliscript(pos, 0))
         End If
     End Sub

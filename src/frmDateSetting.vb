@@ -204,9 +204,8 @@ Public Class frmDateSetting
         ' Grid clicks load a row only in view mode, so they cannot overwrite input that is being
         ' edited.
         If cmdsave.Enabled = False Then
-            pos = dgfuture.CurrentRowIndex
-            Dim t As DataTable = TryCast(dgfuture.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            pos = ClickedRow(dgfuture)
+            If pos < 0 Then Exit Sub
             txtItem.Text = dgfuture.Item(pos, 0)
             txtcurrent.Text = dgfuture.Item(pos, 1)
             ' A null cell's ToString gives an empty string, which VB treats as equal to Nothing.

@@ -84,11 +84,10 @@ Public Class frmExcelItem
         ' The row is only loaded while Save is disabled, so clicking the grid during Add or Edit
         ' does not overwrite what the user is typing.
         If Not cmdsave.Enabled = True Then
-            pos = dgexcel.CurrentRowIndex
+            pos = ClickedRow(dgexcel)
+            If pos < 0 Then Exit Sub
             ' Columns 0 to 3 are read in the same order the insert writes them: script, short
             ' name, Excel name, active.
-            Dim t As DataTable = TryCast(dgexcel.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
             txtscript.Text = dgexcel(pos, 0)
             txtshort.Text = dgexcel(pos, 1)
             txtexcelname.Text = dgexcel(pos, 2)

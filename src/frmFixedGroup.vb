@@ -81,9 +81,8 @@ Public Class frmFixedGroup
         ' A row is loaded only while Save is disabled, so clicking the grid during Add or Edit
         ' cannot overwrite unsaved input. Columns 0 to 5 follow the order returned by select *.
         If cmdsave.Enabled = False Then
-            pos = dggroup.CurrentRowIndex
-            Dim t As DataTable = TryCast(dggroup.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            pos = ClickedRow(dggroup)
+            If pos < 0 Then Exit Sub
             txtgroup.Text = CStr(dggroup(pos, 0))
             txtinterval.Text = CStr(dggroup(pos, 1))
             txtstart.Text = CStr(dggroup(pos, 2))

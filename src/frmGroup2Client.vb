@@ -246,9 +246,8 @@ Public Class frmGroup2Client
 
         If (Not cmdsave.Enabled) Then
 
-            pos = dggroup.CurrentRowIndex
-            Dim t As DataTable = TryCast(dggroup.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            pos = ClickedRow(dggroup)
+            If pos < 0 Then Exit Sub
             cmbgroup.Text = dggroup.Item(pos, 0)
 
         End If

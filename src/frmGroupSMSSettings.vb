@@ -251,9 +251,8 @@ Public Class frmGroupSMSSettings
     Private Sub dggroupsetting_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dggroupsetting.Click
         ' Rows load from the grid only in browse mode.
         If cmdsave.Enabled = False Then
-            pos = dggroupsetting.CurrentRowIndex
-            Dim t As DataTable = TryCast(dggroupsetting.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            pos = ClickedRow(dggroupsetting)
+            If pos < 0 Then Exit Sub
             ' Column 0 is groupname. Setting the combo text also fires CheckExist, which loads the
             ' same row.
             cmbgroup.Text = dggroupsetting.Item(pos, 0)

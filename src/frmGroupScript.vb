@@ -226,9 +226,8 @@ Public Class frmGroupScript
         ' A grid click picks a group only in browse mode. Setting the text fires TextChanged,
         ' which loads that group's list.
         If cmdsave.Enabled = False Then
-            pos = dgcliscript.CurrentRowIndex
-            Dim t As DataTable = TryCast(dgcliscript.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            pos = ClickedRow(dgcliscript)
+            If pos < 0 Then Exit Sub
             ' Column 0 is GroupName, per the adapter's select.
             cmbgroup.Text = CStr(dgcliscript.Item(pos, 0))
         End If

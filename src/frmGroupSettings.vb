@@ -103,11 +103,8 @@ Public Class frmGroupSettings
         ' Save is enabled only while adding or editing, so rows load into the fields only in
         ' browse mode and never overwrite unsaved input.
         If Not (cmdsave.Enabled) Then
-            pos = dggsettings.CurrentRowIndex
-            Dim dt As DataTable = TryCast(dggsettings.DataSource, DataTable)
-            If dt Is Nothing OrElse pos < 0 OrElse pos >= dt.Rows.Count Then
-                Exit Sub
-            End If
+            pos = ClickedRow(dggsettings)
+            If pos < 0 Then Exit Sub
             ' Columns 0 to 5 follow the select * order of gsettings, which the insert also relies
             ' on.
             cmbgroup.Text = dggsettings.Item(pos, 0)

@@ -210,9 +210,8 @@ Public Class frmGroupwiseScriptSetting
         ' overwriting fields during an add or edit.
         If cmdsave.Enabled = False Then
 
-            pos = dggroupsetting.CurrentRowIndex
-            Dim t As DataTable = TryCast(dggroupsetting.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            pos = ClickedRow(dggroupsetting)
+            If pos < 0 Then Exit Sub
             ' Column 0 of the grid is read as the group name, so groupname must stay the first
             ' column of groupscriptsetting.
             cmbgroup.Text = dggroupsetting.Item(pos, 0)

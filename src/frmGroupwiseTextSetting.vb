@@ -168,9 +168,8 @@ Public Class frmGroupwiseTextSetting
     Private Sub dggroupsetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dggroupsetting.Click
         ' Selecting a row loads it only when no edit is in progress.
         If cmdsave.Enabled = False Then
-            pos = dggroupsetting.CurrentRowIndex
-            Dim t As DataTable = TryCast(dggroupsetting.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            pos = ClickedRow(dggroupsetting)
+            If pos < 0 Then Exit Sub
             ' Column 0 holds the group name, the first inserted column.
             cmbgroup.Text = dggroupsetting.Item(pos, 0)
             If cmbgroup.Text = "" Then Exit Sub

@@ -194,9 +194,8 @@ Public Class frmMissedClient2Group
     ''' </summary>
     Private Sub dggroup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dggroup.Click
         If cmdsave.Enabled = True Then Exit Sub
-        pos = dggroup.CurrentRowIndex
-        Dim t As DataTable = TryCast(dggroup.DataSource, DataTable)
-        If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+        pos = ClickedRow(dggroup)
+        If pos < 0 Then Exit Sub
         cmbclient.Text = CStr(dggroup(pos, 0))
     End Sub
     Private Sub cmbclient_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbclient.TextChanged, cmbclient.SelectedIndexChanged

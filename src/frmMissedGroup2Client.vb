@@ -229,9 +229,8 @@ Public Class frmMissedGroup2Client
         ' A grid click loads a group only outside editing. Setting cmbgroup.Text raises
         ' TextChanged, which reloads lstto from the database.
         If Not (cmdsave.Enabled) Then
-            pos = dggroup.CurrentRowIndex()
-            Dim t As DataTable = TryCast(dggroup.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            pos = ClickedRow(dggroup)
+            If pos < 0 Then Exit Sub
             ' Column 0 is GroupName because of the column order in the select set up at load.
             cmbgroup.Text = dggroup.Item(pos, 0)
         End If

@@ -97,9 +97,8 @@ Public Class frmScript
         ' Save is disabled only while browsing, so a grid click never overwrites fields during Add
         ' or Edit.
         If cmdsave.Enabled = False Then
-            pos = dgscript.CurrentRowIndex
-            Dim t As DataTable = TryCast(dgscript.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            pos = ClickedRow(dgscript)
+            If pos < 0 Then Exit Sub
 
             ' Grid columns follow select * order: 0 scriptname, 1 shortname, 2 scripttype, 3
             ' active.

@@ -79,9 +79,8 @@ Public Class frmVariableGroup
         ' Only load the clicked row while browsing, so a click during Add or Edit does not
         ' overwrite the fields being typed.
         If cmdsave.Enabled = False Then
-            pos = dggroup.CurrentRowIndex
-            Dim t As DataTable = TryCast(dggroup.DataSource, DataTable)
-            If t Is Nothing OrElse pos < 0 OrElse pos >= t.Rows.Count Then Exit Sub
+            pos = ClickedRow(dggroup)
+            If pos < 0 Then Exit Sub
             ' Columns 0 to 3 follow the column order of the select in frmVariableGroup_Load.
             txtgroup.Text = dggroup.Item(pos, 0)
             txttimediff.Text = dggroup.Item(pos, 1)
