@@ -48,7 +48,6 @@ Public Class frmExcelToSMS
                 ElseIf (str.Substring(str.LastIndexOf(".") + 1).ToLower = "txt") Or (str.Substring(str.LastIndexOf(".") + 1).ToLower = "csv") Then
                     filetype = "Text"
                 Else
-                    filetype = ""
                     MsgBox("Invalid File Type", , "Invalid Type")
                 End If
             Catch ex As Exception
@@ -78,7 +77,6 @@ Public Class frmExcelToSMS
             Case "txt", "csv"
                 filetype = "Text"
             Case Else
-                filetype = ""
                 MsgBox("Invalid File Type", , "Invalid Type")
                 Exit Sub
         End Select
