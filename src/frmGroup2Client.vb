@@ -123,7 +123,7 @@ Public Class frmGroup2Client
                 com1 = New OleDbCommand("select mobileno from clientmaster where clientname=? ", con)
                 com1.Parameters.AddWithValue("@clientname", client)
                 dr1 = com1.ExecuteReader
-                Dim mobileno As String
+                Dim mobileno As String = ""
                 If dr1.Read Then
                     mobileno = dr1("mobileno")
                 End If
@@ -133,8 +133,8 @@ Public Class frmGroup2Client
                 ' constant True.
                 com = New OleDbCommand("insert into groupclient values(?,?,?,True) ", con)
                 com.Parameters.AddWithValue("@clientname", client)
-                ' Appending "" turns a missing mobile number (client not found in clientmaster)
-                ' into an empty string.
+                ' mobileno starts empty on each pass, so a client not found in clientmaster gets an
+                ' empty mobile number.
                 com.Parameters.AddWithValue("@mobileno", mobileno & "")
                 com.Parameters.AddWithValue("@groupname", cmbgroup.Text)
                 com.ExecuteNonQuery()

@@ -129,6 +129,7 @@ Public Class frmMissedGroup2Client
                 com1 = New OleDbCommand("select mobileno from clientmaster where clientname=? ", con)
                 com1.Parameters.AddWithValue("@clientname", client)
                 dr1 = com1.ExecuteReader()
+                pno = Nothing
                 If dr1.Read Then
                     pno = dr1("mobileno")
                 End If
@@ -138,7 +139,7 @@ Public Class frmMissedGroup2Client
                 ' True.
                 com = New OleDbCommand("insert into missedcallgroupclient values(?,?,?,True) ", con)
                 com.Parameters.AddWithValue("@clientname", client)
-                ' Stores an empty string while pno is still Nothing.
+                ' Stores an empty string when the client was not found.
                 com.Parameters.AddWithValue("@mobileno", If(pno, ""))
                 com.Parameters.AddWithValue("@groupname", cmbgroup.Text)
                 com.ExecuteNonQuery()

@@ -260,4 +260,19 @@ Public Class GroupFormTests
         Assert.Equal({"Record Deleted"}, Click(c("cmddelete")))
         Assert.Empty(Links(table))
     End Sub
+
+    ''' <summary>A member no longer in clientmaster is saved with no mobile, not the one before it.</summary>
+    <Theory>
+    <InlineData("groupclient")>
+    <InlineData("missedcallgroupclient")>
+    Public Sub GroupToClientsGivesAMissingClientNoMobile(ByVal table As String)
+        DbTable("insert into " & table & " values ('Asha','9000000001','Swing',True)")
+        DbTable("insert into " & table & " values ('Zed','9000000009','Swing',True)")
+        Dim f As Form = If(table = "groupclient", CType(Open(Of frmGroup2Client)(), Form), Open(Of frmMissedGroup2Client)())
+        Dim c = Function(n As String) f.Controls.Find(n, True)(0)
+        c("cmbgroup").Text = "Swing"
+        Click(c("cmdedit"))
+        Assert.Equal({"Record Saved"}, Click(c("cmdsave")))
+        Assert.Equal({"Asha|9000000001|Swing", "Zed||Swing"}, Links(table))
+    End Sub
 End Class
