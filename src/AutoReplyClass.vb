@@ -36,10 +36,13 @@ Public Class AutoReplyClass
         tdr1 = tcom1.ExecuteReader
 
         While tdr1.Read
-            groupstr = groupstr & ",'" & tdr1("groupname") & "'"
+            If groupstr <> "" Then groupstr = groupstr & ","
+            groupstr = groupstr & "'" & tdr1("groupname") & "'"
         End While
 
         tdr1.Close()
+        ' With no group at all the list holds one empty name, which no message matches.
+        If groupstr = "" Then groupstr = "''"
         groupstr = LCase(groupstr)
 
         tcom2 = New OleDbCommand("select * from autoreplysetting", tcon1)

@@ -199,12 +199,15 @@ Public Class ServerTests
 
     ''' <summary>
     ''' A received SMS naming a group gets the group's quote as its reply and is removed; one from a
-    ''' number that is no client gets no reply and is removed too.
+    ''' number that is no client gets no reply and is removed too. The group is a fixed one, or a
+    ''' variable one where no fixed group exists.
     ''' </summary>
-    <Fact>
-    Public Sub ReceivedSmsGetsItsReplyAndIsRemoved()
+    <Theory>
+    <InlineData("insert into fixedgroup values ('G1',5,'00:00','23:59:59',True,True)")>
+    <InlineData("insert into variablegroup values ('G1','09:30',True,False,'')")>
+    Public Sub ReceivedSmsGetsItsReplyAndIsRemoved(ByVal group As String)
         Dim main = OpenMain(Sub()
-                                DbTable("insert into fixedgroup values ('G1',5,'00:00','23:59:59',True,True)")
+                                DbTable(group)
                                 AddScript("G1")
                                 AddClient("asker", "9000000001", "According To Credit", 5, "G1")
                                 IO.File.WriteAllText(IO.Path.Combine(Received, "9000000001.txt"), "g1" & vbNewLine)
