@@ -118,6 +118,8 @@ Public Class frmClientSearch
     End Sub
 
     Private Sub cmdsend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsend.Click
+        ' Send and Delete act on the last search's clients; before any search there are none.
+        If query = "" Then Exit Sub
         count = 0
         com = New OleDbCommand(Me.query, con)
         dr = com.ExecuteReader
@@ -160,6 +162,7 @@ Public Class frmClientSearch
     End Sub
 
     Private Sub cmddelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddelete.Click
+        If query = "" Then Exit Sub
         Dim reply As String = MessageBox.Show("Are You Sure Want To Delete all Searched Clients?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If reply = 7 Then
         Else

@@ -197,6 +197,17 @@ Public Class ClientFormTests
     End Sub
 
     <Fact>
+    Public Sub SendAndDeleteBeforeAnySearchDoNothing()
+        Dim f = OpenSearch()
+        Assert.Empty(Click(f.cmddelete, DialogResult.Yes))
+        f.cmdsendsms.PerformClick()
+        f.txtmessage.Text = "Markets shut at 2"
+        Assert.Empty(Click(f.cmdsend))
+        Assert.Equal(4, DbTable("select * from clientmaster").Rows.Count)
+        Assert.Empty(IO.Directory.GetFiles(queue))
+    End Sub
+
+    <Fact>
     Public Sub SearchDeletesOnlyTheClientsFound()
         Dim f = OpenSearch()
         f.Ctl("cmbgroup").Text = "Morning"
