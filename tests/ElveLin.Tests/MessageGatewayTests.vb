@@ -63,6 +63,8 @@ Public Class MessageGatewayTests
         ElveLin.MainModule.modLength = "4"
         Dim f = Open(Of ElveLin.frmWebSetting)()
         Assert.Equal(root & "/old.html", Ctl(f, "txturl").Text)
+        ' Before Display has fetched a page there is nothing to try.
+        Assert.Empty(Click(f.cmdtry))
         Ctl(f, "txturl").Text = root & "/rates.html"
         Click(f.cmddisplay)
         Assert.Equal({"0: <html>", "1: <body>", "2: Gold price: 61000.50 today", "3: </body>", ""}, f.rtbwebdata.Text.Split(ControlChars.Lf))
