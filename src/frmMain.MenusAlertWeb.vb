@@ -273,10 +273,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub txtdelay_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtdelay.TextChanged
-        Application.CommonAppDataRegistry.SetValue("Delay", Me.txtdelay.Text)
         ' The text is read as seconds and converted to milliseconds for both timers, e.g. "5"
-        ' gives 5000 ms. Text must be a positive number: empty or non-numeric text fails the
-        ' conversion, and 0 is not a valid Timer interval.
+        ' gives 5000 ms. Text that is not a positive number (empty while a new value is typed, or
+        ' 0, which is no Timer interval) is neither saved nor used: the last delay stays.
+        If Not IsNumeric(Me.txtdelay.Text) OrElse Me.txtdelay.Text * 1000 < 1 Then Exit Sub
+        Application.CommonAppDataRegistry.SetValue("Delay", Me.txtdelay.Text)
         MainModule.gDelay = Me.txtdelay.Text * 1000
         Me.Timer1.Interval = MainModule.gDelay
         Me.Timer2.Interval = MainModule.gDelay

@@ -54,6 +54,14 @@ Public Class MainWindowTests
         Assert.Equal(1000, m.Timer1.Interval)
         Assert.Equal(1000, m.Timer2.Interval)
         Assert.Equal("1", Application.CommonAppDataRegistry.GetValue("Delay"))
+        ' Cleared to type a new value, or 0: the last delay stays, and the feed does not start.
+        For Each typed In {"", "0"}
+            Ctl(m, "txtdelay").Text = typed
+            Assert.Equal(1000, m.Timer1.Interval)
+            Assert.Equal("1", Application.CommonAppDataRegistry.GetValue("Delay"))
+            m.cmdstartextract.PerformClick()
+            Assert.True(m.cmdstartextract.Enabled)
+        Next
         Ctl(m, "txtwebdelay").Text = "45"
         Assert.Equal(45, ElveLin.MainModule.gWebDelay)
         Assert.Equal("45", Application.CommonAppDataRegistry.GetValue("WebDelay"))
