@@ -381,7 +381,7 @@ Partial Public Class frmMain
 
         Dim sStr As System.Text.StringBuilder
 
-        ' Eleven slots, 0 to 10. A twelfth child window throws IndexOutOfRangeException.
+        ' Eleven slots, 0 to 10, to begin with; each further child window adds one.
         Dim lhWnds(0 To 10) As IntPtr
 
 
@@ -391,6 +391,7 @@ Partial Public Class frmMain
 
         Do Until hChldHWND.Equals(IntPtr.Zero)
 
+            If i > UBound(lhWnds) Then ReDim Preserve lhWnds(i)
             lhWnds(i) = FindWindowEx(hChldHWND, lhWnds(i), "SysListView32", "")
 
             len = SendMessage(hChldHWND, WM_GETTEXTLENGTH, IntPtr.Zero, IntPtr.Zero)
