@@ -188,6 +188,7 @@ Public Class frmGroupwiseTextSetting
                     txtsmstext.Clear()
                 End If
             End If
+            dr.Close()
         End If
     End Sub
 

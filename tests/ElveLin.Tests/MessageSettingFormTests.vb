@@ -123,6 +123,10 @@ Public Class MessageSettingFormTests
         Assert.Equal(vbLf, r("optseperator"))
         Assert.Equal("", f.txtsmstext.Text)
         Assert.Contains("<gold1,change,0>", CStr(r("smstext")))
+        ' Picking the row shows it again and closes its reader on the shared connection.
+        PickRow(f.dggroupsetting, 0)
+        Assert.Contains("<gold1,change,0>", f.txtsmstext.Text)
+        Assert.True(ElveLin.MainModule.dr.IsClosed)
     End Sub
 
     <Fact>
