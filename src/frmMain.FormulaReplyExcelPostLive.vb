@@ -6,7 +6,8 @@ Partial Public Class frmMain
         ' The day's message count is written back before any check, so it is saved even when this
         ' stop is refused below. The row is matched on today's date, and if no row for today
         ' exists nothing is updated.
-        com1 = New OleDb.OleDbCommand("update smscount set [counter]=" & gSMSCounter & " where entrydate Like #" & Now.Date & "# ", con)
+        com1 = New OleDb.OleDbCommand("update smscount set [counter]=" & gSMSCounter & " where entrydate=? ", con)
+        com1.Parameters.AddWithValue("?", Now.Date)
         com1.ExecuteNonQuery()
         ' An enabled start button means that source is stopped. This branch is taken only when the
         ' formula service is the last source still running, and then every sender (send, alert,
@@ -170,7 +171,8 @@ Partial Public Class frmMain
     Private Sub cmdstopexcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstopexcel.Click
         ' This is the same save-and-guard sequence as stopping the formula, with the Excel service
         ' as the candidate last source.
-        com1 = New OleDb.OleDbCommand("update smscount set [counter]=" & gSMSCounter & " where entrydate Like #" & Now.Date & "# ", con)
+        com1 = New OleDb.OleDbCommand("update smscount set [counter]=" & gSMSCounter & " where entrydate=? ", con)
+        com1.Parameters.AddWithValue("?", Now.Date)
         com1.ExecuteNonQuery()
         If (cmdstartweb.Enabled = True And cmdstartformula.Enabled = True) And (cmdstartextract.Enabled = True) And (cmdstartlive.Enabled = True) Then
             error_mes = ""
@@ -295,7 +297,8 @@ Partial Public Class frmMain
     Private Sub cmdstoplive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstoplive.Click
         ' This is the same save-and-guard sequence, with the live feed as the candidate last
         ' source.
-        com1 = New OleDb.OleDbCommand("update smscount set [counter]=" & gSMSCounter & " where entrydate Like #" & Now.Date & "# ", con)
+        com1 = New OleDb.OleDbCommand("update smscount set [counter]=" & gSMSCounter & " where entrydate=? ", con)
+        com1.Parameters.AddWithValue("?", Now.Date)
         com1.ExecuteNonQuery()
         If (cmdstartweb.Enabled = True And cmdstartformula.Enabled = True) And (cmdstartextract.Enabled = True) And (cmdstartexcel.Enabled = True) Then
             error_mes = ""

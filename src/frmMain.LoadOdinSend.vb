@@ -174,9 +174,10 @@ Partial Public Class frmMain
 
             dr.Close()
 
-            ' One smscount row is kept per day. cmdstopextract_Click updates it with the same date
-            ' expression, so the two must stay in step.
-            com = New OleDbCommand("select * from smscount where entrydate Like #" & Now.Date() & "# ", con)
+            ' One smscount row is kept per day. cmdstopextract_Click updates it by the same date
+            ' parameter, so the two must stay in step.
+            com = New OleDbCommand("select * from smscount where entrydate=? ", con)
+            com.Parameters.AddWithValue("?", Now.Date())
             dr = com.ExecuteReader
 
             If dr.Read Then
@@ -185,7 +186,8 @@ Partial Public Class frmMain
                 gSMSCounter = 0
                 ' This insert has no column list, so it relies on smscount having exactly a date
                 ' column followed by the counter.
-                com1 = New OleDbCommand("insert into smscount values('" & Now.Date() & "',0)", con)
+                com1 = New OleDbCommand("insert into smscount values(?,0)", con)
+                com1.Parameters.AddWithValue("?", Now.Date())
                 com1.ExecuteNonQuery()
             End If
 
@@ -434,8 +436,8 @@ Partial Public Class frmMain
         ' Today's count is saved before anything else, so it is kept even if stopping is refused
         ' below.
         com1 = New OleDbCommand("update smscount set [counter]=" & _
-                                gSMSCounter & " where entrydate Like #" & _
-                                Now.Date() & "# ", con)
+                                gSMSCounter & " where entrydate=? ", con)
+        com1.Parameters.AddWithValue("?", Now.Date())
         com1.ExecuteNonQuery()
         ' When no other extractor is running, this is the last source of data, so the send, alert,
         ' autoreply and post servers must be stopped first.

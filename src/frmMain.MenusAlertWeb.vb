@@ -447,7 +447,8 @@ Partial Public Class frmMain
     Private Sub cmdstopweb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstopweb.Click
         ' Only the smscount row for today is updated; if there is none, the count is not written
         ' anywhere.
-        MainModule.com1 = New OleDb.OleDbCommand("update smscount set [counter]=" & MainModule.gSMSCounter & " where entrydate Like #" & Now().Date & "# ", MainModule.con)
+        MainModule.com1 = New OleDb.OleDbCommand("update smscount set [counter]=" & MainModule.gSMSCounter & " where entrydate=? ", MainModule.con)
+        MainModule.com1.Parameters.AddWithValue("?", Now().Date)
         MainModule.com1.ExecuteNonQuery()
         ' All four other feeds (extract, formula, excel, live) being stopped means web is the last
         ' running feed. In that case the dependent servers must be stopped before web can stop;

@@ -115,8 +115,8 @@ Public Class DatabaseTests
         End Try
     End Sub
 
-    ''' <summary>frmMain_Load writes today's smscount row as CStr text and finds it, as the stop
-    ''' buttons update it, with Like #date#; both must agree whatever the culture.</summary>
+    ''' <summary>frmMain_Load writes today's smscount row and finds it, as the stop buttons update
+    ''' it, by a Date parameter; both must agree whatever the culture.</summary>
     <Theory>
     <InlineData("en-US")>
     <InlineData("en-GB")>
@@ -126,10 +126,10 @@ Public Class DatabaseTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
         Try
             FreshDatabase()
-            Assert.Equal(0, DbTable("select * from smscount where entrydate Like #" & Now.Date() & "# ").Rows.Count)
-            DbTable("insert into smscount values('" & Now.Date() & "',0)")
-            DbTable("update smscount set [counter]=" & 7 & " where entrydate Like #" & Now.Date & "# ")
-            Dim rows = DbTable("select * from smscount where entrydate Like #" & Now.Date() & "# ").Rows
+            Assert.Equal(0, DbTable("select * from smscount where entrydate=? ", Now.Date()).Rows.Count)
+            DbTable("insert into smscount values(?,0)", Now.Date())
+            DbTable("update smscount set [counter]=" & 7 & " where entrydate=? ", Now.Date)
+            Dim rows = DbTable("select * from smscount where entrydate=? ", Now.Date()).Rows
             Assert.Equal(1, rows.Count)
             Assert.Equal(7, rows(0)("Counter"))
             Assert.Equal(Today, rows(0)("entrydate"))
