@@ -282,8 +282,9 @@ Public Class AlertThread
                         Dim lcom2 As OleDbCommand
                         Dim ldr2 As OleDbDataReader
 
-                        lcom2 = New OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=#" & Now.Date & "# and send='Yes' and messagetype='Reminder'", lcon1)
+                        lcom2 = New OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=? and send='Yes' and messagetype='Reminder'", lcon1)
                         lcom2.Parameters.AddWithValue("?", filename)
+                        lcom2.Parameters.AddWithValue("?", Now.Date)
                         ldr2 = lcom2.ExecuteReader()
 
                         ' ReminderEntry keeps a date reminder to at most one per number per day.
@@ -291,8 +292,9 @@ Public Class AlertThread
                             ldr2.Close()
                             lstr = expire1
                             lstr = lstr.Replace("<enddate>", ldr1.Item("enddate"))
-                            lcom2 = New OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Reminder') ", lcon1)
+                            lcom2 = New OleDbCommand("insert into ReminderEntry values (?,?,'Yes','Reminder') ", lcon1)
                             lcom2.Parameters.AddWithValue("?", filename)
+                            lcom2.Parameters.AddWithValue("?", Now.Date)
                             lcom2.ExecuteNonQuery()
                             Dim mobstr As String
 

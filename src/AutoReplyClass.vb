@@ -595,14 +595,18 @@ Public Class AutoReplyClass
                     dd = CInt(remain1 / notime1)
                     If (nn Mod dd) = 0 Then
                         Dim tdr1 As OleDbDataReader
-                        Dim tcom1 As New OleDbCommand("select * from ReminderEntry where clientphone='" & filename & "' and todaydate=#" & Now.Date & "# and send='Yes' and messagetype='Reminder'", tcon)
+                        Dim tcom1 As New OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=? and send='Yes' and messagetype='Reminder'", tcon)
+                        tcom1.Parameters.AddWithValue("@clientphone", filename)
+                        tcom1.Parameters.AddWithValue("@todaydate", Now.Date)
                         tdr1 = tcom1.ExecuteReader
                         If tdr1.HasRows = False Then
 
                             tdr1.Close()
                             str2 = expire1
                             str2 = str2.Replace("<enddate>", tdr("enddate"))
-                            tcom1 = New OleDbCommand("insert into ReminderEntry values ('" & filename & "','" & Now.Date & "','Yes','Reminder') ", tcon)
+                            tcom1 = New OleDbCommand("insert into ReminderEntry values (?,?,'Yes','Reminder') ", tcon)
+                            tcom1.Parameters.AddWithValue("@clientphone", filename)
+                            tcom1.Parameters.AddWithValue("@todaydate", Now.Date)
                             tcom1.ExecuteNonQuery()
                             If MobileFormat = "International" Then
                                 str3 = "91" & filename

@@ -457,8 +457,9 @@ Public Class DifferentScriptThread
                 If TotalDayCount <= remain1 Then
                     Dim getnovall = CInt(remain1 / notime1)
                     If TotalDayCount Mod getnovall = 0 Then
-                        mcom2 = New System.Data.OleDb.OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=#" & Now.Date & "# and send='Yes' and messagetype='Reminder'", mcon1)
+                        mcom2 = New System.Data.OleDb.OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=? and send='Yes' and messagetype='Reminder'", mcon1)
                         mcom2.Parameters.AddWithValue("@clientphone", filename)
+                        mcom2.Parameters.AddWithValue("@todaydate", Now.Date)
                         mdr2 = mcom2.ExecuteReader
                         ' A ReminderEntry row for today stops a second date reminder on the same
                         ' day, even though this check runs on every pass.
@@ -466,8 +467,9 @@ Public Class DifferentScriptThread
                             mdr2.Close()
                             Dim message1 As String = MainModule.expire1
                             message1 = message1.Replace("<enddate>", mdr1("enddate"))
-                            mcom2 = New System.Data.OleDb.OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Reminder') ", mcon1)
+                            mcom2 = New System.Data.OleDb.OleDbCommand("insert into ReminderEntry values (?,?,'Yes','Reminder') ", mcon1)
                             mcom2.Parameters.AddWithValue("@clientphone", filename)
+                            mcom2.Parameters.AddWithValue("@todaydate", Now.Date)
                             mcom2.ExecuteNonQuery()
 
 

@@ -371,8 +371,9 @@ Module MainModule
 
                         ' The ReminderEntry lookup limits date reminders to one per number per
                         ' day, however many messages go out.
-                        com2 = New OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=#" & Now.Date & "# and send='Yes' and messagetype='Reminder'", con)
+                        com2 = New OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=? and send='Yes' and messagetype='Reminder'", con)
                         AddParam(com2, filename)
+                        AddParam(com2, Now.Date)
                         dr2 = com2.ExecuteReader
                         If dr2.HasRows = False Then
                             dr2.Close()
@@ -382,8 +383,9 @@ Module MainModule
 
                             ' The row is written before the gateway call, so today's reminder
                             ' counts as sent even if the request fails.
-                            com2 = New OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Reminder') ", con)
+                            com2 = New OleDbCommand("insert into ReminderEntry values (?,?,'Yes','Reminder') ", con)
                             AddParam(com2, filename)
+                            AddParam(com2, Now.Date)
                             com2.ExecuteNonQuery()
 
                             If MobileFormat = "International" Then
@@ -453,16 +455,18 @@ Module MainModule
                     Dim n As Integer = remain1 / notime1
                     If reAlert Mod n = 0 Then
 
-                        com2 = New OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=#" & Now.Date & "# and send='Yes' and messagetype='Reminder' ", con)
+                        com2 = New OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=? and send='Yes' and messagetype='Reminder' ", con)
                         AddParam(com2, filename)
+                        AddParam(com2, Now.Date)
                         dr2 = com2.ExecuteReader
                         If dr2.HasRows = False Then
                             dr2.Close()
                             Dim strtext As String = expire1
                             strtext = strtext.Replace("<enddate>", dr1("enddate"))
                             Generate(filename, strtext)
-                            com2 = New OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Reminder') ", con)
+                            com2 = New OleDbCommand("insert into ReminderEntry values (?,?,'Yes','Reminder') ", con)
                             AddParam(com2, filename)
+                            AddParam(com2, Now.Date)
                             com2.ExecuteNonQuery()
 
                         Else
@@ -678,8 +682,9 @@ Module MainModule
 
         While dr4.Read
 
-            com2 = New OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=#" & Now.Date & "# and send='Yes' and messagetype='Activation' ", con)
+            com2 = New OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=? and send='Yes' and messagetype='Activation' ", con)
             AddParam(com2, dr4("mobileno"))
+            AddParam(com2, Now.Date)
             dr2 = com2.ExecuteReader
             Dim alreadySent As Boolean = dr2.HasRows
             dr2.Close()
@@ -723,8 +728,9 @@ Module MainModule
 
                 ' The Activation row is written after sending, and it is what stops a second
                 ' welcome on a later call the same day.
-                com = New OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Activation') ", con)
+                com = New OleDbCommand("insert into ReminderEntry values (?,?,'Yes','Activation') ", con)
                 AddParam(com, filename)
+                AddParam(com, Now.Date)
                 com.ExecuteNonQuery()
             End If
             dr2.Close()

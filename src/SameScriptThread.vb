@@ -450,15 +450,17 @@ Public Class SameScriptThread
                     If k Mod mod1 = 0 Then
                         ' A ReminderEntry row for today limits date reminders to one per client
                         ' per day.
-                        mcom2 = New OleDb.OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=#" + Now.Date + "# and send='Yes' and messagetype='Reminder'", mcon1)
+                        mcom2 = New OleDb.OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=? and send='Yes' and messagetype='Reminder'", mcon1)
                         mcom2.Parameters.AddWithValue("@clientphone", filename)
+                        mcom2.Parameters.AddWithValue("@todaydate", Now.Date)
                         mdr2 = mcom2.ExecuteReader
                         If mdr2.HasRows = False Then
                             mdr2.Close()
                             aa = expire1
                             aa = aa.Replace("<enddate>", mdr1("enddate"))
-                            mcom2 = New OleDb.OleDbCommand("insert into ReminderEntry values (?,'" + Now.Date + "','Yes','Reminder') ", mcon1)
+                            mcom2 = New OleDb.OleDbCommand("insert into ReminderEntry values (?,?,'Yes','Reminder') ", mcon1)
                             mcom2.Parameters.AddWithValue("@clientphone", filename)
+                            mcom2.Parameters.AddWithValue("@todaydate", Now.Date)
                             mcom2.ExecuteNonQuery()
                             If MyMobileFormat = "International" Then
                                 CurrentMsg = "91" + filename

@@ -457,8 +457,9 @@ WaitNextMinute:
                     If (remaining Mod multiple) = 0 Then
                         ' At most one date reminder goes to each phone per day. The entry is
                         ' recorded before sending.
-                        mcom2 = New OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=#" & Now.Date & "# and send='Yes' and messagetype='Reminder'", mcon1)
+                        mcom2 = New OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=? and send='Yes' and messagetype='Reminder'", mcon1)
                         mcom2.Parameters.AddWithValue("?", filename)
+                        mcom2.Parameters.AddWithValue("?", Now.Date)
                         mdr2 = mcom2.ExecuteReader
                         If Not mdr2.HasRows Then
                             mdr2.Close()
@@ -467,8 +468,9 @@ WaitNextMinute:
                             message = expire1
                             message = message.Replace("<enddate>", mdr1("enddate"))
 
-                            mcom2 = New OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Reminder') ", mcon1)
+                            mcom2 = New OleDbCommand("insert into ReminderEntry values (?,?,'Yes','Reminder') ", mcon1)
                             mcom2.Parameters.AddWithValue("?", filename)
+                            mcom2.Parameters.AddWithValue("?", Now.Date)
                             mcom2.ExecuteNonQuery()
 
                             Dim temp1 As String

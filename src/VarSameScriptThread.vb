@@ -383,8 +383,9 @@ Public Class VarSameScriptThread
                 If diffdate <= remain1 Then
                     Dim notime As Integer = remain1 / notime1
                     If diffdate Mod notime = 0 Then
-                        mcom2 = New OleDb.OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=#" & Now.Date & "# and send='Yes' and messagetype='Reminder'", mcon1)
+                        mcom2 = New OleDb.OleDbCommand("select * from ReminderEntry where clientphone=? and todaydate=? and send='Yes' and messagetype='Reminder'", mcon1)
                         mcom2.Parameters.AddWithValue("?", If(filename, ""))
+                        mcom2.Parameters.AddWithValue("?", Now.Date)
                         mdr2 = mcom2.ExecuteReader
                         ' A ReminderEntry row for today limits date reminders to one per phone per
                         ' day.
@@ -393,8 +394,9 @@ Public Class VarSameScriptThread
                             Dim msg1 As String
                             msg1 = expire1
                             msg1 = msg1.Replace("<enddate>", mdr1("enddate"))
-                            mcom2 = New OleDb.OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Reminder') ", mcon1)
+                            mcom2 = New OleDb.OleDbCommand("insert into ReminderEntry values (?,?,'Yes','Reminder') ", mcon1)
                             mcom2.Parameters.AddWithValue("?", If(filename, ""))
+                            mcom2.Parameters.AddWithValue("?", Now.Date)
                             mcom2.ExecuteNonQuery()
                             Dim phone As String
                             If MyMobileFormat = "International" Then

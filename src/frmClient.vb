@@ -464,8 +464,9 @@ Public Class frmClient
                 MakeWebRequest(mobilestr, smsmsg)
                 gSMSCounter = gSMSCounter + 1
                 ' Only the internet path logs the activation in ReminderEntry, with today's date.
-                com = New OleDb.OleDbCommand("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Activation') ", con)
+                com = New OleDb.OleDbCommand("insert into ReminderEntry values (?,?,'Yes','Activation') ", con)
                 com.Parameters.AddWithValue("?", If(mobileno, ""))
+                com.Parameters.AddWithValue("?", Now.Date)
                 com.ExecuteNonQuery()
                 com2 = New OleDb.OleDbCommand("update clientmaster set smscredit=smscredit-1 where mobileno=? and clienttype='According To Credit' ", con)
                 com2.Parameters.AddWithValue("?", If(mobileno, ""))

@@ -139,8 +139,8 @@ Public Class DatabaseTests
     End Sub
 
     ''' <summary>Variablegroup's LastTime is written as CStr(Now) and read with GetDateTime by the
-    ''' variable-group threads; the reminder rows are written as CStr(Now.Date) text and looked
-    ''' up with #date#.</summary>
+    ''' variable-group threads; the reminder rows are written and looked up by a Date
+    ''' parameter.</summary>
     <Fact>
     Public Sub DateTextReadsBackAsTheDate()
         FreshDatabase()
@@ -148,8 +148,8 @@ Public Class DatabaseTests
         now = now.AddTicks(-(now.Ticks Mod TimeSpan.TicksPerSecond))
         DbTable("insert into variablegroup values (?,?,?,?,? ) ", "V", "09:30", True, False, CStr(now))
         Assert.Equal(now, DbTable("Select LastTime from Variablegroup where groupname=?", "V").Rows(0)(0))
-        DbTable("insert into ReminderEntry values (?,'" & Now.Date & "','Yes','Reminder') ", "123")
-        Assert.Equal(1, DbTable("select * from ReminderEntry where clientphone=? and todaydate=#" & Now.Date & "# and send='Yes' and messagetype='Reminder'", "123").Rows.Count)
+        DbTable("insert into ReminderEntry values (?,?,'Yes','Reminder') ", "123", Now.Date)
+        Assert.Equal(1, DbTable("select * from ReminderEntry where clientphone=? and todaydate=? and send='Yes' and messagetype='Reminder'", "123", Now.Date).Rows.Count)
     End Sub
 
     ' --- stand-in rules that the jobs rely on ---
