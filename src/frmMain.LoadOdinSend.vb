@@ -104,7 +104,7 @@ Partial Public Class frmMain
             ' A missing registry value leaves the box empty, which the check below turns into the
             ' default of 10 seconds, as it does a saved delay that is not a positive number.
             txtdelay.Text = Application.CommonAppDataRegistry.GetValue("Delay", "")
-            If Not IsNumeric(txtdelay.Text) OrElse txtdelay.Text * 1000 < 1 Then
+            If Not IsDelay(txtdelay.Text) Then
                 txtdelay.Text = 10
             End If
 
@@ -524,7 +524,7 @@ Partial Public Class frmMain
     Private Sub cmdstartextract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstartextract.Click
         ' The worker parses StrData, which Timer2 (ReadData) fills from the checked watch lists.
         ' It does not start while the delay box holds no positive number.
-        If Not IsNumeric(txtdelay.Text) OrElse txtdelay.Text * 1000 < 1 Then Exit Sub
+        If Not IsDelay(txtdelay.Text) Then Exit Sub
         gflag1 = False
         gDelay = txtdelay.Text * 1000
         txtdelay.Enabled = False

@@ -276,12 +276,20 @@ Partial Public Class frmMain
         ' The text is read as seconds and converted to milliseconds for both timers, e.g. "5"
         ' gives 5000 ms. Text that is not a positive number (empty while a new value is typed, or
         ' 0, which is no Timer interval) is neither saved nor used: the last delay stays.
-        If Not IsNumeric(Me.txtdelay.Text) OrElse Me.txtdelay.Text * 1000 < 1 Then Exit Sub
+        If Not IsDelay(Me.txtdelay.Text) Then Exit Sub
         Application.CommonAppDataRegistry.SetValue("Delay", Me.txtdelay.Text)
         MainModule.gDelay = Me.txtdelay.Text * 1000
         Me.Timer1.Interval = MainModule.gDelay
         Me.Timer2.Interval = MainModule.gDelay
     End Sub
+
+    ''' <summary>
+    ''' The one rule for the delay box, shared by load, typing and Start Extract: a number of
+    ''' seconds that gives at least 1 ms.
+    ''' </summary>
+    Private Function IsDelay(ByVal text As String) As Boolean
+        Return IsNumeric(text) AndAlso text * 1000 >= 1
+    End Function
 
     Private Sub mnuregister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuregister.Click
         MainModule.Dia1 = New Dialog1
