@@ -31,16 +31,20 @@ Public Class FormulaUpdate
                         read1.Close()
                     Next
                     strn = Join(arr, " ")
-                    Dim dt As New DataTable
-                    ' For example, "62.5 * 2" gives 125. Any token left unreplaced makes Compute
-                    ' throw, which ends this pass.
-                    number = dt.Compute(strn, Nothing)
-                    ' Format followed by Val rounds the result, so "0.00" turns 125.456 into
-                    ' 125.46.
-                    number = Format(number, read("valueformat"))
-                    Dim com2 As New OleDb.OleDbCommand("update scriptinfo set lasttrade=" & Val(number) & " where scriptName=? ", con)
-                    com2.Parameters.AddWithValue("?", read("scriptname"))
-                    com2.ExecuteNonQuery()
+                    Try
+                        Dim dt As New DataTable
+                        ' For example, "62.5 * 2" gives 125. Any token left unreplaced makes
+                        ' Compute throw, which skips this formula and goes on to the next.
+                        number = dt.Compute(strn, Nothing)
+                        ' Format followed by Val rounds the result, so "0.00" turns 125.456 into
+                        ' 125.46.
+                        number = Format(number, read("valueformat"))
+                        Dim com2 As New OleDb.OleDbCommand("update scriptinfo set lasttrade=" & Val(number) & " where scriptName=? ", con)
+                        com2.Parameters.AddWithValue("?", read("scriptname"))
+                        com2.ExecuteNonQuery()
+                    Catch ex As Exception
+                        globaltext = globaltext.Insert(0, "Error while Calculating Rate From Formula " & read("scriptname") & " " & Now & ex.Message & vbNewLine)
+                    End Try
                 End While
                 read.Close()
 

@@ -147,6 +147,8 @@ Public Class FeedTests
             DbTable("insert into scriptinfo values ('GOLD','',1500,0,'',0,0,0,0,0)")
             DbTable("insert into scriptinfo values ('GOLDM','',1234.5,0,'',0,0,0,0,0)")
             DbTable("insert into scriptinfo values ('SPREAD','',0,0,'',0,0,0,0,0)")
+            ' A formula whose script is missing cannot be evaluated; the formulas after it still are.
+            DbTable("insert into formulamaster values ('GOLD','SILVER * 2','0.00',True)")
             ' Each word is looked up, the last one too, and a name inside a longer one is left alone.
             DbTable("insert into formulamaster values ('SPREAD','GOLD - GOLDM','0.00',True)")
             Box(f, "txtfdelay").Text = "1"
