@@ -324,6 +324,10 @@ Public Class frmAlertManagement
                     com.Parameters.AddWithValue("?", cmbstatus.Text)
                     com.ExecuteNonQuery()
                     MsgBox("Record Saved", , "Insert Record")
+                Else
+                    ' The name is taken: the entry stays in add mode, so only the name need change.
+                    txtalert.Focus()
+                    Exit Sub
                 End If
             Else
                 ' alertname is bound last because it fills the where clause placeholder.

@@ -166,11 +166,17 @@ Public Class ScriptFormTests
         f.cmdadd.PerformClick()
         f.Ctl("txtalert").Text = "Infy High"
         f.cmbscript.Text = "INFY"
+        f.Ctl("txtvalue").Text = "1700"
+        f.txtmessage.Text = "INFY again"
         Assert.Equal({"Record Already Exist."}, Click(f.cmdsave))
+        ' The entry stays in add mode, so a new name saves it.
+        Assert.Equal("INFY again", f.txtmessage.Text)
+        f.Ctl("txtalert").Text = "Infy Higher"
+        Assert.Equal({"Record Saved"}, Click(f.cmdsave))
 
         PickRow(f.dgalert, 0)
         Assert.Equal({"Record Deleted"}, Click(f.cmddelete))
-        Assert.Empty(DbTable("select * from alertmaster").Rows)
+        Assert.Equal({"Infy Higher"}, DbTable("select alertname from alertmaster").Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString()))
     End Sub
 
     <Fact>
