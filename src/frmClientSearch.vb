@@ -123,7 +123,10 @@ Public Class frmClientSearch
         count = 0
         com = New OleDbCommand(Me.query, con)
         dr = com.ExecuteReader
+        ' The search finds a client once for each of his groups; each number gets the message once.
+        Dim sent As New HashSet(Of String)
         While dr.Read
+            If Not sent.Add(dr(2)) Then Continue While
             If ThruInternet = True Then
 
                 mobileno = dr(2)

@@ -186,13 +186,16 @@ Public Class ClientFormTests
     <Fact>
     Public Sub SearchSendsSMSToTheClientsFound()
         Dim f = OpenSearch()
-        f.Ctl("cmbgroup").Text = "Morning"
+        ' Asha is in two groups, so a search with no group finds her twice; she gets one message.
+        DbTable("insert into groupclient values ('Asha','9000000001','Evening',True)")
+        f.Ctl("cmbcity").Text = "Pune"
         Click(f.cmdsearch)
+        Assert.Equal("3 Records", f.lblcount.Text)
         f.cmdsendsms.PerformClick()
         f.txtmessage.Text = "Markets shut at 2"
         Assert.Equal({"Messages are Generated"}, Click(f.cmdsend))
         Assert.StartsWith("Markets shut at 2", Queued(queue, "9000000001").Single())
-        Assert.Single(Queued(queue, "9000000002"))
+        Assert.Single(Queued(queue, "9000000003"))
         Assert.Equal(2, IO.Directory.GetFiles(queue).Length)
     End Sub
 
