@@ -25,6 +25,8 @@ Public Class frmWebSetting
     Private Sub cmdtry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdtry.Click
         ' Try Now reads the page that Display fetched; before that there is none.
         If str = "" Then Exit Sub
+        ' Line, Start and Length are numbers; while one of them is not, Try Now does nothing.
+        If Not (IsNumeric(txtline.Text) And IsNumeric(txtstart.Text) And IsNumeric(txtlength.Text)) Then Exit Sub
         ' This splits exactly as cmddisplay_Click does, so the typed number matches the displayed
         ' one, counting from 0.
         webline = str.Split(ControlChars.Lf)

@@ -68,6 +68,9 @@ Public Class MessageGatewayTests
         Ctl(f, "txturl").Text = root & "/rates.html"
         Click(f.cmddisplay)
         Assert.Equal({"0: <html>", "1: <body>", "2: Gold price: 61000.50 today", "3: </body>", ""}, f.rtbwebdata.Text.Split(ControlChars.Lf))
+        ' An empty line number gives nothing to try.
+        Ctl(f, "txtline").Text = ""
+        Assert.Empty(Click(f.cmdtry))
         Ctl(f, "txtline").Text = "2"
         Ctl(f, "txtstart").Text = "13"
         Ctl(f, "txtlength").Text = "8"
